@@ -1,0 +1,56 @@
+Partial Class frmAufgabenplanung
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelEndDatum As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelStartDatum As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents ComboBoxMo As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBoxMo As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents ComboBoxSo As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBoxSo As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents ComboBoxSa As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBoxSa As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents ComboBoxFr As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBoxFr As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents ComboBoxDo As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBoxDo As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents ComboBoxMi As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBoxMi As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents ComboBoxDi As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBoxDi As System.Windows.Forms.CheckBox
+    Friend WithEvents OKButton As System.Windows.Forms.Button
+    Friend WithEvents ZurückButton As System.Windows.Forms.Button
+    Friend WithEvents EndButton As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Label_Zähler_Mi As System.Windows.Forms.Label
+    Friend WithEvents Label_Zähler_Do As System.Windows.Forms.Label
+    Friend WithEvents Label_Zähler_So As System.Windows.Forms.Label
+    Friend WithEvents Label_Zähler_Sa As System.Windows.Forms.Label
+    Friend WithEvents Label_Zähler_Fr As System.Windows.Forms.Label
+    Friend WithEvents Label_Zähler_Mo As System.Windows.Forms.Label
+    Friend WithEvents Label_Zähler_Di As System.Windows.Forms.Label
+    Friend WithEvents LabelLastSyncMo As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents LabelLastSyncSo As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmFilter
+    Inherits System.Windows.Forms.Form
+
+End Class
