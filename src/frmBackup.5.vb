@@ -251,6 +251,7 @@ Partial Public Class frmBackup
                                 GetFileListBereinigung(data(2), True) ' Datai-Struktur.txt  schreiben()
                                 ' The arguments are swapped compared to the copy: the target is
                                 ' the folder being walked and the source is the reference.
+                                Parameter1 = Label6.Text ' Module1 liest Filter_ und schreibt log_ unter Parameter1
                                 OrdnerkopieBereinigung(data(2), data(1), False)
 
                                 'Hauptroutine Bereinigung  end _______________________________________________

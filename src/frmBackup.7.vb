@@ -210,6 +210,7 @@ Partial Public Class frmBackup
                                         Call Ordnerkopie(strLineSyncAufteilen(1), strLineSyncAufteilen(2), False)
                                         Call getAllFoldersBereinigung(strLineSyncAufteilen(2))
                                         Call GetFileListBereinigung(strLineSyncAufteilen(2), True)
+                                        Parameter1 = Label6.Text ' Module1 liest Filter_ und schreibt log_ unter Parameter1
                                         Call OrdnerkopieBereinigung(strLineSyncAufteilen(2), strLineSyncAufteilen(1), False)
 
                                     End If
