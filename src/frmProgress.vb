@@ -1,0 +1,8 @@
+Public Class frmProgress
+
+    Private Sub Label1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label1.TextChanged
+        'Die Aufrufer packen und entpacken im selben Thread weiter, darum wird der neue Text sofort gezeichnet
+        Me.Refresh()
+    End Sub
+
+End Class
