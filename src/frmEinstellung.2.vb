@@ -8,7 +8,7 @@ Partial Public Class frmEinstellung
     ''' frmWebserver is shown afterwards. The progress bar moves through 0, 20, 40, 50, 60, 90, 98
     ''' and 100.
     ''' </summary>
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
 
         ProgressBar1.Visible = True
         ProgressBar1.Value = 0
