@@ -445,6 +445,7 @@ Partial Public Class frmFilter
         ListBox2.Items.Add(filter_backupset91)
         ListBox2.Items.Add(filter_backupset92)
 
+        ListBox3.Items.Clear()
         ListBox3.Items.Add(filter_backupset94)
         ListBox3.Items.Add(filter_backupset95)
         ListBox3.Items.Add(filter_backupset96)
@@ -466,6 +467,59 @@ Partial Public Class frmFilter
         ListBox3.Items.Add(filter_backupset112)
         ListBox3.Items.Add(filter_backupset113)
 
+    End Sub
+
+    Private Sub frmFilter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        LabelBackupsetname.Text = frmBackup.Label6.Text
+
+        'Backup-Optionen anzeigen (Config_ Zeilen 29-33, vom Menü mit ConfigBackupRead eingelesen)
+        CheckBoxFilter.Checked = config_backupset29
+        RadioButton1.Checked = config_backupset30
+        RadioButton2.Checked = config_backupset31
+        RadioButton3.Checked = config_backupset32
+        CheckBoxFilterBereinigung.Checked = config_backupset33
+
+        'Filtereinstellungen aus der Filter_ anzeigen (ohne Filter_ werden beide Optionen abgewählt)
+        Call FilterDateiRead()
+
+        'Hilfesymbole anzeigen
+        AppSetRead()
+        If line_1 = "True" Then
+            PictureBox1.Visible = True
+            PictureBox2.Visible = True
+            PictureBox5.Visible = True
+            PictureBox6.Visible = True
+            PictureBox7.Visible = True
+            PictureBox8.Visible = True
+            PictureBox9.Visible = True
+            PictureBox10.Visible = True
+            PictureBox12.Visible = True
+        Else
+            PictureBox1.Visible = False
+            PictureBox2.Visible = False
+            PictureBox5.Visible = False
+            PictureBox6.Visible = False
+            PictureBox7.Visible = False
+            PictureBox8.Visible = False
+            PictureBox9.Visible = False
+            PictureBox10.Visible = False
+            PictureBox12.Visible = False
+        End If
+    End Sub
+
+    Private Sub CheckBoxFilter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxFilter.CheckedChanged
+        'Die Filter sind nur bei aktiviertem Filter bearbeitbar
+        GroupBox1.Enabled = CheckBoxFilter.Checked
+        GroupBox2.Enabled = CheckBoxFilter.Checked
+        GroupBox3.Enabled = CheckBoxFilter.Checked
+        GroupBox6.Enabled = CheckBoxFilter.Checked
+    End Sub
+
+    Private Sub CheckBoxFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxFilter.Click
+        'Der Filter für die Bereinigung setzt den Filter voraus
+        If CheckBoxFilter.Checked = False Then
+            CheckBoxFilterBereinigung.Checked = False
+        End If
     End Sub
 
     ''' <summary>
