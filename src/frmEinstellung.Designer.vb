@@ -209,12 +209,10 @@ Partial Class frmEinstellung
         'NumericUpDown1
         '
         Me.NumericUpDown1.Location = New System.Drawing.Point(352, 56)
-        Me.NumericUpDown1.Maximum = New Decimal(New Integer() {65535, 0, 0, 0})
-        Me.NumericUpDown1.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.NumericUpDown1.Maximum = New Decimal(New Integer() {32767, 0, 0, 0})
         Me.NumericUpDown1.Name = "NumericUpDown1"
         Me.NumericUpDown1.Size = New System.Drawing.Size(80, 20)
         Me.NumericUpDown1.TabIndex = 8
-        Me.NumericUpDown1.Value = New Decimal(New Integer() {25, 0, 0, 0})
         '
         'Label5
         '
@@ -233,7 +231,6 @@ Partial Class frmEinstellung
         Me.NumericUpDown2.Name = "NumericUpDown2"
         Me.NumericUpDown2.Size = New System.Drawing.Size(80, 20)
         Me.NumericUpDown2.TabIndex = 10
-        Me.NumericUpDown2.Value = New Decimal(New Integer() {15000, 0, 0, 0})
         '
         'Label6
         '
@@ -442,11 +439,9 @@ Partial Class frmEinstellung
         '
         Me.NumericUpDown3.Location = New System.Drawing.Point(750, 90)
         Me.NumericUpDown3.Maximum = New Decimal(New Integer() {65535, 0, 0, 0})
-        Me.NumericUpDown3.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.NumericUpDown3.Name = "NumericUpDown3"
         Me.NumericUpDown3.Size = New System.Drawing.Size(80, 20)
         Me.NumericUpDown3.TabIndex = 32
-        Me.NumericUpDown3.Value = New Decimal(New Integer() {9090, 0, 0, 0})
         '
         'Button9
         '

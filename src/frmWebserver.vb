@@ -47,7 +47,7 @@ Public Class frmWebserver
         Me.listener = New HttpListener()
         ' The prefix uses Me.Port, which is fixed from line_42 when the form is constructed. The
         ' button and labels read line_42 directly. Prefixes must end with "/".
-        Me.listener.Prefixes.Add("Http://" & line_44 & ":" & Me.Port.ToString & "/" & line_41 & "/")
+        Me.listener.Prefixes.Add("http://" & line_44 & ":" & Me.Port.ToString & "/" & line_41 & "/")
         ' Änderung für Subdirectory der WEBIste berüchsichtigen 
         Me.listener.Start()
         Try
