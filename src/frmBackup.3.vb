@@ -285,8 +285,8 @@ Partial Public Class frmBackup
     Public Sub ConfigBackupRead()
         If Not File.Exists(Application.StartupPath + "\Config_" + Label6.Text) Then
             ' A missing file is created with 33 default lines: 1 "False", 4 "Normal", 25 and 30
-            ' "True", 26 to 29 and 31 to 33 "False", and all others empty. The config_backupset
-            ' values are not loaded on this call and keep whatever they held before.
+            ' "True", 26 to 29 and 31 to 33 "False", and all others empty. They are then read
+            ' like an existing file, so no value of the set read before stays in place.
             Dim ConfigBackup_auslesen As StreamWriter = File.CreateText(Application.StartupPath + "\Config_" + Label6.Text)
             ConfigBackup_auslesen.WriteLine("False")
             ConfigBackup_auslesen.WriteLine("")
@@ -322,6 +322,7 @@ Partial Public Class frmBackup
             ConfigBackup_auslesen.WriteLine("False")
             ConfigBackup_auslesen.WriteLine("False")
             ConfigBackup_auslesen.Close()
+            ConfigBackupRead()
         Else
             ' Line n of the file goes to config_backupsetN, so the order here must match the order
             ' the defaults are written above. ReadLine returns Nothing past the end of the file,
