@@ -313,6 +313,8 @@ Partial Module Module1
         frmUpdate.NetVersion.Text = (line)
 
         'Release resources of stream object          
+        objStreamReader.Close()
+        objWebResponse.Close()
         objWebRequest.Abort()
         frmUpdate.ProgressBar1.Value = 100 'Füllt die Progressbar auf den Wert 100
 
@@ -360,6 +362,8 @@ FEHLER:
         line = objStreamReader.ReadToEnd.ToString
         frmUpdate.LabelInfo.Text = (line)
         'Release resources of stream object          
+        objStreamReader.Close()
+        objWebResponse.Close()
         objWebRequest.Abort()
         frmUpdate.ProgressBar1.Value = 100 'Füllt die Progressbar auf den Wert 100
         frmUpdate.Button1.BackColor = Color.PaleGreen

@@ -6,4 +6,29 @@ Public Class frmProgress
         Application.DoEvents()
     End Sub
 
+    'Panel2 wird als Letztes des Ladebildschirms sichtbar: er wird gezeichnet, bevor das nächste Fenster lädt.
+    'Schliessen tut ihn das geöffnete Fenster in seinem Activated. Unter Mono ohne Fenstermanager kommt kein
+    'Activated: dann schliesst er sich, sobald das Programm wieder auf Eingaben wartet.
+    Private Sub Panel2_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel2.VisibleChanged
+        If Panel2.Visible Then
+            Me.Refresh()
+            Application.DoEvents()
+            RemoveHandler Application.Idle, AddressOf Leerlauf
+            AddHandler Application.Idle, AddressOf Leerlauf
+        End If
+    End Sub
+
+    Private Sub Leerlauf(ByVal sender As Object, ByVal e As System.EventArgs)
+        RemoveHandler Application.Idle, AddressOf Leerlauf
+        FormBorderStyle = FormBorderStyle.FixedSingle
+        PictureBox1.Visible = False
+        Panel2.Visible = False
+        Height = 165
+        Close()
+    End Sub
+
+    Private Sub frmProgress_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler Application.Idle, AddressOf Leerlauf
+    End Sub
+
 End Class

@@ -8,6 +8,7 @@ Public Class frmUpdate
         frmProgress.Height = 165
         frmProgress.Close()
         Me.Refresh()
+        Application.DoEvents()
 
         'Proxy aus set_app.set (Zeile 4: verwenden, 5: Adresse:Port, 6: Benutzer, 7: Passwort)
         Call AppSetRead()
