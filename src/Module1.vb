@@ -512,7 +512,7 @@ FEHLER:
     Public Sub datei_schreiben(ByVal Logdatei As String, ByVal Textzeile As String)
         Dim path As String = Logdatei
 
-        Dim fs As New IO.FileStream(path, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+        Dim fs As New IO.FileStream(path, IO.FileMode.Append, IO.FileAccess.Write)
 
         'Write the string to the File
         Dim sw As New IO.StreamWriter(fs, System.Text.Encoding.Default)
