@@ -116,7 +116,8 @@ Partial Public Class frmBackup
             For Each datei In di_Quelle.GetFiles()
                 ' The extension includes the dot and comes from the last dot only. Example:
                 ' "Bericht.final.DOCX" gives ".DOCX", which still matches ".docx" under Option
-                ' Compare Text. Name filters are matched against datei.ToString() instead.
+                ' Compare Text. Name filters are matched against datei.Name instead.
+                ' (datei.Name, weil FileInfo.ToString() unter Mono den ganzen Pfad liefert.)
                 datei_extension = System.IO.Path.GetExtension(datei.FullName.ToString())
                 ' Path.GetExtension returns an empty string for a name without a dot. With Like,
                 ' an empty pattern matches only an empty string. Mapping a missing extension to
@@ -136,10 +137,10 @@ Partial Public Class frmBackup
                     ' ElseIf further down.
                     If config_backupset30 = "True" Or config_backupset31 = "True" Then
                         '----------------Dateien----------------------
-                        If datei.ToString() Like filter_backupset2 Or datei.ToString() Like filter_backupset4 Or _
-                            datei.ToString() Like filter_backupset6 Or datei.ToString() Like filter_backupset8 Or _
-                            datei.ToString() Like filter_backupset10 Or datei.ToString() Like filter_backupset12 Or _
-                            datei.ToString() Like filter_backupset14 Or datei.ToString() Like filter_backupset16 Or _
+                        If datei.Name Like filter_backupset2 Or datei.Name Like filter_backupset4 Or _
+                            datei.Name Like filter_backupset6 Or datei.Name Like filter_backupset8 Or _
+                            datei.Name Like filter_backupset10 Or datei.Name Like filter_backupset12 Or _
+                            datei.Name Like filter_backupset14 Or datei.Name Like filter_backupset16 Or _
                             datei_extension Like filter_backupset18 Or datei_extension Like filter_backupset20 Or _
                             datei_extension Like filter_backupset22 Or datei_extension Like filter_backupset24 Or _
                             datei_extension Like filter_backupset26 Or datei_extension Like filter_backupset28 Or _
@@ -159,16 +160,16 @@ Partial Public Class frmBackup
                             datei_extension Like filter_backupset67 Or datei_extension Like filter_backupset68 Or _
                             datei_extension Like filter_backupset69 Or datei_extension Like filter_backupset70 Or _
                             datei_extension Like filter_backupset71 Or datei_extension Like filter_backupset72 Or _
-                            datei.ToString() Like filter_backupset73 Or datei.ToString() Like filter_backupset74 Or _
-                            datei.ToString() Like filter_backupset75 Or datei.ToString() Like filter_backupset76 Or _
-                            datei.ToString() Like filter_backupset77 Or datei.ToString() Like filter_backupset78 Or _
-                            datei.ToString() Like filter_backupset79 Or datei.ToString() Like filter_backupset80 Or _
-                            datei.ToString() Like filter_backupset81 Or datei.ToString() Like filter_backupset82 Or _
-                            datei.ToString() Like filter_backupset83 Or datei.ToString() Like filter_backupset84 Or _
-                            datei.ToString() Like filter_backupset85 Or datei.ToString() Like filter_backupset86 Or _
-                            datei.ToString() Like filter_backupset87 Or datei.ToString() Like filter_backupset88 Or _
-                            datei.ToString() Like filter_backupset89 Or datei.ToString() Like filter_backupset90 Or _
-                            datei.ToString() Like filter_backupset91 Or datei.ToString() Like filter_backupset92 Then
+                            datei.Name Like filter_backupset73 Or datei.Name Like filter_backupset74 Or _
+                            datei.Name Like filter_backupset75 Or datei.Name Like filter_backupset76 Or _
+                            datei.Name Like filter_backupset77 Or datei.Name Like filter_backupset78 Or _
+                            datei.Name Like filter_backupset79 Or datei.Name Like filter_backupset80 Or _
+                            datei.Name Like filter_backupset81 Or datei.Name Like filter_backupset82 Or _
+                            datei.Name Like filter_backupset83 Or datei.Name Like filter_backupset84 Or _
+                            datei.Name Like filter_backupset85 Or datei.Name Like filter_backupset86 Or _
+                            datei.Name Like filter_backupset87 Or datei.Name Like filter_backupset88 Or _
+                            datei.Name Like filter_backupset89 Or datei.Name Like filter_backupset90 Or _
+                            datei.Name Like filter_backupset91 Or datei.Name Like filter_backupset92 Then
                             '----------------Verzeichnis
                             If filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
                                 filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
@@ -237,9 +238,9 @@ Partial Public Class frmBackup
 
                             ' A Like pattern without wildcards is an exact match. Option Compare
                             ' Text makes it case-insensitive, so "PAGEFILE.SYS" is skipped as
-                            ' well. The test uses datei.ToString(), the same value the name
+                            ' well. The test uses datei.Name, the same value the name
                             ' filters are matched against.
-                            If datei.ToString() Like "pagefile.sys" Then
+                            If datei.Name Like "pagefile.sys" Then
                                 frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                 zählerDateienFilter = zählerDateienFilter + 1
                                 frmStatus.Text = "Statusfenster -> " & zählerVerzeichnis & " Verz. kopiert. " & zählerDateien & " Dat. kopiert. " & zählerVerzeichnisBereinigung & " Verz. bereinigt. " & zählerDateienBereinigung & " Dat. bereinigt. " & zählerDateienÜberschrieben & " Dat. übers."
@@ -276,7 +277,7 @@ Partial Public Class frmBackup
                         ' This path runs only when neither option 30 nor option 31 is "True" and
                         ' the folder matches the directory filter. pagefile.sys gets a combined
                         ' message here, and both outcomes skip the copy.
-                        If datei.ToString() Like "pagefile.sys" Then
+                        If datei.Name Like "pagefile.sys" Then
                             frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist / Verzeichnis dieser Datei entspricht dem Verzeichnis-Filter: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                             frmStatus.ProgressBar1.Value = frmStatus.ProgressBar1.Value + 1
                             zählerDateienFilter = zählerDateienFilter + 1
@@ -302,7 +303,7 @@ Partial Public Class frmBackup
 
                         ' No filter applies here. pagefile.sys is the only file not copied, and it
                         ' still steps the progress bar and counts as filtered.
-                        If datei.ToString() Like "pagefile.sys" Then
+                        If datei.Name Like "pagefile.sys" Then
                             frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                             frmStatus.ProgressBar1.Value = frmStatus.ProgressBar1.Value + 1
                             zählerDateienFilter = zählerDateienFilter + 1
@@ -361,7 +362,7 @@ Partial Public Class frmBackup
                                 If file2_Lastwritetime > file_Lastwritetime Then
                                     'Log-Datei festlegen
                                     logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                                    If datei.ToString() Like "pagefile.sys" Then
+                                    If datei.Name Like "pagefile.sys" Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                         zählerDateienFilter = zählerDateienFilter + 1
                                         LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -379,7 +380,7 @@ Partial Public Class frmBackup
                                 If file2_Lastwritetime > file_Lastwritetime Then
                                     'Log-Datei festlegen
                                     logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                                    If datei.ToString() Like "pagefile.sys" Then
+                                    If datei.Name Like "pagefile.sys" Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                         zählerDateienFilter = zählerDateienFilter + 1
                                         LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -405,10 +406,10 @@ Partial Public Class frmBackup
                                 End If
                             End If
                             '----------------nur Dateifilter
-                        ElseIf datei.ToString() Like filter_backupset2 Or datei.ToString() Like filter_backupset4 Or _
-                            datei.ToString() Like filter_backupset6 Or datei.ToString() Like filter_backupset8 Or _
-                            datei.ToString() Like filter_backupset10 Or datei.ToString() Like filter_backupset12 Or _
-                            datei.ToString() Like filter_backupset14 Or datei.ToString() Like filter_backupset16 Or _
+                        ElseIf datei.Name Like filter_backupset2 Or datei.Name Like filter_backupset4 Or _
+                            datei.Name Like filter_backupset6 Or datei.Name Like filter_backupset8 Or _
+                            datei.Name Like filter_backupset10 Or datei.Name Like filter_backupset12 Or _
+                            datei.Name Like filter_backupset14 Or datei.Name Like filter_backupset16 Or _
                             datei_extension Like filter_backupset18 Or datei_extension Like filter_backupset20 Or _
                             datei_extension Like filter_backupset22 Or datei_extension Like filter_backupset24 Or _
                             datei_extension Like filter_backupset26 Or datei_extension Like filter_backupset28 Or _
@@ -428,16 +429,16 @@ Partial Public Class frmBackup
                             datei_extension Like filter_backupset67 Or datei_extension Like filter_backupset68 Or _
                             datei_extension Like filter_backupset69 Or datei_extension Like filter_backupset70 Or _
                             datei_extension Like filter_backupset71 Or datei_extension Like filter_backupset72 Or _
-                            datei.ToString() Like filter_backupset73 Or datei.ToString() Like filter_backupset74 Or _
-                            datei.ToString() Like filter_backupset75 Or datei.ToString() Like filter_backupset76 Or _
-                            datei.ToString() Like filter_backupset77 Or datei.ToString() Like filter_backupset78 Or _
-                            datei.ToString() Like filter_backupset79 Or datei.ToString() Like filter_backupset80 Or _
-                            datei.ToString() Like filter_backupset81 Or datei.ToString() Like filter_backupset82 Or _
-                            datei.ToString() Like filter_backupset83 Or datei.ToString() Like filter_backupset84 Or _
-                            datei.ToString() Like filter_backupset85 Or datei.ToString() Like filter_backupset86 Or _
-                            datei.ToString() Like filter_backupset87 Or datei.ToString() Like filter_backupset88 Or _
-                            datei.ToString() Like filter_backupset89 Or datei.ToString() Like filter_backupset90 Or _
-                            datei.ToString() Like filter_backupset91 Or datei.ToString() Like filter_backupset92 Then
+                            datei.Name Like filter_backupset73 Or datei.Name Like filter_backupset74 Or _
+                            datei.Name Like filter_backupset75 Or datei.Name Like filter_backupset76 Or _
+                            datei.Name Like filter_backupset77 Or datei.Name Like filter_backupset78 Or _
+                            datei.Name Like filter_backupset79 Or datei.Name Like filter_backupset80 Or _
+                            datei.Name Like filter_backupset81 Or datei.Name Like filter_backupset82 Or _
+                            datei.Name Like filter_backupset83 Or datei.Name Like filter_backupset84 Or _
+                            datei.Name Like filter_backupset85 Or datei.Name Like filter_backupset86 Or _
+                            datei.Name Like filter_backupset87 Or datei.Name Like filter_backupset88 Or _
+                            datei.Name Like filter_backupset89 Or datei.Name Like filter_backupset90 Or _
+                            datei.Name Like filter_backupset91 Or datei.Name Like filter_backupset92 Then
 
                             ' Both the branch that also matches the directory filter and the Else
                             ' branch with only the file filter skip the copy. They differ only in
@@ -454,7 +455,7 @@ Partial Public Class frmBackup
                                 If file2_Lastwritetime > file_Lastwritetime Then
                                     'Log-Datei festlegen
                                     logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                                    If datei.ToString() Like "pagefile.sys" Then
+                                    If datei.Name Like "pagefile.sys" Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                         zählerDateienFilter = zählerDateienFilter + 1
                                         LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -471,7 +472,7 @@ Partial Public Class frmBackup
                                 If file2_Lastwritetime > file_Lastwritetime Then
                                     'Log-Datei festlegen
                                     logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                                    If datei.ToString() Like "pagefile.sys" Then
+                                    If datei.Name Like "pagefile.sys" Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                         zählerDateienFilter = zählerDateienFilter + 1
                                         LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -501,7 +502,7 @@ Partial Public Class frmBackup
                             If file2_Lastwritetime > file_Lastwritetime Then
                                 'Log-Datei festlegen
                                 logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                                If datei.ToString() Like "pagefile.sys" Then
+                                If datei.Name Like "pagefile.sys" Then
                                     frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                     zählerDateienFilter = zählerDateienFilter + 1
                                     LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -521,7 +522,7 @@ Partial Public Class frmBackup
                             If file2_Lastwritetime > file_Lastwritetime Then
                                 'Log-Datei festlegen
                                 logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                                If datei.ToString() Like "pagefile.sys" Then
+                                If datei.Name Like "pagefile.sys" Then
                                     frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                     zählerDateienFilter = zählerDateienFilter + 1
                                     LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -562,7 +563,7 @@ Partial Public Class frmBackup
                                 If file2_Lastwritetime <> file_Lastwritetime Then
                                     'Log-Datei festlegen
                                     logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                                    If datei.ToString() Like "pagefile.sys" Then
+                                    If datei.Name Like "pagefile.sys" Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist / Verzeichnis dieser Datei entspricht dem Verzeichnis-Filter: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                         zählerDateienFilter = zählerDateienFilter + 1
                                         LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -579,7 +580,7 @@ Partial Public Class frmBackup
                                 If file2_Lastwritetime <> file_Lastwritetime Then
                                     'Log-Datei festlegen
                                     logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                                    If datei.ToString() Like "pagefile.sys" Then
+                                    If datei.Name Like "pagefile.sys" Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                         zählerDateienFilter = zählerDateienFilter + 1
                                         LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -597,10 +598,10 @@ Partial Public Class frmBackup
                                 End If
                             End If
                             '----------------nur Dateifilter
-                        ElseIf datei.ToString() Like filter_backupset2 Or datei.ToString() Like filter_backupset4 Or _
-                            datei.ToString() Like filter_backupset6 Or datei.ToString() Like filter_backupset8 Or _
-                            datei.ToString() Like filter_backupset10 Or datei.ToString() Like filter_backupset12 Or _
-                            datei.ToString() Like filter_backupset14 Or datei.ToString() Like filter_backupset16 Or _
+                        ElseIf datei.Name Like filter_backupset2 Or datei.Name Like filter_backupset4 Or _
+                            datei.Name Like filter_backupset6 Or datei.Name Like filter_backupset8 Or _
+                            datei.Name Like filter_backupset10 Or datei.Name Like filter_backupset12 Or _
+                            datei.Name Like filter_backupset14 Or datei.Name Like filter_backupset16 Or _
                             datei_extension Like filter_backupset18 Or datei_extension Like filter_backupset20 Or _
                             datei_extension Like filter_backupset22 Or datei_extension Like filter_backupset24 Or _
                             datei_extension Like filter_backupset26 Or datei_extension Like filter_backupset28 Or _
@@ -620,16 +621,16 @@ Partial Public Class frmBackup
                             datei_extension Like filter_backupset67 Or datei_extension Like filter_backupset68 Or _
                             datei_extension Like filter_backupset69 Or datei_extension Like filter_backupset70 Or _
                             datei_extension Like filter_backupset71 Or datei_extension Like filter_backupset72 Or _
-                            datei.ToString() Like filter_backupset73 Or datei.ToString() Like filter_backupset74 Or _
-                            datei.ToString() Like filter_backupset75 Or datei.ToString() Like filter_backupset76 Or _
-                            datei.ToString() Like filter_backupset77 Or datei.ToString() Like filter_backupset78 Or _
-                            datei.ToString() Like filter_backupset79 Or datei.ToString() Like filter_backupset80 Or _
-                            datei.ToString() Like filter_backupset81 Or datei.ToString() Like filter_backupset82 Or _
-                            datei.ToString() Like filter_backupset83 Or datei.ToString() Like filter_backupset84 Or _
-                            datei.ToString() Like filter_backupset85 Or datei.ToString() Like filter_backupset86 Or _
-                            datei.ToString() Like filter_backupset87 Or datei.ToString() Like filter_backupset88 Or _
-                            datei.ToString() Like filter_backupset89 Or datei.ToString() Like filter_backupset90 Or _
-                            datei.ToString() Like filter_backupset91 Or datei.ToString() Like filter_backupset92 Then
+                            datei.Name Like filter_backupset73 Or datei.Name Like filter_backupset74 Or _
+                            datei.Name Like filter_backupset75 Or datei.Name Like filter_backupset76 Or _
+                            datei.Name Like filter_backupset77 Or datei.Name Like filter_backupset78 Or _
+                            datei.Name Like filter_backupset79 Or datei.Name Like filter_backupset80 Or _
+                            datei.Name Like filter_backupset81 Or datei.Name Like filter_backupset82 Or _
+                            datei.Name Like filter_backupset83 Or datei.Name Like filter_backupset84 Or _
+                            datei.Name Like filter_backupset85 Or datei.Name Like filter_backupset86 Or _
+                            datei.Name Like filter_backupset87 Or datei.Name Like filter_backupset88 Or _
+                            datei.Name Like filter_backupset89 Or datei.Name Like filter_backupset90 Or _
+                            datei.Name Like filter_backupset91 Or datei.Name Like filter_backupset92 Then
 
                             ' A file filter and a directory filter match here, under option 26.
                             ' Both inner branches only log. The difference check still decides
@@ -647,7 +648,7 @@ Partial Public Class frmBackup
                                 If file2_Lastwritetime <> file_Lastwritetime Then
                                     'Log-Datei festlegen
                                     logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                                    If datei.ToString() Like "pagefile.sys" Then
+                                    If datei.Name Like "pagefile.sys" Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist / Verzeichnis dieser Datei entspricht dem Verzeichnis-Filter: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                         zählerDateienFilter = zählerDateienFilter + 1
                                         LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -664,7 +665,7 @@ Partial Public Class frmBackup
                                 If file2_Lastwritetime <> file_Lastwritetime Then
                                     'Log-Datei festlegen
                                     logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                                    If datei.ToString() Like "pagefile.sys" Then
+                                    If datei.Name Like "pagefile.sys" Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                         zählerDateienFilter = zählerDateienFilter + 1
                                         LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -693,7 +694,7 @@ Partial Public Class frmBackup
                             If file2_Lastwritetime <> file_Lastwritetime Then
                                 'Log-Datei festlegen
                                 logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                                If datei.ToString() Like "pagefile.sys" Then
+                                If datei.Name Like "pagefile.sys" Then
                                     frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                     zählerDateienFilter = zählerDateienFilter + 1
                                     LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -712,7 +713,7 @@ Partial Public Class frmBackup
                             If file2_Lastwritetime <> file_Lastwritetime Then
                                 'Log-Datei festlegen
                                 logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                                If datei.ToString() Like "pagefile.sys" Then
+                                If datei.Name Like "pagefile.sys" Then
                                     frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                     zählerDateienFilter = zählerDateienFilter + 1
                                     LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -748,7 +749,7 @@ Partial Public Class frmBackup
                                 'Log-Datei festlegen
                                 logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
 
-                                If datei.ToString() Like "pagefile.sys" Then
+                                If datei.Name Like "pagefile.sys" Then
                                     frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                     zählerDateienFilter = zählerDateienFilter + 1
                                     LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -763,7 +764,7 @@ Partial Public Class frmBackup
                                 'Log-Datei festlegen
                                 logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
 
-                                If datei.ToString() Like "pagefile.sys" Then
+                                If datei.Name Like "pagefile.sys" Then
                                     frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                     zählerDateienFilter = zählerDateienFilter + 1
                                     LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -779,10 +780,10 @@ Partial Public Class frmBackup
                                 End If
                             End If
                             '----------------nur Dateifilter
-                        ElseIf datei.ToString() Like filter_backupset2 Or datei.ToString() Like filter_backupset4 Or _
-                            datei.ToString() Like filter_backupset6 Or datei.ToString() Like filter_backupset8 Or _
-                            datei.ToString() Like filter_backupset10 Or datei.ToString() Like filter_backupset12 Or _
-                            datei.ToString() Like filter_backupset14 Or datei.ToString() Like filter_backupset16 Or _
+                        ElseIf datei.Name Like filter_backupset2 Or datei.Name Like filter_backupset4 Or _
+                            datei.Name Like filter_backupset6 Or datei.Name Like filter_backupset8 Or _
+                            datei.Name Like filter_backupset10 Or datei.Name Like filter_backupset12 Or _
+                            datei.Name Like filter_backupset14 Or datei.Name Like filter_backupset16 Or _
                             datei_extension Like filter_backupset18 Or datei_extension Like filter_backupset20 Or _
                             datei_extension Like filter_backupset22 Or datei_extension Like filter_backupset24 Or _
                             datei_extension Like filter_backupset26 Or datei_extension Like filter_backupset28 Or _
@@ -802,16 +803,16 @@ Partial Public Class frmBackup
                             datei_extension Like filter_backupset67 Or datei_extension Like filter_backupset68 Or _
                             datei_extension Like filter_backupset69 Or datei_extension Like filter_backupset70 Or _
                             datei_extension Like filter_backupset71 Or datei_extension Like filter_backupset72 Or _
-                            datei.ToString() Like filter_backupset73 Or datei.ToString() Like filter_backupset74 Or _
-                            datei.ToString() Like filter_backupset75 Or datei.ToString() Like filter_backupset76 Or _
-                            datei.ToString() Like filter_backupset77 Or datei.ToString() Like filter_backupset78 Or _
-                            datei.ToString() Like filter_backupset79 Or datei.ToString() Like filter_backupset80 Or _
-                            datei.ToString() Like filter_backupset81 Or datei.ToString() Like filter_backupset82 Or _
-                            datei.ToString() Like filter_backupset83 Or datei.ToString() Like filter_backupset84 Or _
-                            datei.ToString() Like filter_backupset85 Or datei.ToString() Like filter_backupset86 Or _
-                            datei.ToString() Like filter_backupset87 Or datei.ToString() Like filter_backupset88 Or _
-                            datei.ToString() Like filter_backupset89 Or datei.ToString() Like filter_backupset90 Or _
-                            datei.ToString() Like filter_backupset91 Or datei.ToString() Like filter_backupset92 Then
+                            datei.Name Like filter_backupset73 Or datei.Name Like filter_backupset74 Or _
+                            datei.Name Like filter_backupset75 Or datei.Name Like filter_backupset76 Or _
+                            datei.Name Like filter_backupset77 Or datei.Name Like filter_backupset78 Or _
+                            datei.Name Like filter_backupset79 Or datei.Name Like filter_backupset80 Or _
+                            datei.Name Like filter_backupset81 Or datei.Name Like filter_backupset82 Or _
+                            datei.Name Like filter_backupset83 Or datei.Name Like filter_backupset84 Or _
+                            datei.Name Like filter_backupset85 Or datei.Name Like filter_backupset86 Or _
+                            datei.Name Like filter_backupset87 Or datei.Name Like filter_backupset88 Or _
+                            datei.Name Like filter_backupset89 Or datei.Name Like filter_backupset90 Or _
+                            datei.Name Like filter_backupset91 Or datei.Name Like filter_backupset92 Then
 
                             ' Under option 27, a file that matches the file filter is skipped
                             ' without the pagefile.sys test. A pagefile.sys caught by a name
@@ -859,7 +860,7 @@ Partial Public Class frmBackup
 
                             ' Under option 27, the directory filter alone blocks the overwrite.
                             ' pagefile.sys is reported with its own message.
-                            If datei.ToString() Like "pagefile.sys" Then
+                            If datei.Name Like "pagefile.sys" Then
                                 frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                 zählerDateienFilter = zählerDateienFilter + 1
                                 LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -877,7 +878,7 @@ Partial Public Class frmBackup
 
                             ' No filter matches under option 27. Every existing file except
                             ' pagefile.sys is replaced.
-                            If datei.ToString() Like "pagefile.sys" Then
+                            If datei.Name Like "pagefile.sys" Then
                                 frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                 zählerDateienFilter = zählerDateienFilter + 1
                                 LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -940,7 +941,7 @@ Partial Public Class frmBackup
                     logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
                     ' Without filters, pagefile.sys is the only file skipped. Every other file is
                     ' copied when its target is missing or when Ueberschreiben is True.
-                    If datei.ToString() Like "pagefile.sys" Then
+                    If datei.Name Like "pagefile.sys" Then
                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                         frmStatus.ProgressBar1.Value = frmStatus.ProgressBar1.Value + 1
                         zählerDateienFilter = zählerDateienFilter + 1
@@ -978,7 +979,7 @@ Partial Public Class frmBackup
                         If file2_Lastwritetime > file_Lastwritetime Then
                             'Log-Datei festlegen
                             logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                            If datei.ToString() Like "pagefile.sys" Then
+                            If datei.Name Like "pagefile.sys" Then
                                 frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                 zählerDateienFilter = zählerDateienFilter + 1
                                 LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -1006,7 +1007,7 @@ Partial Public Class frmBackup
                         If file2_Lastwritetime <> file_Lastwritetime Then
                             'Log-Datei festlegen
                             logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                            If datei.ToString() Like "pagefile.sys" Then
+                            If datei.Name Like "pagefile.sys" Then
                                 frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                 zählerDateienFilter = zählerDateienFilter + 1
                                 LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
@@ -1028,7 +1029,7 @@ Partial Public Class frmBackup
                     If config_backupset27 = "True" Then
 
                         logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
-                        If datei.ToString() Like "pagefile.sys" Then
+                        If datei.Name Like "pagefile.sys" Then
                             frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                             zählerDateienFilter = zählerDateienFilter + 1
                             LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
