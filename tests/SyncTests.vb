@@ -1,0 +1,56 @@
+' Synchronisation aus dem Fenster frmBackup, mit Bereinigung ("----> x").
+Imports System.IO
+Imports System.Globalization
+
+Public Class SyncTests
+
+    <Fact>
+    Public Sub FenstersyncMitBereinigungSchreibtInsEigeneLog()
+        Dim basis As String = Path.Combine(Path.GetTempPath(), "SyncFenster")
+        Dim q1 As String = Path.Combine(basis, "q1"), z1 As String = Path.Combine(basis, "z1")
+        Dim q2 As String = Path.Combine(basis, "q2"), z2 As String = Path.Combine(basis, "z2")
+        For Each d As String In {q1, z1, q2, z2, Path.Combine(z2, "alt")}
+            Directory.CreateDirectory(d)
+        Next
+        File.WriteAllText(Path.Combine(q1, "neu1.txt"), "1")
+        File.WriteAllText(Path.Combine(q2, "neu2.txt"), "2")
+        File.WriteAllText(Path.Combine(z2, "weg.txt"), "x")
+        File.WriteAllText(Path.Combine(z2, "alt", "alt.txt"), "x")
+        File.WriteAllText(Path.Combine(z2, "bleibt.log"), "x")
+        File.WriteAllLines(Path.Combine(Ordner, "Backupset_Sync1.set"), {"---->;" & q1 & ";" & z1 & ";True", "----> x;" & q2 & ";" & z2 & ";True"})
+        ' Filter ein (29, Verzeichnis-Filter 33): Dateien mit ".log" bleiben bei der Bereinigung stehen.
+        ReaderTests.ConfigSchreiben("Backupset_Sync1.set", 29, "True", 33, "True")
+        ReaderTests.FilterSchreiben("Backupset_Sync1.set", 17, "True", 18, ".log")
+        Dim kultur As CultureInfo = ReaderTests.DeutscheKultur()
+        Try
+            Using m As New MeldungsFaenger
+                Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
+                start.Show()
+                Application.DoEvents()
+                start.FileListBox1.SelectedItem = "Backupset_Sync1.set"
+                start.Button2.PerformClick()
+                Application.DoEvents()
+                Global.GarvaVio.My.MyProject.Forms.frmBackup.SyncButton.PerformClick()
+                Application.DoEvents()
+            End Using
+            Assert.True(File.Exists(Path.Combine(z1, "neu1.txt")))
+            Assert.True(File.Exists(Path.Combine(z2, "neu2.txt")))
+            Assert.False(File.Exists(Path.Combine(z2, "weg.txt")))
+            Assert.False(Directory.Exists(Path.Combine(z2, "alt")))
+            Assert.True(File.Exists(Path.Combine(z2, "bleibt.log")))
+            Dim log As String = File.ReadAllText(Path.Combine(Ordner, "log_Backupset_Sync1.txt"))
+            Assert.Contains("Datei kopiert; " & Path.Combine(q2, "neu2.txt"), log)
+            Assert.Contains("Bereinigung; Datei gelöscht (Bereinigung); " & Path.Combine(z2, "weg.txt"), log)
+            Assert.Contains("Bereinigung; Verzeichnis gelöscht; " & Path.Combine(z2, "alt"), log)
+            Assert.Contains("Datei nicht gelöscht (Keine Bereinigung); Datei entspricht dem Datei-Dateierweiterung-Filter; " & Path.Combine(z2, "bleibt.log"), log)
+            Assert.Contains("Synchronisationsbericht ende", log)
+            Assert.False(File.Exists(Path.Combine(Ordner, "log_.txt")))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = kultur
+            FensterSchliessen()
+            Loeschen("*Backupset_Sync1*", "log_.txt")
+            Directory.Delete(basis, True)
+        End Try
+    End Sub
+
+End Class
