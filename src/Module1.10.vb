@@ -126,17 +126,17 @@ Partial Module Module1
                         ' the patterns, so entries may use Like wildcards such as "*.tmp" or "~*".
                         ' Matching ignores case under Option Compare Text, so an extension ".TMP"
                         ' matches an entry ".tmp". Slots 2 to 16 and 73 to 92 are tested against
-                        ' FileItem.ToString, and slots 18 to 72 against the extension. This list
+                        ' FileItem.Name, and slots 18 to 72 against the extension. This list
                         ' appears four times in the method and the copies must be kept identical.
                         ' A hit means the file is never copied on this path; the folder test below
                         ' only chooses which message is written.
-                        If (FileItem.ToString Like filter_backupset2) Or (FileItem.ToString Like filter_backupset4) Or (FileItem.ToString Like filter_backupset6) Or (FileItem.ToString Like filter_backupset8) Or (FileItem.ToString Like filter_backupset10) Or (FileItem.ToString Like filter_backupset12) Or (FileItem.ToString Like filter_backupset14) Or (FileItem.ToString Like filter_backupset16) Or (dateierweiterung Like filter_backupset18) Or (dateierweiterung Like filter_backupset20) _
+                        If (FileItem.Name Like filter_backupset2) Or (FileItem.Name Like filter_backupset4) Or (FileItem.Name Like filter_backupset6) Or (FileItem.Name Like filter_backupset8) Or (FileItem.Name Like filter_backupset10) Or (FileItem.Name Like filter_backupset12) Or (FileItem.Name Like filter_backupset14) Or (FileItem.Name Like filter_backupset16) Or (dateierweiterung Like filter_backupset18) Or (dateierweiterung Like filter_backupset20) _
                         Or (dateierweiterung Like filter_backupset22) Or (dateierweiterung Like filter_backupset24) Or (dateierweiterung Like filter_backupset26) Or (dateierweiterung Like filter_backupset28) Or (dateierweiterung Like filter_backupset30) Or (dateierweiterung Like filter_backupset32) Or (dateierweiterung Like filter_backupset34) Or (dateierweiterung Like filter_backupset36) Or (dateierweiterung Like filter_backupset38) Or (dateierweiterung Like filter_backupset40) _
                         Or (dateierweiterung Like filter_backupset42) Or (dateierweiterung Like filter_backupset44) Or (dateierweiterung Like filter_backupset46) Or (dateierweiterung Like filter_backupset48) Or (dateierweiterung Like filter_backupset50) Or (dateierweiterung Like filter_backupset52) Or (dateierweiterung Like filter_backupset53) Or (dateierweiterung Like filter_backupset54) Or (dateierweiterung Like filter_backupset55) Or (dateierweiterung Like filter_backupset56) _
                         Or (dateierweiterung Like filter_backupset57) Or (dateierweiterung Like filter_backupset58) Or (dateierweiterung Like filter_backupset59) Or (dateierweiterung Like filter_backupset60) Or (dateierweiterung Like filter_backupset61) Or (dateierweiterung Like filter_backupset62) Or (dateierweiterung Like filter_backupset63) Or (dateierweiterung Like filter_backupset64) Or (dateierweiterung Like filter_backupset65) Or (dateierweiterung Like filter_backupset66) _
-                        Or (dateierweiterung Like filter_backupset67) Or (dateierweiterung Like filter_backupset68) Or (dateierweiterung Like filter_backupset69) Or (dateierweiterung Like filter_backupset70) Or (dateierweiterung Like filter_backupset71) Or (dateierweiterung Like filter_backupset72) Or (FileItem.ToString Like filter_backupset73) Or (FileItem.ToString Like filter_backupset74) Or (FileItem.ToString Like filter_backupset75) Or (FileItem.ToString Like filter_backupset76) _
-                        Or (FileItem.ToString Like filter_backupset77) Or (FileItem.ToString Like filter_backupset78) Or (FileItem.ToString Like filter_backupset79) Or (FileItem.ToString Like filter_backupset80) Or (FileItem.ToString Like filter_backupset81) Or (FileItem.ToString Like filter_backupset82) Or (FileItem.ToString Like filter_backupset83) Or (FileItem.ToString Like filter_backupset84) Or (FileItem.ToString Like filter_backupset85) Or (FileItem.ToString Like filter_backupset86) _
-                        Or (FileItem.ToString Like filter_backupset87) Or (FileItem.ToString Like filter_backupset88) Or (FileItem.ToString Like filter_backupset89) Or (FileItem.ToString Like filter_backupset90) Or (FileItem.ToString Like filter_backupset91) Or (FileItem.ToString Like filter_backupset92) Then
+                        Or (dateierweiterung Like filter_backupset67) Or (dateierweiterung Like filter_backupset68) Or (dateierweiterung Like filter_backupset69) Or (dateierweiterung Like filter_backupset70) Or (dateierweiterung Like filter_backupset71) Or (dateierweiterung Like filter_backupset72) Or (FileItem.Name Like filter_backupset73) Or (FileItem.Name Like filter_backupset74) Or (FileItem.Name Like filter_backupset75) Or (FileItem.Name Like filter_backupset76) _
+                        Or (FileItem.Name Like filter_backupset77) Or (FileItem.Name Like filter_backupset78) Or (FileItem.Name Like filter_backupset79) Or (FileItem.Name Like filter_backupset80) Or (FileItem.Name Like filter_backupset81) Or (FileItem.Name Like filter_backupset82) Or (FileItem.Name Like filter_backupset83) Or (FileItem.Name Like filter_backupset84) Or (FileItem.Name Like filter_backupset85) Or (FileItem.Name Like filter_backupset86) _
+                        Or (FileItem.Name Like filter_backupset87) Or (FileItem.Name Like filter_backupset88) Or (FileItem.Name Like filter_backupset89) Or (FileItem.Name Like filter_backupset90) Or (FileItem.Name Like filter_backupset91) Or (FileItem.Name Like filter_backupset92) Then
 
                             If ((filter_backupset94 Like Quelle) Or (filter_backupset95 Like Quelle) Or (filter_backupset96 Like Quelle) Or (filter_backupset97 Like Quelle) Or (filter_backupset98 Like Quelle) Or (filter_backupset99 Like Quelle) Or (filter_backupset100 Like Quelle) Or (filter_backupset101 Like Quelle) Or (filter_backupset102 Like Quelle) Or (filter_backupset103 Like Quelle) Or (filter_backupset104 Like Quelle) Or (filter_backupset105 Like Quelle) Or (filter_backupset106 Like Quelle) Or (filter_backupset107 Like Quelle) Or (filter_backupset108 Like Quelle) Or (filter_backupset109 Like Quelle) Or (filter_backupset110 Like Quelle) Or (filter_backupset111 Like Quelle) Or (filter_backupset112 Like Quelle) Or (filter_backupset113 Like Quelle)) = True Then              'Nur Filter anwenden wenn einer von denen aus dem Verzeichnis Filter auch wirklich in der Verzeichnisbezeichnung auftritt. 
                                 ' Both filters matched. The file is counted as filtered and not
@@ -184,7 +184,7 @@ Partial Module Module1
                             ' no wildcards and ignores case under Option Compare Text. This test
                             ' runs only after the filters found no match; a filtered pagefile.sys
                             ' is reported by the filter branch above instead.
-                            If FileItem.ToString Like "pagefile.sys" = True Then
+                            If FileItem.Name Like "pagefile.sys" = True Then
                                 frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                 'Status-Fenster Count-Anzeige
                                 frmStatus.ProgressBar1.Value = frmStatus.ProgressBar1.Value + 1
@@ -215,7 +215,7 @@ Partial Module Module1
                             Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
                             ' The folder filter matched and the name is pagefile.sys. Either
                             ' reason alone would keep the file; the message names both.
-                            If FileItem.ToString Like "pagefile.sys" = True Then
+                            If FileItem.Name Like "pagefile.sys" = True Then
                                 frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist / Verzeichnis dieser Datei entspricht dem Verzeichnis-Filter: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                 'Status-Fenster Count-Anzeige
                                 frmStatus.ProgressBar1.Value = frmStatus.ProgressBar1.Value + 1
@@ -237,7 +237,7 @@ Partial Module Module1
                             ' Dateien kopieren:
                             Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
                             ' No filter matched; only pagefile.sys is kept from being copied.
-                            If FileItem.ToString Like "pagefile.sys" = True Then
+                            If FileItem.Name Like "pagefile.sys" = True Then
                                 frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                 'Status-Fenster Count-Anzeige
                                 frmStatus.ProgressBar1.Value = frmStatus.ProgressBar1.Value + 1
@@ -289,7 +289,7 @@ Partial Module Module1
                             If ((filter_backupset94 Like Quelle) Or (filter_backupset95 Like Quelle) Or (filter_backupset96 Like Quelle) Or (filter_backupset97 Like Quelle) Or (filter_backupset98 Like Quelle) Or (filter_backupset99 Like Quelle) Or (filter_backupset100 Like Quelle) Or (filter_backupset101 Like Quelle) Or (filter_backupset102 Like Quelle) Or (filter_backupset103 Like Quelle) Or (filter_backupset104 Like Quelle) Or (filter_backupset105 Like Quelle) Or (filter_backupset106 Like Quelle) Or (filter_backupset107 Like Quelle) Or (filter_backupset108 Like Quelle) Or (filter_backupset109 Like Quelle) Or (filter_backupset110 Like Quelle) Or (filter_backupset111 Like Quelle) Or (filter_backupset112 Like Quelle) Or (filter_backupset113 Like Quelle)) = True Then              'Nur Filter anwenden wenn einer von denen aus dem Verzeichnis Filter auch wirklich in der Verzeichnisbezeichnung auftritt. 
                                 If datum_orig_datei > datum_kopie_datei Then
                                     Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                    If FileItem.ToString Like "pagefile.sys" = True Then
+                                    If FileItem.Name Like "pagefile.sys" = True Then
                                         ' The pagefile.sys message is counted as filtered. The bar
                                         ' was already advanced before the option blocks.
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
@@ -310,7 +310,7 @@ Partial Module Module1
                                 ' target.
                                 If datum_orig_datei > datum_kopie_datei Then
                                     Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                    If FileItem.ToString Like "pagefile.sys" = True Then
+                                    If FileItem.Name Like "pagefile.sys" = True Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                         'Status-Fenster Count-Anzeige
                                         zählerDateienFilter = zählerDateienFilter + 1
@@ -340,20 +340,20 @@ Partial Module Module1
                         Else
                             ' With config_backupset31 not "True", the file/extension list is
                             ' tested as well. This is the second of its four copies.
-                            If ((FileItem.ToString Like filter_backupset2) Or (FileItem.ToString Like filter_backupset4) Or (FileItem.ToString Like filter_backupset6) Or (FileItem.ToString Like filter_backupset8) Or (FileItem.ToString Like filter_backupset10) Or (FileItem.ToString Like filter_backupset12) Or (FileItem.ToString Like filter_backupset14) Or (FileItem.ToString Like filter_backupset16) Or (dateierweiterung Like filter_backupset18) Or (dateierweiterung Like filter_backupset20) _
+                            If ((FileItem.Name Like filter_backupset2) Or (FileItem.Name Like filter_backupset4) Or (FileItem.Name Like filter_backupset6) Or (FileItem.Name Like filter_backupset8) Or (FileItem.Name Like filter_backupset10) Or (FileItem.Name Like filter_backupset12) Or (FileItem.Name Like filter_backupset14) Or (FileItem.Name Like filter_backupset16) Or (dateierweiterung Like filter_backupset18) Or (dateierweiterung Like filter_backupset20) _
                             Or (dateierweiterung Like filter_backupset22) Or (dateierweiterung Like filter_backupset24) Or (dateierweiterung Like filter_backupset26) Or (dateierweiterung Like filter_backupset28) Or (dateierweiterung Like filter_backupset30) Or (dateierweiterung Like filter_backupset32) Or (dateierweiterung Like filter_backupset34) Or (dateierweiterung Like filter_backupset36) Or (dateierweiterung Like filter_backupset38) Or (dateierweiterung Like filter_backupset40) _
                             Or (dateierweiterung Like filter_backupset42) Or (dateierweiterung Like filter_backupset44) Or (dateierweiterung Like filter_backupset46) Or (dateierweiterung Like filter_backupset48) Or (dateierweiterung Like filter_backupset50) Or (dateierweiterung Like filter_backupset52) Or (dateierweiterung Like filter_backupset53) Or (dateierweiterung Like filter_backupset54) Or (dateierweiterung Like filter_backupset55) Or (dateierweiterung Like filter_backupset56) _
                             Or (dateierweiterung Like filter_backupset57) Or (dateierweiterung Like filter_backupset58) Or (dateierweiterung Like filter_backupset59) Or (dateierweiterung Like filter_backupset60) Or (dateierweiterung Like filter_backupset61) Or (dateierweiterung Like filter_backupset62) Or (dateierweiterung Like filter_backupset63) Or (dateierweiterung Like filter_backupset64) Or (dateierweiterung Like filter_backupset65) Or (dateierweiterung Like filter_backupset66) _
-                            Or (dateierweiterung Like filter_backupset67) Or (dateierweiterung Like filter_backupset68) Or (dateierweiterung Like filter_backupset69) Or (dateierweiterung Like filter_backupset70) Or (dateierweiterung Like filter_backupset71) Or (dateierweiterung Like filter_backupset72) Or (FileItem.ToString Like filter_backupset73) Or (FileItem.ToString Like filter_backupset74) Or (FileItem.ToString Like filter_backupset75) Or (FileItem.ToString Like filter_backupset76) _
-                            Or (FileItem.ToString Like filter_backupset77) Or (FileItem.ToString Like filter_backupset78) Or (FileItem.ToString Like filter_backupset79) Or (FileItem.ToString Like filter_backupset80) Or (FileItem.ToString Like filter_backupset81) Or (FileItem.ToString Like filter_backupset82) Or (FileItem.ToString Like filter_backupset83) Or (FileItem.ToString Like filter_backupset84) Or (FileItem.ToString Like filter_backupset85) Or (FileItem.ToString Like filter_backupset86) _
-                            Or (FileItem.ToString Like filter_backupset87) Or (FileItem.ToString Like filter_backupset88) Or (FileItem.ToString Like filter_backupset89) Or (FileItem.ToString Like filter_backupset90) Or (FileItem.ToString Like filter_backupset91) Or (FileItem.ToString Like filter_backupset92)) = True Then
+                            Or (dateierweiterung Like filter_backupset67) Or (dateierweiterung Like filter_backupset68) Or (dateierweiterung Like filter_backupset69) Or (dateierweiterung Like filter_backupset70) Or (dateierweiterung Like filter_backupset71) Or (dateierweiterung Like filter_backupset72) Or (FileItem.Name Like filter_backupset73) Or (FileItem.Name Like filter_backupset74) Or (FileItem.Name Like filter_backupset75) Or (FileItem.Name Like filter_backupset76) _
+                            Or (FileItem.Name Like filter_backupset77) Or (FileItem.Name Like filter_backupset78) Or (FileItem.Name Like filter_backupset79) Or (FileItem.Name Like filter_backupset80) Or (FileItem.Name Like filter_backupset81) Or (FileItem.Name Like filter_backupset82) Or (FileItem.Name Like filter_backupset83) Or (FileItem.Name Like filter_backupset84) Or (FileItem.Name Like filter_backupset85) Or (FileItem.Name Like filter_backupset86) _
+                            Or (FileItem.Name Like filter_backupset87) Or (FileItem.Name Like filter_backupset88) Or (FileItem.Name Like filter_backupset89) Or (FileItem.Name Like filter_backupset90) Or (FileItem.Name Like filter_backupset91) Or (FileItem.Name Like filter_backupset92)) = True Then
 
                                 ' Both the file list and the folder filter matched. The target is
                                 ' kept and the file is reported only when the source is newer.
                                 If ((filter_backupset94 Like Quelle) Or (filter_backupset95 Like Quelle) Or (filter_backupset96 Like Quelle) Or (filter_backupset97 Like Quelle) Or (filter_backupset98 Like Quelle) Or (filter_backupset99 Like Quelle) Or (filter_backupset100 Like Quelle) Or (filter_backupset101 Like Quelle) Or (filter_backupset102 Like Quelle) Or (filter_backupset103 Like Quelle) Or (filter_backupset104 Like Quelle) Or (filter_backupset105 Like Quelle) Or (filter_backupset106 Like Quelle) Or (filter_backupset107 Like Quelle) Or (filter_backupset108 Like Quelle) Or (filter_backupset109 Like Quelle) Or (filter_backupset110 Like Quelle) Or (filter_backupset111 Like Quelle) Or (filter_backupset112 Like Quelle) Or (filter_backupset113 Like Quelle)) = True Then              'Nur Filter anwenden wenn einer von denen aus dem Verzeichnis Filter auch wirklich in der Verzeichnisbezeichnung auftritt. 
                                     If datum_orig_datei > datum_kopie_datei Then
                                         Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                        If FileItem.ToString Like "pagefile.sys" = True Then
+                                        If FileItem.Name Like "pagefile.sys" = True Then
                                             frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist / Verzeichnis dieser Datei entspricht dem Verzeichnis-Filter: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                             'Status-Fenster Count-Anzeige
                                             zählerDateienFilter = zählerDateienFilter + 1
@@ -372,7 +372,7 @@ Partial Module Module1
                                     ' counted as filtered, and the target is kept.
                                     If datum_orig_datei > datum_kopie_datei Then
                                         Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                        If FileItem.ToString Like "pagefile.sys" = True Then
+                                        If FileItem.Name Like "pagefile.sys" = True Then
                                             frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                             'Status-Fenster Count-Anzeige
                                             zählerDateienFilter = zählerDateienFilter + 1
@@ -393,7 +393,7 @@ Partial Module Module1
                                 If ((filter_backupset94 Like Quelle) Or (filter_backupset95 Like Quelle) Or (filter_backupset96 Like Quelle) Or (filter_backupset97 Like Quelle) Or (filter_backupset98 Like Quelle) Or (filter_backupset99 Like Quelle) Or (filter_backupset100 Like Quelle) Or (filter_backupset101 Like Quelle) Or (filter_backupset102 Like Quelle) Or (filter_backupset103 Like Quelle) Or (filter_backupset104 Like Quelle) Or (filter_backupset105 Like Quelle) Or (filter_backupset106 Like Quelle) Or (filter_backupset107 Like Quelle) Or (filter_backupset108 Like Quelle) Or (filter_backupset109 Like Quelle) Or (filter_backupset110 Like Quelle) Or (filter_backupset111 Like Quelle) Or (filter_backupset112 Like Quelle) Or (filter_backupset113 Like Quelle)) = True Then              'Nur Filter anwenden wenn einer von denen aus dem Verzeichnis Filter auch wirklich in der Verzeichnisbezeichnung auftritt. 
                                     If datum_orig_datei > datum_kopie_datei Then
                                         Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                        If FileItem.ToString Like "pagefile.sys" = True Then
+                                        If FileItem.Name Like "pagefile.sys" = True Then
                                             frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                             'Status-Fenster Count-Anzeige
                                             zählerDateienFilter = zählerDateienFilter + 1
@@ -412,7 +412,7 @@ Partial Module Module1
                                     ' 25 without config_backupset31 where the target is replaced.
                                     If datum_orig_datei > datum_kopie_datei Then
                                         Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                        If FileItem.ToString Like "pagefile.sys" = True Then
+                                        If FileItem.Name Like "pagefile.sys" = True Then
                                             frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                             'Status-Fenster Count-Anzeige
                                             zählerDateienFilter = zählerDateienFilter + 1
@@ -451,7 +451,7 @@ Partial Module Module1
                             If ((filter_backupset94 Like Quelle) Or (filter_backupset95 Like Quelle) Or (filter_backupset96 Like Quelle) Or (filter_backupset97 Like Quelle) Or (filter_backupset98 Like Quelle) Or (filter_backupset99 Like Quelle) Or (filter_backupset100 Like Quelle) Or (filter_backupset101 Like Quelle) Or (filter_backupset102 Like Quelle) Or (filter_backupset103 Like Quelle) Or (filter_backupset104 Like Quelle) Or (filter_backupset105 Like Quelle) Or (filter_backupset106 Like Quelle) Or (filter_backupset107 Like Quelle) Or (filter_backupset108 Like Quelle) Or (filter_backupset109 Like Quelle) Or (filter_backupset110 Like Quelle) Or (filter_backupset111 Like Quelle) Or (filter_backupset112 Like Quelle) Or (filter_backupset113 Like Quelle)) = True Then              'Nur Filter anwenden wenn einer von denen aus dem Verzeichnis Filter auch wirklich in der Verzeichnisbezeichnung auftritt. 
                                 If datum_orig_datei <> datum_kopie_datei Then
                                     Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                    If FileItem.ToString Like "pagefile.sys" = True Then
+                                    If FileItem.Name Like "pagefile.sys" = True Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                         'Status-Fenster Count-Anzeige
                                         zählerDateienFilter = zählerDateienFilter + 1
@@ -470,7 +470,7 @@ Partial Module Module1
                                 ' replaces the target.
                                 If datum_orig_datei <> datum_kopie_datei Then
                                     Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                    If FileItem.ToString Like "pagefile.sys" = True Then
+                                    If FileItem.Name Like "pagefile.sys" = True Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                         'Status-Fenster Count-Anzeige
                                         zählerDateienFilter = zählerDateienFilter + 1
@@ -493,20 +493,20 @@ Partial Module Module1
                         Else
                             ' This is the third copy of the file/extension list, tested under
                             ' option 26 when config_backupset31 is not "True".
-                            If ((FileItem.ToString Like filter_backupset2) Or (FileItem.ToString Like filter_backupset4) Or (FileItem.ToString Like filter_backupset6) Or (FileItem.ToString Like filter_backupset8) Or (FileItem.ToString Like filter_backupset10) Or (FileItem.ToString Like filter_backupset12) Or (FileItem.ToString Like filter_backupset14) Or (FileItem.ToString Like filter_backupset16) Or (dateierweiterung Like filter_backupset18) Or (dateierweiterung Like filter_backupset20) _
+                            If ((FileItem.Name Like filter_backupset2) Or (FileItem.Name Like filter_backupset4) Or (FileItem.Name Like filter_backupset6) Or (FileItem.Name Like filter_backupset8) Or (FileItem.Name Like filter_backupset10) Or (FileItem.Name Like filter_backupset12) Or (FileItem.Name Like filter_backupset14) Or (FileItem.Name Like filter_backupset16) Or (dateierweiterung Like filter_backupset18) Or (dateierweiterung Like filter_backupset20) _
                             Or (dateierweiterung Like filter_backupset22) Or (dateierweiterung Like filter_backupset24) Or (dateierweiterung Like filter_backupset26) Or (dateierweiterung Like filter_backupset28) Or (dateierweiterung Like filter_backupset30) Or (dateierweiterung Like filter_backupset32) Or (dateierweiterung Like filter_backupset34) Or (dateierweiterung Like filter_backupset36) Or (dateierweiterung Like filter_backupset38) Or (dateierweiterung Like filter_backupset40) _
                             Or (dateierweiterung Like filter_backupset42) Or (dateierweiterung Like filter_backupset44) Or (dateierweiterung Like filter_backupset46) Or (dateierweiterung Like filter_backupset48) Or (dateierweiterung Like filter_backupset50) Or (dateierweiterung Like filter_backupset52) Or (dateierweiterung Like filter_backupset53) Or (dateierweiterung Like filter_backupset54) Or (dateierweiterung Like filter_backupset55) Or (dateierweiterung Like filter_backupset56) _
                             Or (dateierweiterung Like filter_backupset57) Or (dateierweiterung Like filter_backupset58) Or (dateierweiterung Like filter_backupset59) Or (dateierweiterung Like filter_backupset60) Or (dateierweiterung Like filter_backupset61) Or (dateierweiterung Like filter_backupset62) Or (dateierweiterung Like filter_backupset63) Or (dateierweiterung Like filter_backupset64) Or (dateierweiterung Like filter_backupset65) Or (dateierweiterung Like filter_backupset66) _
-                            Or (dateierweiterung Like filter_backupset67) Or (dateierweiterung Like filter_backupset68) Or (dateierweiterung Like filter_backupset69) Or (dateierweiterung Like filter_backupset70) Or (dateierweiterung Like filter_backupset71) Or (dateierweiterung Like filter_backupset72) Or (FileItem.ToString Like filter_backupset73) Or (FileItem.ToString Like filter_backupset74) Or (FileItem.ToString Like filter_backupset75) Or (FileItem.ToString Like filter_backupset76) _
-                            Or (FileItem.ToString Like filter_backupset77) Or (FileItem.ToString Like filter_backupset78) Or (FileItem.ToString Like filter_backupset79) Or (FileItem.ToString Like filter_backupset80) Or (FileItem.ToString Like filter_backupset81) Or (FileItem.ToString Like filter_backupset82) Or (FileItem.ToString Like filter_backupset83) Or (FileItem.ToString Like filter_backupset84) Or (FileItem.ToString Like filter_backupset85) Or (FileItem.ToString Like filter_backupset86) _
-                            Or (FileItem.ToString Like filter_backupset87) Or (FileItem.ToString Like filter_backupset88) Or (FileItem.ToString Like filter_backupset89) Or (FileItem.ToString Like filter_backupset90) Or (FileItem.ToString Like filter_backupset91) Or (FileItem.ToString Like filter_backupset92)) = True Then
+                            Or (dateierweiterung Like filter_backupset67) Or (dateierweiterung Like filter_backupset68) Or (dateierweiterung Like filter_backupset69) Or (dateierweiterung Like filter_backupset70) Or (dateierweiterung Like filter_backupset71) Or (dateierweiterung Like filter_backupset72) Or (FileItem.Name Like filter_backupset73) Or (FileItem.Name Like filter_backupset74) Or (FileItem.Name Like filter_backupset75) Or (FileItem.Name Like filter_backupset76) _
+                            Or (FileItem.Name Like filter_backupset77) Or (FileItem.Name Like filter_backupset78) Or (FileItem.Name Like filter_backupset79) Or (FileItem.Name Like filter_backupset80) Or (FileItem.Name Like filter_backupset81) Or (FileItem.Name Like filter_backupset82) Or (FileItem.Name Like filter_backupset83) Or (FileItem.Name Like filter_backupset84) Or (FileItem.Name Like filter_backupset85) Or (FileItem.Name Like filter_backupset86) _
+                            Or (FileItem.Name Like filter_backupset87) Or (FileItem.Name Like filter_backupset88) Or (FileItem.Name Like filter_backupset89) Or (FileItem.Name Like filter_backupset90) Or (FileItem.Name Like filter_backupset91) Or (FileItem.Name Like filter_backupset92)) = True Then
 
                                 ' Both filters matched. Only differing times produce a report, and
                                 ' the target is kept.
                                 If ((filter_backupset94 Like Quelle) Or (filter_backupset95 Like Quelle) Or (filter_backupset96 Like Quelle) Or (filter_backupset97 Like Quelle) Or (filter_backupset98 Like Quelle) Or (filter_backupset99 Like Quelle) Or (filter_backupset100 Like Quelle) Or (filter_backupset101 Like Quelle) Or (filter_backupset102 Like Quelle) Or (filter_backupset103 Like Quelle) Or (filter_backupset104 Like Quelle) Or (filter_backupset105 Like Quelle) Or (filter_backupset106 Like Quelle) Or (filter_backupset107 Like Quelle) Or (filter_backupset108 Like Quelle) Or (filter_backupset109 Like Quelle) Or (filter_backupset110 Like Quelle) Or (filter_backupset111 Like Quelle) Or (filter_backupset112 Like Quelle) Or (filter_backupset113 Like Quelle)) = True Then              'Nur Filter anwenden wenn einer von denen aus dem Verzeichnis Filter auch wirklich in der Verzeichnisbezeichnung auftritt. 
                                     If datum_orig_datei <> datum_kopie_datei Then
                                         Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                        If FileItem.ToString Like "pagefile.sys" = True Then
+                                        If FileItem.Name Like "pagefile.sys" = True Then
                                             frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist / Verzeichnis dieser Datei entspricht dem Verzeichnis-Filter: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                             'Status-Fenster Count-Anzeige
                                             zählerDateienFilter = zählerDateienFilter + 1
@@ -526,7 +526,7 @@ Partial Module Module1
                                     ' this branch.
                                     If datum_orig_datei <> datum_kopie_datei Then
                                         Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                        If FileItem.ToString Like "pagefile.sys" = True Then
+                                        If FileItem.Name Like "pagefile.sys" = True Then
                                             frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                             'Status-Fenster Count-Anzeige
                                             zählerDateienFilter = zählerDateienFilter + 1
@@ -547,7 +547,7 @@ Partial Module Module1
                                 If ((filter_backupset94 Like Quelle) Or (filter_backupset95 Like Quelle) Or (filter_backupset96 Like Quelle) Or (filter_backupset97 Like Quelle) Or (filter_backupset98 Like Quelle) Or (filter_backupset99 Like Quelle) Or (filter_backupset100 Like Quelle) Or (filter_backupset101 Like Quelle) Or (filter_backupset102 Like Quelle) Or (filter_backupset103 Like Quelle) Or (filter_backupset104 Like Quelle) Or (filter_backupset105 Like Quelle) Or (filter_backupset106 Like Quelle) Or (filter_backupset107 Like Quelle) Or (filter_backupset108 Like Quelle) Or (filter_backupset109 Like Quelle) Or (filter_backupset110 Like Quelle) Or (filter_backupset111 Like Quelle) Or (filter_backupset112 Like Quelle) Or (filter_backupset113 Like Quelle)) = True Then              'Nur Filter anwenden wenn einer von denen aus dem Verzeichnis Filter auch wirklich in der Verzeichnisbezeichnung auftritt. 
                                     If datum_orig_datei <> datum_kopie_datei Then
                                         Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                        If FileItem.ToString Like "pagefile.sys" = True Then
+                                        If FileItem.Name Like "pagefile.sys" = True Then
                                             frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                             'Status-Fenster Count-Anzeige
                                             zählerDateienFilter = zählerDateienFilter + 1
@@ -566,7 +566,7 @@ Partial Module Module1
                                     ' or newer, replaces the target.
                                     If datum_orig_datei <> datum_kopie_datei Then
                                         Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                        If FileItem.ToString Like "pagefile.sys" = True Then
+                                        If FileItem.Name Like "pagefile.sys" = True Then
                                             frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                             'Status-Fenster Count-Anzeige
                                             zählerDateienFilter = zählerDateienFilter + 1
@@ -598,7 +598,7 @@ Partial Module Module1
                             ' match keeps the target without comparing dates.
                             If ((filter_backupset94 Like Quelle) Or (filter_backupset95 Like Quelle) Or (filter_backupset96 Like Quelle) Or (filter_backupset97 Like Quelle) Or (filter_backupset98 Like Quelle) Or (filter_backupset99 Like Quelle) Or (filter_backupset100 Like Quelle) Or (filter_backupset101 Like Quelle) Or (filter_backupset102 Like Quelle) Or (filter_backupset103 Like Quelle) Or (filter_backupset104 Like Quelle) Or (filter_backupset105 Like Quelle) Or (filter_backupset106 Like Quelle) Or (filter_backupset107 Like Quelle) Or (filter_backupset108 Like Quelle) Or (filter_backupset109 Like Quelle) Or (filter_backupset110 Like Quelle) Or (filter_backupset111 Like Quelle) Or (filter_backupset112 Like Quelle) Or (filter_backupset113 Like Quelle)) = True Then              'Nur Filter anwenden wenn einer von denen aus dem Verzeichnis Filter auch wirklich in der Verzeichnisbezeichnung auftritt. 
                                 Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                If FileItem.ToString Like "pagefile.sys" = True Then
+                                If FileItem.Name Like "pagefile.sys" = True Then
                                     frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                     'Status-Fenster Count-Anzeige
                                     zählerDateienFilter = zählerDateienFilter + 1
@@ -615,7 +615,7 @@ Partial Module Module1
                                 ' The folder filter did not match, so the target is replaced on
                                 ' every run.
                                 Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                If FileItem.ToString Like "pagefile.sys" = True Then
+                                If FileItem.Name Like "pagefile.sys" = True Then
                                     frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                     'Status-Fenster Count-Anzeige
                                     zählerDateienFilter = zählerDateienFilter + 1
@@ -638,19 +638,19 @@ Partial Module Module1
                         Else
                             ' This is the fourth copy of the file/extension list, tested under
                             ' option 27 when config_backupset31 is not "True".
-                            If ((FileItem.ToString Like filter_backupset2) Or (FileItem.ToString Like filter_backupset4) Or (FileItem.ToString Like filter_backupset6) Or (FileItem.ToString Like filter_backupset8) Or (FileItem.ToString Like filter_backupset10) Or (FileItem.ToString Like filter_backupset12) Or (FileItem.ToString Like filter_backupset14) Or (FileItem.ToString Like filter_backupset16) Or (dateierweiterung Like filter_backupset18) Or (dateierweiterung Like filter_backupset20) _
+                            If ((FileItem.Name Like filter_backupset2) Or (FileItem.Name Like filter_backupset4) Or (FileItem.Name Like filter_backupset6) Or (FileItem.Name Like filter_backupset8) Or (FileItem.Name Like filter_backupset10) Or (FileItem.Name Like filter_backupset12) Or (FileItem.Name Like filter_backupset14) Or (FileItem.Name Like filter_backupset16) Or (dateierweiterung Like filter_backupset18) Or (dateierweiterung Like filter_backupset20) _
                             Or (dateierweiterung Like filter_backupset22) Or (dateierweiterung Like filter_backupset24) Or (dateierweiterung Like filter_backupset26) Or (dateierweiterung Like filter_backupset28) Or (dateierweiterung Like filter_backupset30) Or (dateierweiterung Like filter_backupset32) Or (dateierweiterung Like filter_backupset34) Or (dateierweiterung Like filter_backupset36) Or (dateierweiterung Like filter_backupset38) Or (dateierweiterung Like filter_backupset40) _
                             Or (dateierweiterung Like filter_backupset42) Or (dateierweiterung Like filter_backupset44) Or (dateierweiterung Like filter_backupset46) Or (dateierweiterung Like filter_backupset48) Or (dateierweiterung Like filter_backupset50) Or (dateierweiterung Like filter_backupset52) Or (dateierweiterung Like filter_backupset53) Or (dateierweiterung Like filter_backupset54) Or (dateierweiterung Like filter_backupset55) Or (dateierweiterung Like filter_backupset56) _
                             Or (dateierweiterung Like filter_backupset57) Or (dateierweiterung Like filter_backupset58) Or (dateierweiterung Like filter_backupset59) Or (dateierweiterung Like filter_backupset60) Or (dateierweiterung Like filter_backupset61) Or (dateierweiterung Like filter_backupset62) Or (dateierweiterung Like filter_backupset63) Or (dateierweiterung Like filter_backupset64) Or (dateierweiterung Like filter_backupset65) Or (dateierweiterung Like filter_backupset66) _
-                            Or (dateierweiterung Like filter_backupset67) Or (dateierweiterung Like filter_backupset68) Or (dateierweiterung Like filter_backupset69) Or (dateierweiterung Like filter_backupset70) Or (dateierweiterung Like filter_backupset71) Or (dateierweiterung Like filter_backupset72) Or (FileItem.ToString Like filter_backupset73) Or (FileItem.ToString Like filter_backupset74) Or (FileItem.ToString Like filter_backupset75) Or (FileItem.ToString Like filter_backupset76) _
-                            Or (FileItem.ToString Like filter_backupset77) Or (FileItem.ToString Like filter_backupset78) Or (FileItem.ToString Like filter_backupset79) Or (FileItem.ToString Like filter_backupset80) Or (FileItem.ToString Like filter_backupset81) Or (FileItem.ToString Like filter_backupset82) Or (FileItem.ToString Like filter_backupset83) Or (FileItem.ToString Like filter_backupset84) Or (FileItem.ToString Like filter_backupset85) Or (FileItem.ToString Like filter_backupset86) _
-                            Or (FileItem.ToString Like filter_backupset87) Or (FileItem.ToString Like filter_backupset88) Or (FileItem.ToString Like filter_backupset89) Or (FileItem.ToString Like filter_backupset90) Or (FileItem.ToString Like filter_backupset91) Or (FileItem.ToString Like filter_backupset92)) = True Then
+                            Or (dateierweiterung Like filter_backupset67) Or (dateierweiterung Like filter_backupset68) Or (dateierweiterung Like filter_backupset69) Or (dateierweiterung Like filter_backupset70) Or (dateierweiterung Like filter_backupset71) Or (dateierweiterung Like filter_backupset72) Or (FileItem.Name Like filter_backupset73) Or (FileItem.Name Like filter_backupset74) Or (FileItem.Name Like filter_backupset75) Or (FileItem.Name Like filter_backupset76) _
+                            Or (FileItem.Name Like filter_backupset77) Or (FileItem.Name Like filter_backupset78) Or (FileItem.Name Like filter_backupset79) Or (FileItem.Name Like filter_backupset80) Or (FileItem.Name Like filter_backupset81) Or (FileItem.Name Like filter_backupset82) Or (FileItem.Name Like filter_backupset83) Or (FileItem.Name Like filter_backupset84) Or (FileItem.Name Like filter_backupset85) Or (FileItem.Name Like filter_backupset86) _
+                            Or (FileItem.Name Like filter_backupset87) Or (FileItem.Name Like filter_backupset88) Or (FileItem.Name Like filter_backupset89) Or (FileItem.Name Like filter_backupset90) Or (FileItem.Name Like filter_backupset91) Or (FileItem.Name Like filter_backupset92)) = True Then
 
                                 ' Both filters matched. The target is kept and the file is
                                 ' reported and counted as filtered.
                                 If ((filter_backupset94 Like Quelle) Or (filter_backupset95 Like Quelle) Or (filter_backupset96 Like Quelle) Or (filter_backupset97 Like Quelle) Or (filter_backupset98 Like Quelle) Or (filter_backupset99 Like Quelle) Or (filter_backupset100 Like Quelle) Or (filter_backupset101 Like Quelle) Or (filter_backupset102 Like Quelle) Or (filter_backupset103 Like Quelle) Or (filter_backupset104 Like Quelle) Or (filter_backupset105 Like Quelle) Or (filter_backupset106 Like Quelle) Or (filter_backupset107 Like Quelle) Or (filter_backupset108 Like Quelle) Or (filter_backupset109 Like Quelle) Or (filter_backupset110 Like Quelle) Or (filter_backupset111 Like Quelle) Or (filter_backupset112 Like Quelle) Or (filter_backupset113 Like Quelle)) = True Then              'Nur Filter anwenden wenn einer von denen aus dem Verzeichnis Filter auch wirklich in der Verzeichnisbezeichnung auftritt. 
                                     Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                    If FileItem.ToString Like "pagefile.sys" = True Then
+                                    If FileItem.Name Like "pagefile.sys" = True Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                         'Status-Fenster Count-Anzeige
                                         zählerDateienFilter = zählerDateienFilter + 1
@@ -667,7 +667,7 @@ Partial Module Module1
                                     ' Only the file list matched. Only the filter counter and the
                                     ' log change, and the target is kept.
                                     Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                    If FileItem.ToString Like "pagefile.sys" = True Then
+                                    If FileItem.Name Like "pagefile.sys" = True Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                         'Status-Fenster Count-Anzeige
                                         zählerDateienFilter = zählerDateienFilter + 1
@@ -685,7 +685,7 @@ Partial Module Module1
                                 ' Only the folder filter matched, so the target is kept.
                                 If ((filter_backupset94 Like Quelle) Or (filter_backupset95 Like Quelle) Or (filter_backupset96 Like Quelle) Or (filter_backupset97 Like Quelle) Or (filter_backupset98 Like Quelle) Or (filter_backupset99 Like Quelle) Or (filter_backupset100 Like Quelle) Or (filter_backupset101 Like Quelle) Or (filter_backupset102 Like Quelle) Or (filter_backupset103 Like Quelle) Or (filter_backupset104 Like Quelle) Or (filter_backupset105 Like Quelle) Or (filter_backupset106 Like Quelle) Or (filter_backupset107 Like Quelle) Or (filter_backupset108 Like Quelle) Or (filter_backupset109 Like Quelle) Or (filter_backupset110 Like Quelle) Or (filter_backupset111 Like Quelle) Or (filter_backupset112 Like Quelle) Or (filter_backupset113 Like Quelle)) = True Then              'Nur Filter anwenden wenn einer von denen aus dem Verzeichnis Filter auch wirklich in der Verzeichnisbezeichnung auftritt. 
                                     Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                    If FileItem.ToString Like "pagefile.sys" = True Then
+                                    If FileItem.Name Like "pagefile.sys" = True Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                         'Status-Fenster Count-Anzeige
                                         zählerDateienFilter = zählerDateienFilter + 1
@@ -702,7 +702,7 @@ Partial Module Module1
                                     ' Neither filter matched, so the target is replaced without
                                     ' any date check.
                                     Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                                    If FileItem.ToString Like "pagefile.sys" = True Then
+                                    If FileItem.Name Like "pagefile.sys" = True Then
                                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                         'Status-Fenster Count-Anzeige
                                         zählerDateienFilter = zählerDateienFilter + 1
@@ -771,7 +771,7 @@ Partial Module Module1
                     Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
                     ' The pagefile.sys test is the only exclusion on this path. It still advances
                     ' the bar, but it does not refresh the window title.
-                    If FileItem.ToString Like "pagefile.sys" = True Then
+                    If FileItem.Name Like "pagefile.sys" = True Then
                         frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                         'Status-Fenster Count-Anzeige
                         frmStatus.ProgressBar1.Value = frmStatus.ProgressBar1.Value + 1
@@ -803,7 +803,7 @@ Partial Module Module1
                     If config_backupset25 = "True" Then ' übers. wenn Quelldatei neuer als Zieldatei
                         If datum_orig_datei > datum_kopie_datei Then
                             Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                            If FileItem.ToString Like "pagefile.sys" = True Then
+                            If FileItem.Name Like "pagefile.sys" = True Then
                                 frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                 'Status-Fenster Count-Anzeige
                                 zählerDateienFilter = zählerDateienFilter + 1
@@ -828,7 +828,7 @@ Partial Module Module1
                     If config_backupset26 = "True" Then ' übers. immer wenn sich das Änderungsdatum des Files geändert hat, older & newer...
                         If datum_orig_datei <> datum_kopie_datei Then
                             Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                            If FileItem.ToString Like "pagefile.sys" = True Then
+                            If FileItem.Name Like "pagefile.sys" = True Then
                                 frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                                 'Status-Fenster Count-Anzeige
                                 zählerDateienFilter = zählerDateienFilter + 1
@@ -852,7 +852,7 @@ Partial Module Module1
                     ' every run.
                     If config_backupset27 = "True" Then ' übers. immer
                         Dim logdateinamensotrage As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
-                        If FileItem.ToString Like "pagefile.sys" = True Then
+                        If FileItem.Name Like "pagefile.sys" = True Then
                             frmStatus.ListBox4.Items.Add("Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist: " & FileItem.FullName.ToString & " " & SyncPfeil & " " & Ziel & "\" & FileItem.Name.ToString) ' Nur als Kontrollinstanz. Als Statusinfo zulässig.
                             'Status-Fenster Count-Anzeige
                             zählerDateienFilter = zählerDateienFilter + 1

@@ -140,14 +140,14 @@ Partial Module Module1
                         ' with the combined text.
                         If config_backupset28 = "False" Then
                             'Entspricht die Datei dem Datei-Filter? = Datei nicht löschen und im Log-File(Profil) und im Statusfenster anzeigen
-                            If File.ToString Like filter_backupset2 Or
-                               File.ToString Like filter_backupset4 Or
-                               File.ToString Like filter_backupset6 Or
-                               File.ToString Like filter_backupset8 Or
-                               File.ToString Like filter_backupset10 Or
-                               File.ToString Like filter_backupset12 Or
-                               File.ToString Like filter_backupset14 Or
-                               File.ToString Like filter_backupset16 Or
+                            If File.Name Like filter_backupset2 Or
+                               File.Name Like filter_backupset4 Or
+                               File.Name Like filter_backupset6 Or
+                               File.Name Like filter_backupset8 Or
+                               File.Name Like filter_backupset10 Or
+                               File.Name Like filter_backupset12 Or
+                               File.Name Like filter_backupset14 Or
+                               File.Name Like filter_backupset16 Or
                                extension Like filter_backupset18 Or
                                extension Like filter_backupset20 Or
                                extension Like filter_backupset22 Or
@@ -186,26 +186,26 @@ Partial Module Module1
                                extension Like filter_backupset70 Or
                                extension Like filter_backupset71 Or
                                extension Like filter_backupset72 Or
-                               File.ToString Like filter_backupset73 Or
-                               File.ToString Like filter_backupset74 Or
-                               File.ToString Like filter_backupset75 Or
-                               File.ToString Like filter_backupset76 Or
-                               File.ToString Like filter_backupset77 Or
-                               File.ToString Like filter_backupset78 Or
-                               File.ToString Like filter_backupset79 Or
-                               File.ToString Like filter_backupset80 Or
-                               File.ToString Like filter_backupset81 Or
-                               File.ToString Like filter_backupset82 Or
-                               File.ToString Like filter_backupset83 Or
-                               File.ToString Like filter_backupset84 Or
-                               File.ToString Like filter_backupset85 Or
-                               File.ToString Like filter_backupset86 Or
-                               File.ToString Like filter_backupset87 Or
-                               File.ToString Like filter_backupset88 Or
-                               File.ToString Like filter_backupset89 Or
-                               File.ToString Like filter_backupset90 Or
-                               File.ToString Like filter_backupset91 Or
-                               File.ToString Like filter_backupset92 Then
+                               File.Name Like filter_backupset73 Or
+                               File.Name Like filter_backupset74 Or
+                               File.Name Like filter_backupset75 Or
+                               File.Name Like filter_backupset76 Or
+                               File.Name Like filter_backupset77 Or
+                               File.Name Like filter_backupset78 Or
+                               File.Name Like filter_backupset79 Or
+                               File.Name Like filter_backupset80 Or
+                               File.Name Like filter_backupset81 Or
+                               File.Name Like filter_backupset82 Or
+                               File.Name Like filter_backupset83 Or
+                               File.Name Like filter_backupset84 Or
+                               File.Name Like filter_backupset85 Or
+                               File.Name Like filter_backupset86 Or
+                               File.Name Like filter_backupset87 Or
+                               File.Name Like filter_backupset88 Or
+                               File.Name Like filter_backupset89 Or
+                               File.Name Like filter_backupset90 Or
+                               File.Name Like filter_backupset91 Or
+                               File.Name Like filter_backupset92 Then
 
                                 'Entspricht das Ziel dem Verzeichnis-Filter?
                                 If filter_backupset94 Like Ziel Or
@@ -314,14 +314,14 @@ Partial Module Module1
                             End If
                         Else
                             'Entspricht die Datei dem Datei-Filter? = Datei nicht löschen und im Log-File(Profil) und im Statusfenster anzeigen
-                            If File.ToString Like filter_backupset2 Or
-                               File.ToString Like filter_backupset4 Or
-                               File.ToString Like filter_backupset6 Or
-                               File.ToString Like filter_backupset8 Or
-                               File.ToString Like filter_backupset10 Or
-                               File.ToString Like filter_backupset12 Or
-                               File.ToString Like filter_backupset14 Or
-                               File.ToString Like filter_backupset16 Or
+                            If File.Name Like filter_backupset2 Or
+                               File.Name Like filter_backupset4 Or
+                               File.Name Like filter_backupset6 Or
+                               File.Name Like filter_backupset8 Or
+                               File.Name Like filter_backupset10 Or
+                               File.Name Like filter_backupset12 Or
+                               File.Name Like filter_backupset14 Or
+                               File.Name Like filter_backupset16 Or
                                extension Like filter_backupset18 Or
                                extension Like filter_backupset20 Or
                                extension Like filter_backupset22 Or
@@ -360,26 +360,26 @@ Partial Module Module1
                                extension Like filter_backupset70 Or
                                extension Like filter_backupset71 Or
                                extension Like filter_backupset72 Or
-                               File.ToString Like filter_backupset73 Or
-                               File.ToString Like filter_backupset74 Or
-                               File.ToString Like filter_backupset75 Or
-                               File.ToString Like filter_backupset76 Or
-                               File.ToString Like filter_backupset77 Or
-                               File.ToString Like filter_backupset78 Or
-                               File.ToString Like filter_backupset79 Or
-                               File.ToString Like filter_backupset80 Or
-                               File.ToString Like filter_backupset81 Or
-                               File.ToString Like filter_backupset82 Or
-                               File.ToString Like filter_backupset83 Or
-                               File.ToString Like filter_backupset84 Or
-                               File.ToString Like filter_backupset85 Or
-                               File.ToString Like filter_backupset86 Or
-                               File.ToString Like filter_backupset87 Or
-                               File.ToString Like filter_backupset88 Or
-                               File.ToString Like filter_backupset89 Or
-                               File.ToString Like filter_backupset90 Or
-                               File.ToString Like filter_backupset91 Or
-                               File.ToString Like filter_backupset92 Then
+                               File.Name Like filter_backupset73 Or
+                               File.Name Like filter_backupset74 Or
+                               File.Name Like filter_backupset75 Or
+                               File.Name Like filter_backupset76 Or
+                               File.Name Like filter_backupset77 Or
+                               File.Name Like filter_backupset78 Or
+                               File.Name Like filter_backupset79 Or
+                               File.Name Like filter_backupset80 Or
+                               File.Name Like filter_backupset81 Or
+                               File.Name Like filter_backupset82 Or
+                               File.Name Like filter_backupset83 Or
+                               File.Name Like filter_backupset84 Or
+                               File.Name Like filter_backupset85 Or
+                               File.Name Like filter_backupset86 Or
+                               File.Name Like filter_backupset87 Or
+                               File.Name Like filter_backupset88 Or
+                               File.Name Like filter_backupset89 Or
+                               File.Name Like filter_backupset90 Or
+                               File.Name Like filter_backupset91 Or
+                               File.Name Like filter_backupset92 Then
 
                                 'Entspricht das Ziel dem Verzeichnis-Filter?
                                 If filter_backupset94 Like Ziel Or
