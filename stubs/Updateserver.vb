@@ -56,15 +56,15 @@ Public Class Updateserver
     End Sub
 
 #If UPDATESERVER_EXE Then
-    'Start von Hand: Updateserver.exe [Port] [Version] [Info], beenden mit Enter
+    'Start von Hand: Updateserver.exe [Port] [Version] [Info], beenden mit Enter (ohne Eingabe, z. B. < /dev/null: mit Ctrl+C)
     Public Shared Sub Main(ByVal Argumente() As String)
         Dim Port As Integer = If(Argumente.Length > 0, CInt(Argumente(0)), 8088)
         Dim Version As String = If(Argumente.Length > 1, Argumente(1), "9.9.9.9")
         Dim Info As String = If(Argumente.Length > 2, Argumente(2), "GarvaVio 9.9.9.9 ist erschienen.")
         Dim Server As New Updateserver(Port, Version, Info)
         Server.Starten()
-        Console.WriteLine("Updateserver läuft auf http://127.0.0.1:" & Port & "/ (version.txt: " & Version & "); Enter beendet ihn.")
-        Console.ReadLine()
+        Console.WriteLine("Updateserver läuft auf http://127.0.0.1:" & Port & "/ (version.txt: " & Version & "); Enter oder Ctrl+C beendet ihn.")
+        If Console.ReadLine() Is Nothing Then Thread.Sleep(Timeout.Infinite)
         Server.Beenden()
     End Sub
 #End If
