@@ -273,12 +273,12 @@ Partial Module Module1
         Dim DeleteFile As String
 
         For Each DeleteFile In Directory.GetFiles(DirectoryPath)
-            If DeleteFile = FileExeArchivPath Then Continue For
+            If DeleteFile.Replace("\", "/") = FileExeArchivPath.Replace("\", "/") Then Continue For ' Pfade mit "\" oder "/" (Mono) gleich vergleichen
             System.IO.File.Delete(DeleteFile)
         Next
 
         For Each DeleteFile In Directory.GetFiles(DirectoryPath)
-            If DeleteFile = FileExeArchivPath Then Continue For
+            If DeleteFile.Replace("\", "/") = FileExeArchivPath.Replace("\", "/") Then Continue For ' Pfade mit "\" oder "/" (Mono) gleich vergleichen
             System.IO.File.Delete(DeleteFile)
         Next
         DeleteAllSubfolders(DirectoryPath)
@@ -299,7 +299,7 @@ Partial Module Module1
         Dim DeleteFile As String
 
         For Each DeleteFile In Directory.GetFiles(ZipPackDirectoryPath)
-            If DeleteFile = ZipPackDestinationFile Then Continue For
+            If DeleteFile.Replace("\", "/") = ZipPackDestinationFile.Replace("\", "/") Then Continue For ' Pfade mit "\" oder "/" (Mono) gleich vergleichen
             System.IO.File.Delete(DeleteFile)
         Next
         DeleteAllSubfolders(ZipPackDirectoryPath)
@@ -344,7 +344,7 @@ foundError2:
         Dim DeleteFile As String
 
         For Each DeleteFile In Directory.GetFiles(DirectoryPath)
-            If DeleteFile = ZipDestinationFile Then Continue For
+            If DeleteFile.Replace("\", "/") = ZipDestinationFile.Replace("\", "/") Then Continue For ' Pfade mit "\" oder "/" (Mono) gleich vergleichen
             System.IO.File.Delete(DeleteFile)
         Next
         DeleteAllSubfolders(DirectoryPath)
