@@ -334,15 +334,15 @@ Partial Public Class frmBackup
                 Dim Zeit2 As String = Format(Date.Now, "HH:mm:ss")
                 Dim Datum2 As String = Format(Date.Now, "dd.MM.yyyy")
                 ' The start and end stamps are rebuilt from their formatted strings. Precision is
-                ' therefore whole seconds; the dd.MM.yyyy HH:mm:ss text is read back in that format,
-                ' so this works under any culture.
-                Dim Sekunden As Long = DateDiff("s", Date.ParseExact(Datum & " " & Zeit, "dd.MM.yyyy HH:mm:ss", Nothing), Date.ParseExact(Datum2 & " " & Zeit2, "dd.MM.yyyy HH:mm:ss", Nothing))
+                ' therefore whole seconds, and DateDiff has to convert the dd.MM.yyyy HH:mm:ss
+                ' text back into dates.
+                Dim Sekunden As Long = DateDiff("s", Datum & " " & Zeit, Datum2 & " " & Zeit2)
                 Dim DatumSync As String = Sekunden & " " & "Sekunden"
                 ' Above 600 seconds the duration is shown in minutes. DateDiff("n") counts minute
                 ' boundaries crossed, not rounded minutes. Example: 10:00:50 to 10:11:10 is 620 s
                 ' and is reported as 11 Minuten.
                 If Sekunden > 600 Then
-                    Sekunden = DateDiff("n", Date.ParseExact(Datum & " " & Zeit, "dd.MM.yyyy HH:mm:ss", Nothing), Date.ParseExact(Datum2 & " " & Zeit2, "dd.MM.yyyy HH:mm:ss", Nothing))
+                    Sekunden = DateDiff("n", Datum & " " & Zeit, Datum2 & " " & Zeit2)
                     DatumSync = Sekunden & " " & "Minuten"
                 End If
                 ' This rebuilds the same path as at the start, so the report is appended to this
