@@ -313,6 +313,8 @@ Partial Module Module1
         frmUpdate.NetVersion.Text = (line)
 
         'Release resources of stream object          
+        objStreamReader.Close()
+        objWebResponse.Close()
         objWebRequest.Abort()
         frmUpdate.ProgressBar1.Value = 100 'Füllt die Progressbar auf den Wert 100
 
@@ -360,6 +362,8 @@ FEHLER:
         line = objStreamReader.ReadToEnd.ToString
         frmUpdate.LabelInfo.Text = (line)
         'Release resources of stream object          
+        objStreamReader.Close()
+        objWebResponse.Close()
         objWebRequest.Abort()
         frmUpdate.ProgressBar1.Value = 100 'Füllt die Progressbar auf den Wert 100
         frmUpdate.Button1.BackColor = Color.PaleGreen
@@ -512,7 +516,7 @@ FEHLER:
     Public Sub datei_schreiben(ByVal Logdatei As String, ByVal Textzeile As String)
         Dim path As String = Logdatei
 
-        Dim fs As New IO.FileStream(path, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+        Dim fs As New IO.FileStream(path, IO.FileMode.Append, IO.FileAccess.Write)
 
         'Write the string to the File
         Dim sw As New IO.StreamWriter(fs, System.Text.Encoding.Default)
