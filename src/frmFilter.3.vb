@@ -55,103 +55,26 @@ Partial Public Class frmFilter
     ''' Verzeichnisse. Die Synchronisation vergleicht sie mit Path.GetExtension, also mit Punkt (.pdf).
     ''' </summary>
     Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
-        If ComboBoxDateierweiterung.Text = "" Then
-        Else
-            If ListBox1.Items(0) = "" Then
-                ListBox1.Items(0) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(1) = "" Then
-                ListBox1.Items(1) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(2) = "" Then
-                ListBox1.Items(2) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(3) = "" Then
-                ListBox1.Items(3) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(4) = "" Then
-                ListBox1.Items(4) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(5) = "" Then
-                ListBox1.Items(5) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(6) = "" Then
-                ListBox1.Items(6) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(7) = "" Then
-                ListBox1.Items(7) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(8) = "" Then
-                ListBox1.Items(8) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(9) = "" Then
-                ListBox1.Items(9) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(10) = "" Then
-                ListBox1.Items(10) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(11) = "" Then
-                ListBox1.Items(11) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(12) = "" Then
-                ListBox1.Items(12) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(13) = "" Then
-                ListBox1.Items(13) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(14) = "" Then
-                ListBox1.Items(14) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(15) = "" Then
-                ListBox1.Items(15) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(16) = "" Then
-                ListBox1.Items(16) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(17) = "" Then
-                ListBox1.Items(17) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(18) = "" Then
-                ListBox1.Items(18) = ComboBoxDateierweiterung.Text
-            ElseIf ListBox1.Items(19) = "" Then
-                ListBox1.Items(19) = ComboBoxDateierweiterung.Text
-            Else
-                MsgBox("Es können nicht mehr als 20 Dateierweiterungen hinzugefügt werden. Wenn Sie jetzt eine neue Dateierweiterung hinzufügen wollen müssen Sie zuerst eine löschen.", MsgBoxStyle.Information, "Dateierweiterung hinzufügen")
-            End If
-        End If
+        Call InErstenFreienPlatz(ListBox1, ComboBoxDateierweiterung.Text, "Es können nicht mehr als 20 Dateierweiterungen hinzugefügt werden. Wenn Sie jetzt eine neue Dateierweiterung hinzufügen wollen müssen Sie zuerst eine löschen.", "Dateierweiterung hinzufügen")
     End Sub
 
     ''' <summary>
     ''' Dasselbe für den Dateinamen in ListBox2. Die Synchronisation vergleicht den Dateinamen mit Like.
     ''' </summary>
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
-        If ComboBoxDateiname.Text = "" Then
+        Call InErstenFreienPlatz(ListBox2, ComboBoxDateiname.Text, "Es können nicht mehr als 20 Dateinamen hinzugefügt werden. Wenn Sie jetzt einen neuen Namen hinzufügen wollen müssen Sie zuerst einen löschen.", "Dateiname hinzufügen")
+    End Sub
+
+    ''' <summary>
+    ''' Setzt den Text in den ersten leeren der 20 Plätze der Liste; sind alle belegt, kommt die Meldung.
+    ''' </summary>
+    Private Sub InErstenFreienPlatz(ByVal Liste As ListBox, ByVal Eintrag As String, ByVal Meldung As String, ByVal Titel As String)
+        If Eintrag = "" Then Exit Sub
+        Dim Platz As Integer = Liste.Items.IndexOf("")
+        If Platz < 0 Then
+            MsgBox(Meldung, MsgBoxStyle.Information, Titel)
         Else
-            If ListBox2.Items(0) = "" Then
-                ListBox2.Items(0) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(1) = "" Then
-                ListBox2.Items(1) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(2) = "" Then
-                ListBox2.Items(2) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(3) = "" Then
-                ListBox2.Items(3) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(4) = "" Then
-                ListBox2.Items(4) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(5) = "" Then
-                ListBox2.Items(5) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(6) = "" Then
-                ListBox2.Items(6) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(7) = "" Then
-                ListBox2.Items(7) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(8) = "" Then
-                ListBox2.Items(8) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(9) = "" Then
-                ListBox2.Items(9) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(10) = "" Then
-                ListBox2.Items(10) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(11) = "" Then
-                ListBox2.Items(11) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(12) = "" Then
-                ListBox2.Items(12) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(13) = "" Then
-                ListBox2.Items(13) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(14) = "" Then
-                ListBox2.Items(14) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(15) = "" Then
-                ListBox2.Items(15) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(16) = "" Then
-                ListBox2.Items(16) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(17) = "" Then
-                ListBox2.Items(17) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(18) = "" Then
-                ListBox2.Items(18) = ComboBoxDateiname.Text
-            ElseIf ListBox2.Items(19) = "" Then
-                ListBox2.Items(19) = ComboBoxDateiname.Text
-            Else
-                MsgBox("Es können nicht mehr als 20 Dateinamen hinzugefügt werden. Wenn Sie jetzt einen neuen Namen hinzufügen wollen müssen Sie zuerst einen löschen.", MsgBoxStyle.Information, "Dateiname hinzufügen")
-            End If
+            Liste.Items(Platz) = Eintrag
         End If
     End Sub
 
