@@ -24,4 +24,21 @@ Public Class ProgressTests
         End Try
     End Sub
 
+    ' frmBackup.Activated baut nach jedem Schliessen ein neues frmProgress; ein Klick, der dann noch wartet (etwa auf
+    ' Synchronisieren, das frmProgress wieder braucht), darf erst danach laufen, nicht schon in dessen Bau.
+    <Fact>
+    Public Sub NeuesFensterLaesstBeimBauKeineWartendenEreignisseLaufen()
+        Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
+        Dim gelaufen As Boolean = False
+        Try
+            start.Show()
+            Application.DoEvents()
+            start.BeginInvoke(New MethodInvoker(Sub() gelaufen = True))
+            Assert.Equal("Bitte warten...", Global.GarvaVio.My.MyProject.Forms.frmProgress.Label1.Text)
+            Assert.False(gelaufen)
+        Finally
+            FensterSchliessen()
+        End Try
+    End Sub
+
 End Class
