@@ -91,7 +91,7 @@ Partial Public Class frmBackup
     ''' The one list is shared by every recursive call, so a folder's files appear before those of
     ''' its subfolders.
     ''' </summary>
-    Private Shared Sub SeekFiles(ByVal Root As String, ByRef FileArray As List(Of String), ByVal SubFolders As Boolean)
+    Friend Shared Sub SeekFiles(ByVal Root As String, ByRef FileArray As List(Of String), ByVal SubFolders As Boolean, Optional ByVal Backupsetname As String = Nothing)
         Dim Files() As String, Folders() As String
         Dim x As Integer, y As Integer
         Try
@@ -107,7 +107,7 @@ Partial Public Class frmBackup
             Next x
             If SubFolders Then
                 For y = 0 To UBound(Folders)
-                    SeekFiles(Folders(y), FileArray, SubFolders)
+                    SeekFiles(Folders(y), FileArray, SubFolders, Backupsetname)
                 Next y
             End If
         Catch ex As Exception
@@ -116,15 +116,15 @@ Partial Public Class frmBackup
             If line_3 = "True" Then
                 MsgBox("Kein Zugriff (Berechtigung) im Quellort. Dateien können im Quellort nicht ausgelesen werden werden: " & Root, MsgBoxStyle.Exclamation, "Kein Zugriff (Berechtigung) im Quellort")
             End If
-            ' As a Shared method this has no Me, so it reads Label6 from the default frmBackup
-            ' instance. The log name drops the extension: a Label6 of "Set1.txt" gives
+            ' As a Shared method this has no Me, so without a set name (command line, planner) it
+            ' reads Label6 from the default frmBackup instance. The log name drops the extension: a Label6 of "Set1.txt" gives
             ' "log_Set1.txt" in the startup folder.
-            Dim fileName As String = System.IO.Path.GetFileNameWithoutExtension(My.Forms.frmBackup.Label6.Text)
+            Dim fileName As String = System.IO.Path.GetFileNameWithoutExtension(If(Backupsetname, My.Forms.frmBackup.Label6.Text))
             datei_schreiben(Application.StartupPath & "\log_" & fileName & ".txt", "Kein Zugriff (Berechtigung) im Quellort; " & Root)
         End Try
     End Sub
 
-    Private Shared Sub SeekFilesBereinigung(ByVal Root As String, ByRef FileArray As List(Of String), ByVal SubFolders As Boolean)
+    Friend Shared Sub SeekFilesBereinigung(ByVal Root As String, ByRef FileArray As List(Of String), ByVal SubFolders As Boolean, Optional ByVal Backupsetname As String = Nothing)
         Dim Files() As String, Folders() As String
         Dim x As Integer, y As Integer
         Try
@@ -140,7 +140,7 @@ Partial Public Class frmBackup
             Next x
             If SubFolders Then
                 For y = 0 To UBound(Folders)
-                    SeekFilesBereinigung(Folders(y), FileArray, SubFolders)
+                    SeekFilesBereinigung(Folders(y), FileArray, SubFolders, Backupsetname)
                 Next y
             End If
         Catch ex As Exception
@@ -149,20 +149,21 @@ Partial Public Class frmBackup
             If line_3 = "True" Then
                 MsgBox("Kein Zugriff (Berechtigung) im Zielort. Dateien können im Zielort nicht ausgelesen werden werden: " & Root, MsgBoxStyle.Exclamation, "Kein Zugriff (Berechtigung) im Zielort")
             End If
-            ' This has no Me, so it reads Label6 from the default frmBackup instance. It writes to
+            ' Without a set name it reads Label6 from the default frmBackup instance. It writes to
             ' the same log file as SeekFiles, and only the "Zielort" wording tells the entries
             ' apart.
-            Dim fileName As String = System.IO.Path.GetFileNameWithoutExtension(My.Forms.frmBackup.Label6.Text)
+            Dim fileName As String = System.IO.Path.GetFileNameWithoutExtension(If(Backupsetname, My.Forms.frmBackup.Label6.Text))
             datei_schreiben(Application.StartupPath & "\log_" & fileName & ".txt", "Kein Zugriff (Berechtigung) im Zielort; " & Root)
         End Try
     End Sub
 
-    Public Sub FilterDateiRead()
+    Public Sub FilterDateiRead(Optional ByVal Backupsetname As String = Nothing)
+        If Backupsetname Is Nothing Then Backupsetname = Label6.Text
         ' If the filter file is missing, every filter_backupset value keeps its previous content.
         ' None of them is reset.
-        If Not File.Exists(Application.StartupPath + "\Filter_" + Label6.Text) Then
+        If Not File.Exists(Application.StartupPath + "\Filter_" + Backupsetname) Then
         Else
-            Dim kopie_einlesen As StreamReader = New StreamReader(Application.StartupPath + "\Filter_" + Label6.Text)
+            Dim kopie_einlesen As StreamReader = New StreamReader(Application.StartupPath + "\Filter_" + Backupsetname)
             ' Line n of the file goes to filter_backupsetN, for 113 lines. Past the end of a
             ' shorter file ReadLine returns Nothing, so the remaining values become Nothing.
             filter_backupset1 = kopie_einlesen.ReadLine()
@@ -282,12 +283,13 @@ Partial Public Class frmBackup
         End If
     End Sub
 
-    Public Sub ConfigBackupRead()
-        If Not File.Exists(Application.StartupPath + "\Config_" + Label6.Text) Then
+    Public Sub ConfigBackupRead(Optional ByVal Backupsetname As String = Nothing)
+        If Backupsetname Is Nothing Then Backupsetname = Label6.Text
+        If Not File.Exists(Application.StartupPath + "\Config_" + Backupsetname) Then
             ' A missing file is created with 33 default lines: 1 "False", 4 "Normal", 25 and 30
             ' "True", 26 to 29 and 31 to 33 "False", and all others empty. They are then read
             ' like an existing file, so no value of the set read before stays in place.
-            Dim ConfigBackup_auslesen As StreamWriter = File.CreateText(Application.StartupPath + "\Config_" + Label6.Text)
+            Dim ConfigBackup_auslesen As StreamWriter = File.CreateText(Application.StartupPath + "\Config_" + Backupsetname)
             ConfigBackup_auslesen.WriteLine("False")
             ConfigBackup_auslesen.WriteLine("")
             ConfigBackup_auslesen.WriteLine("")
@@ -322,12 +324,12 @@ Partial Public Class frmBackup
             ConfigBackup_auslesen.WriteLine("False")
             ConfigBackup_auslesen.WriteLine("False")
             ConfigBackup_auslesen.Close()
-            ConfigBackupRead()
+            ConfigBackupRead(Backupsetname)
         Else
             ' Line n of the file goes to config_backupsetN, so the order here must match the order
             ' the defaults are written above. ReadLine returns Nothing past the end of the file,
             ' so a shorter file leaves the later settings as Nothing.
-            Dim ConfigBackup_auslesen As StreamReader = New StreamReader(Application.StartupPath + "\Config_" + Label6.Text)
+            Dim ConfigBackup_auslesen As StreamReader = New StreamReader(Application.StartupPath + "\Config_" + Backupsetname)
             config_backupset1 = ConfigBackup_auslesen.ReadLine()
             config_backupset2 = ConfigBackup_auslesen.ReadLine()
             config_backupset3 = ConfigBackup_auslesen.ReadLine()
