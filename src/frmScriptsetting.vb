@@ -821,17 +821,17 @@ Public Class frmScriptsetting
                                 datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "echo Synchronisation in einer Richtung: Quellverzeichnis existiert nicht mehr. Es kann nicht synchronisiert werden da nur in einer Richtung, Quelle nach Ziel.")
                                 datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "echo ********************************************************************************")
                                 datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", ":kopieren" & k)
-                                If CheckBox3.Checked = True And CheckBox4.Checked = True Then
-                                    datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /D /E /F /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
+                                If CheckBox3.Checked = True And CheckBox4.Checked = True And CheckBox5.Checked = True Then
+                                    datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /C /D /E /F /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
                                 End If
-                                If CheckBox3.Checked = False And CheckBox4.Checked = False Then
+                                If CheckBox3.Checked = False And CheckBox4.Checked = False And CheckBox5.Checked = False Then
                                     datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /D /E /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
                                 End If
-                                If CheckBox3.Checked = True And CheckBox4.Checked = False Then
+                                If CheckBox3.Checked = True And CheckBox4.Checked = False And CheckBox5.Checked = False Then
                                     datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /D /E /F /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
                                 End If
-                                If CheckBox3.Checked = False And CheckBox4.Checked = True Then
-                                    datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /D /E /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
+                                If CheckBox3.Checked = False And CheckBox4.Checked = True And CheckBox5.Checked = True Then
+                                    datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /C /D /E /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
                                 End If
                                 If CheckBox3.Checked = True And CheckBox4.Checked = True And CheckBox5.Checked = False Then
                                     datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /D /E /F /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
@@ -863,22 +863,22 @@ Public Class frmScriptsetting
                                 datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "echo Synchronisation in beiden Richtungen: Quellverzeichnis existiert nicht mehr. Es kann nicht synchronisiert werden da nur in einer Richtung, Quelle nach Ziel.")
                                 datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "echo ********************************************************************************")
                                 datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", ":kopieren" & k)
-                                If CheckBox3.Checked = True And CheckBox4.Checked = True Then
-                                    datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /D /E /F /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
-                                    datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(2) & """ """ & Fields(1) & """ /D /E /F /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & k & "_" & dateiname_ohne_erw & ".txt""")
+                                If CheckBox3.Checked = True And CheckBox4.Checked = True And CheckBox5.Checked = True Then
+                                    datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /C /D /E /F /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
+                                    datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(2) & """ """ & Fields(1) & """ /C /D /E /F /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & k & "_" & dateiname_ohne_erw & ".txt""")
                                 End If
 
-                                If CheckBox3.Checked = False And CheckBox4.Checked = False Then
+                                If CheckBox3.Checked = False And CheckBox4.Checked = False And CheckBox5.Checked = False Then
                                     datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /D /E /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
                                     datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(2) & """ """ & Fields(1) & """ /D /E /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & k & "_" & dateiname_ohne_erw & ".txt""")
                                 End If
-                                If CheckBox3.Checked = True And CheckBox4.Checked = False Then
+                                If CheckBox3.Checked = True And CheckBox4.Checked = False And CheckBox5.Checked = False Then
                                     datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /D /E /F /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
                                     datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(2) & """ """ & Fields(1) & """ /D /E /F /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & k & "_" & dateiname_ohne_erw & ".txt""")
                                 End If
-                                If CheckBox3.Checked = False And CheckBox4.Checked = True Then
-                                    datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /D /E /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
-                                    datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(2) & """ """ & Fields(1) & """ /D /E /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & k & "_" & dateiname_ohne_erw & ".txt""")
+                                If CheckBox3.Checked = False And CheckBox4.Checked = True And CheckBox5.Checked = True Then
+                                    datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /C /D /E /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")
+                                    datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(2) & """ """ & Fields(1) & """ /C /D /E /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & k & "_" & dateiname_ohne_erw & ".txt""")
                                 End If
                                 If CheckBox3.Checked = True And CheckBox4.Checked = True And CheckBox5.Checked = False Then
                                     datei_schreiben(Application.StartupPath & "\sc_" & dateiname_ohne_erw & ".bat", "xcopy """ & Fields(1) & """ """ & Fields(2) & """ /D /E /F /Y /I > """ & Application.StartupPath & "\sc_log_" & k & "_" & dateiname_ohne_erw & ".txt""")

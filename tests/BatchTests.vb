@@ -54,4 +54,41 @@ Public Class BatchTests
         End Try
     End Sub
 
+    ' Issue 18: ohne Filter je aktivem Auftrag eine xcopy-Zeile (bei <----> je Richtung eine), mit /C nur wenn CheckBox5 an ist.
+    <Fact>
+    Public Sub BatchOhneFilterEineZeileJeAuftrag()
+        Dim basis As String = Path.Combine(Path.GetTempPath(), "GarvaVio_Batch18")
+        Directory.CreateDirectory(Path.Combine(basis, "Q1"))
+        Directory.CreateDirectory(Path.Combine(basis, "Q2"))
+        File.WriteAllLines(Path.Combine(Ordner, "Backupset_Issue18.set"), {
+            "---->;" & Path.Combine(basis, "Q1") & ";" & Path.Combine(basis, "Z1") & ";True",
+            "<---->;" & Path.Combine(basis, "Q2") & ";" & Path.Combine(basis, "Z2") & ";True"})
+        File.WriteAllLines(Path.Combine(Ordner, "Config_Backupset_Issue18.set"), New String(32) {})
+        Try
+            Using m As New MeldungsFaenger
+                Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
+                start.Show()
+                Application.DoEvents()
+                start.FileListBox1.SelectedItem = "Backupset_Issue18.set"
+                start.Button2.PerformClick()
+                Application.DoEvents()
+                Global.GarvaVio.My.MyProject.Forms.frmBackup.ConfigBackupRead()
+                For Each mitC As Boolean In {False, True}
+                    Dim skript As frmScriptsetting = Global.GarvaVio.My.MyProject.Forms.frmScriptsetting
+                    skript.Show()
+                    skript.CheckBox2.Checked = False
+                    skript.CheckBox5.Checked = mitC
+                    skript.OK_Button.PerformClick()
+                    Dim zeilen() As String = File.ReadAllLines(Path.Combine(Ordner, "sc_Backupset_Issue18.bat")).Where(Function(z) z.StartsWith("xcopy")).ToArray()
+                    Assert.Equal(3, zeilen.Length)
+                    Assert.All(zeilen, Sub(z) Assert.Equal(mitC, z.Contains(" /C /D /E /F /Y /I ")))
+                Next
+            End Using
+        Finally
+            FensterSchliessen()
+            Loeschen("*Backupset_Issue18*")
+            Directory.Delete(basis, True)
+        End Try
+    End Sub
+
 End Class
