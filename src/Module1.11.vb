@@ -44,8 +44,8 @@ Partial Module Module1
                     ' acts as a wildcard. Or, not OrElse, so all twenty entries are evaluated.
                     If filter_backupset94 Like Ziel Or filter_backupset95 Like Ziel Or filter_backupset96 Like Ziel Or filter_backupset97 Like Ziel Or filter_backupset98 Like Ziel Or filter_backupset99 Like Ziel Or filter_backupset100 Like Ziel Or filter_backupset101 Like Ziel Or filter_backupset102 Like Ziel Or filter_backupset103 Like Ziel Or filter_backupset104 Like Ziel Or filter_backupset105 Like Ziel Or filter_backupset106 Like Ziel Or filter_backupset107 Like Ziel Or filter_backupset108 Like Ziel Or filter_backupset109 Like Ziel Or filter_backupset110 Like Ziel Or filter_backupset111 Like Ziel Or filter_backupset112 Like Ziel Or filter_backupset113 Like Ziel Then
                         frmStatus.ListBox7.Items.Add("Bereinigung: Verzeichnis nicht gelöscht (Keine Bereinigung): Entspricht dem Verzeichnis-Filter: " & Quelle)
-                        ' Counts kept folders only; a deleted folder does not change any counter
-                        ' in this routine.
+                        ' Counts kept folders only; a deleted folder counts in
+                        ' zählerVerzeichnisBereinigung below.
                         zählerVerzeichnisBereinigungFilter = zählerVerzeichnisBereinigungFilter + 1
                         Dim log_text_quelle1 As String
                         log_text_quelle1 = Path.GetFileNameWithoutExtension(Parameter1)
@@ -55,6 +55,7 @@ Partial Module Module1
                         Call datei_schreiben(Application.StartupPath & "\log_" & log_text_quelle1 & ".txt", "Bereinigung; Verzeichnis nicht gelöscht (Keine Bereinigung); Entspricht dem Verzeichnis-Filter; " & Quelle)
                     Else
                         Call deleteDirectory(Quelle)
+                        zählerVerzeichnisBereinigung = zählerVerzeichnisBereinigung + 1
                         frmStatus.ListBox7.Items.Add("Bereinigung: Verzeichnis gelöscht: " & Quelle)
                         Dim log_text_quelle2 As String
                         log_text_quelle2 = Path.GetFileNameWithoutExtension(Parameter1)
@@ -208,6 +209,7 @@ Partial Module Module1
                     ' No folder filter applies here, so a Quelle without a Ziel counterpart is
                     ' always passed to deleteDirectory.
                     Call deleteDirectory(Quelle)
+                    zählerVerzeichnisBereinigung = zählerVerzeichnisBereinigung + 1
                     frmStatus.ListBox7.Items.Add("Bereinigung: Verzeichnis gelöscht: " & Quelle)
                     Dim log_text_quelle10 As String
                     log_text_quelle10 = Path.GetFileNameWithoutExtension(Parameter1)
@@ -261,6 +263,7 @@ Partial Module Module1
             Dim objOrdner As New System.IO.DirectoryInfo(Quelle)
             If Not System.IO.Directory.Exists(Ziel) Then
                 Call deleteDirectory(Quelle)
+                zählerVerzeichnisBereinigung = zählerVerzeichnisBereinigung + 1
                 frmStatus.ListBox7.Items.Add("Bereinigung: Verzeichnis gelöscht: " & Quelle)
                 Dim log_text_quelle13 As String
                 log_text_quelle13 = Path.GetFileNameWithoutExtension(Parameter1)

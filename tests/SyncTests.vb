@@ -53,4 +53,43 @@ Public Class SyncTests
         End Try
     End Sub
 
+    ' Öffnet das Set im Startfenster ("Backupset starten...") und klickt in frmBackup auf Synchronisieren.
+    Private Shared Sub Synchronisieren(ByVal setname As String)
+        Using m As New MeldungsFaenger
+            Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
+            start.Show()
+            Application.DoEvents()
+            start.FileListBox1.SelectedItem = setname
+            start.Button2.PerformClick()
+            Application.DoEvents()
+            Global.GarvaVio.My.MyProject.Forms.frmBackup.SyncButton.PerformClick()
+            Application.DoEvents()
+        End Using
+    End Sub
+
+    ' Issue 14: ein gelöschter Ordner (mit einem Unterordner) zählt zwei bereinigte Verzeichnisse.
+    <Fact>
+    Public Sub BereinigterOrdnerWirdGezaehlt()
+        Dim q As String = Path.Combine(Path.GetTempPath(), "Issue14_q"), z As String = Path.Combine(Path.GetTempPath(), "Issue14_z")
+        Directory.CreateDirectory(q)
+        Directory.CreateDirectory(Path.Combine(z, "alt", "unter"))
+        File.WriteAllText(Path.Combine(z, "alt", "unter", "a.txt"), "x")
+        File.WriteAllLines(Path.Combine(Ordner, "Backupset_Issue14.set"), {"----> x;" & q & ";" & z & ";True"})
+        ReaderTests.ConfigSchreiben("Backupset_Issue14.set")
+        Dim kultur As CultureInfo = ReaderTests.DeutscheKultur()
+        Try
+            Synchronisieren("Backupset_Issue14.set")
+            Assert.False(Directory.Exists(Path.Combine(z, "alt")))
+            Assert.Contains(" 2 Verz. bereinigt.", Global.GarvaVio.My.MyProject.Forms.frmStatus.Text)
+            Assert.Contains("Anzahl Verzeichnisse bereinigt; 2", File.ReadAllText(Path.Combine(Ordner, "log_Backupset_Issue14.txt")))
+            Assert.Contains(File.ReadAllLines(Path.Combine(Ordner, "sync_verlauf.txt")), Function(l) l.Contains("(Backupset_Issue14.set)") AndAlso l.Contains("Gelöscht-Bereinigt (0 / 2)"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = kultur
+            FensterSchliessen()
+            Loeschen("*Backupset_Issue14*", "sync_verlauf.txt")
+            Directory.Delete(q, True)
+            Directory.Delete(z, True)
+        End Try
+    End Sub
+
 End Class
