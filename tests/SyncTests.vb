@@ -92,4 +92,37 @@ Public Class SyncTests
         End Try
     End Sub
 
+    ' Issue 15: Bereinigung mit Papierkorb (Config_ Zeile 28): die verwaisten Dateien landen im Papierkorb
+    ' nach freedesktop.org, der zweite gleiche Name als weg.2.txt.
+    <Fact>
+    Public Sub BereinigungVerschiebtInDenPapierkorb()
+        Dim basis As String = Path.Combine(Path.GetTempPath(), "Issue15")
+        Dim q As String = Path.Combine(basis, "q"), z As String = Path.Combine(basis, "z"), korb As String = Path.Combine(basis, "Trash")
+        Directory.CreateDirectory(Path.Combine(q, "unter"))
+        Directory.CreateDirectory(Path.Combine(z, "unter"))
+        File.WriteAllText(Path.Combine(z, "weg.txt"), "1")
+        File.WriteAllText(Path.Combine(z, "unter", "weg.txt"), "2")
+        File.WriteAllLines(Path.Combine(Ordner, "Backupset_Issue15.set"), {"----> x;" & q & ";" & z & ";True"})
+        ReaderTests.ConfigSchreiben("Backupset_Issue15.set", 28, "True")
+        Dim kultur As CultureInfo = ReaderTests.DeutscheKultur()
+        Dim xdg As String = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", basis)
+        Try
+            Synchronisieren("Backupset_Issue15.set")
+            Dim log As String = File.ReadAllText(Path.Combine(Ordner, "log_Backupset_Issue15.txt"))
+            For Each paar As String() In {New String() {Path.Combine(z, "weg.txt"), "weg.txt", "1"}, New String() {Path.Combine(z, "unter", "weg.txt"), "weg.2.txt", "2"}}
+                Assert.False(File.Exists(paar(0)))
+                Assert.Equal(paar(2), File.ReadAllText(Path.Combine(korb, "files", paar(1))))
+                Assert.Matches("^\[Trash Info\]\nPath=" & Text.RegularExpressions.Regex.Escape(paar(0)) & "\nDeletionDate=\d{4}-\d\d-\d\dT\d\d:\d\d:\d\d\n$", File.ReadAllText(Path.Combine(korb, "info", paar(1) & ".trashinfo")))
+                Assert.Contains("Bereinigung; Datei in den Papierkorb verschoben; " & paar(0), log)
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("XDG_DATA_HOME", xdg)
+            Threading.Thread.CurrentThread.CurrentCulture = kultur
+            FensterSchliessen()
+            Loeschen("*Backupset_Issue15*", "sync_verlauf.txt")
+            Directory.Delete(basis, True)
+        End Try
+    End Sub
+
 End Class
