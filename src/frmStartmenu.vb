@@ -849,7 +849,10 @@ demoM:
 
 
         ', es dient auch für die Prüfung ob das Programm beendet werden soll
-        If demoprogramm = "0" Then
+        If demoprogramm = "0" Then Call ParameterAusfuehren()
+    End Sub
+
+    Friend Sub ParameterAusfuehren()
 
             ' ExecuteParams fills Parameter1 and Parameter2, which the checks below read.
             Call ExecuteParams()
@@ -882,7 +885,7 @@ demoM:
                 Dim Zusatzzeichen5 As String
                 Dim dr As Integer
                 n = -1
-                dr = FileListBox1.Items.Count
+                dr = FileListBox1.Items.Count - 1
                 Try
                     For n = 0 To dr Step 1
                         Zusatzzeichen5 = FileListBox1.Items.Item(n)
@@ -909,7 +912,6 @@ demoM:
                 Catch
                 End Try
             End If
-        End If
     End Sub
 
     Private Sub EinstellungToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinstellungToolStripMenuItem.Click

@@ -1,0 +1,27 @@
+' Tests für das Startfenster: Befehlszeile (hinter der Lizenzprüfung).
+Imports System.IO
+
+Public Class StartmenuTests
+
+    <Fact>
+    Public Sub BefehlszeileMeldetUnbekanntesBackupset()
+        ' Der Runner gibt die Argumente: Parameter1 ist "GarvaVio.Tests.dll", kein Backupset.
+        File.WriteAllText(Path.Combine(Ordner, "Backupset_Issue17.set"), "")
+        Try
+            Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
+            start.Show()
+            Application.DoEvents()
+            Using m As New MeldungsFaenger
+                start.ParameterAusfuehren()
+                Assert.Equal(1, m.Texte.Count)
+                Assert.StartsWith("Backupsetname -" & Global.GarvaVio.Module1.Parameter1 & "- existiert nicht oder", m.Texte(0))
+            End Using
+        Finally
+            Global.GarvaVio.Module1.Parameter1 = Nothing
+            Global.GarvaVio.Module1.Parameter2 = Nothing
+            FensterSchliessen()
+            Loeschen("*Backupset_Issue17*")
+        End Try
+    End Sub
+
+End Class
