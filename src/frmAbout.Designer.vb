@@ -479,6 +479,7 @@ Partial NotInheritable Class frmAbout
         Me.BackgroundImage = CType(resources.GetObject("$this.BackgroundImage"), System.Drawing.Image)
         Me.ClientSize = New System.Drawing.Size(518, 328)
         Me.Controls.Add(Me.Panel7)
+        Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.Panel6)
         Me.Controls.Add(Me.PictureBox2)
         Me.Controls.Add(Me.PictureBox7)
@@ -493,7 +494,6 @@ Partial NotInheritable Class frmAbout
         Me.Controls.Add(Me.LabelProductName)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.PictureBox1)
-        Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.TextBoxDescription)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)

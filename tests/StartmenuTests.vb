@@ -1,4 +1,4 @@
-' Tests für das Startfenster: Befehlszeile (hinter der Lizenzprüfung).
+' Tests für das Startfenster: Befehlszeile (hinter der Lizenzprüfung) und Lizenzansicht.
 Imports System.IO
 
 Public Class StartmenuTests
@@ -21,6 +21,22 @@ Public Class StartmenuTests
             Global.GarvaVio.Module1.Parameter2 = Nothing
             FensterSchliessen()
             Loeschen("*Backupset_Issue17*")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LizenzfelderLiegenVorn()
+        Try
+            Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
+            start.Show()
+            Application.DoEvents()
+            start.LizenznummerEintragenToolStripMenuItem.PerformClick()
+            Application.DoEvents()
+            Dim about As frmAbout = Global.GarvaVio.My.MyProject.Forms.frmAbout
+            ' Oben am Punkt des E-Mail-Felds liegt das Lizenzpanel, nicht das Bestellpanel.
+            Assert.Same(about.Panel1, about.GetChildAtPoint(about.Panel1.Location + CType(about.TextBox1.Location, Size)))
+        Finally
+            FensterSchliessen()
         End Try
     End Sub
 
