@@ -501,21 +501,21 @@ Partial Public Class frmBackup
             Exit Sub
         End If
 
-        If (ListView1.SelectedItems(0).ImageIndex = 2) Or (ListView1.SelectedItems(0).ImageIndex = 3) Then
-            If ListView1.SelectedItems(0).Checked = False Then
-                ListView1.SelectedItems(0).ImageIndex = 3
+        If (e.Item.ImageIndex = 2) Or (e.Item.ImageIndex = 3) Then
+            If e.Item.Checked = False Then
+                e.Item.ImageIndex = 3
             Else
-                ListView1.SelectedItems(0).ImageIndex = 2
+                e.Item.ImageIndex = 2
             End If
         Else
-            If ListView1.SelectedItems(0).Checked = False Then
-                ListView1.SelectedItems(0).ImageIndex = 1
+            If e.Item.Checked = False Then
+                e.Item.ImageIndex = 1
             Else
-                ListView1.SelectedItems(0).ImageIndex = 0
+                e.Item.ImageIndex = 0
             End If
         End If
 
-        index = ListView1.SelectedItems(0).Index
+        index = e.Item.Index
         linecount = index + 1
         Dim auslesen_3 As StreamReader = New StreamReader(Label8.Text)
         For index = 1 To linecount
@@ -523,9 +523,9 @@ Partial Public Class frmBackup
         Next
         auslesen_3.Close()
         results = Split(item, ";")
-        Dim NewText = ListView1.SelectedItems(0).Checked
+        Dim NewText = e.Item.Checked
         ChangeLine(Label8.Text, linecount, results(0) + ";" + results(1) + ";" + results(2) + ";" & NewText)
-        Label9.Text = results(0) + ";" + results(1) + ";" + results(2) + ";" + ListView1.SelectedItems(0).Checked.ToString
+        Label9.Text = results(0) + ";" + results(1) + ";" + results(2) + ";" + e.Item.Checked.ToString
     End Sub
 
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged

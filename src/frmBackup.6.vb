@@ -104,11 +104,11 @@ Partial Public Class frmBackup
             If CheckBox_bereinigen.Checked = False Then
                 ' Line layout is marker;source;target;True. The marker "---->" means one way
                 ' without cleaning, e.g. "---->;C:\Daten;E:\Backup;True".
-                w.WriteLine("---->;" & QuellTextBox1.Text & ";" & ZielTextBox2.Text & ";" & "True", 0)
+                w.WriteLine("---->;" & QuellTextBox1.Text & ";" & ZielTextBox2.Text & ";" & "True")
             Else
                 ' "----> x" marks one way with cleaning, e.g. "----> x;C:\Daten;E:\Backup;True".
                 ' The marker text must stay identical wherever set files are parsed.
-                w.WriteLine("----> x;" & QuellTextBox1.Text & ";" & ZielTextBox2.Text & ";" & "True", 0)
+                w.WriteLine("----> x;" & QuellTextBox1.Text & ";" & ZielTextBox2.Text & ";" & "True")
             End If
             w.Close()
         End If
@@ -133,7 +133,7 @@ Partial Public Class frmBackup
             Dim f As New System.IO.FileStream(file, System.IO.FileMode.Append)
             w = New System.IO.StreamWriter(f, System.Text.Encoding.Default)
             ' "<---->" marks the two-way job, e.g. "<---->;C:\Daten;E:\Backup;True".
-            w.WriteLine("<---->;" & QuellTextBox1.Text & ";" & ZielTextBox2.Text & ";" & "True", 0)
+            w.WriteLine("<---->;" & QuellTextBox1.Text & ";" & ZielTextBox2.Text & ";" & "True")
             w.Close()
         End If
     End Sub

@@ -1,0 +1,36 @@
+' Das Setfenster frmBackup: Häkchen der Aufträge.
+Imports System.IO
+
+Public Class SetfensterTests
+
+    ' Öffnet das Set im Startfenster, wie "Backupset starten...".
+    Private Shared Function SetOeffnen(ByVal setname As String) As frmBackup
+        Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
+        start.Show()
+        Application.DoEvents()
+        start.FileListBox1.SelectedItem = setname
+        start.Button2.PerformClick()
+        Application.DoEvents()
+        Return Global.GarvaVio.My.MyProject.Forms.frmBackup
+    End Function
+
+    <Fact>
+    Public Sub HaekchenEinerNichtGewaehltenZeileSchreibtNurDiese()
+        Dim q As String = Path.GetTempPath()
+        Dim datei As String = Path.Combine(Ordner, "Backupset_Issue13.set")
+        File.WriteAllLines(datei, {"---->;" & q & ";" & q & ";True", "----> x;" & q & ";" & q & ";True"})
+        Try
+            Using m As New MeldungsFaenger
+                Dim fenster As frmBackup = SetOeffnen("Backupset_Issue13.set")
+                fenster.ListView1.Items(0).Selected = True
+                fenster.ListView1.Items(1).Checked = False
+                Application.DoEvents()
+            End Using
+            Assert.Equal({"---->;" & q & ";" & q & ";True", "----> x;" & q & ";" & q & ";False"}, File.ReadAllLines(datei))
+        Finally
+            FensterSchliessen()
+            Loeschen("*Backupset_Issue13*")
+        End Try
+    End Sub
+
+End Class
