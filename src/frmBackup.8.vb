@@ -43,9 +43,9 @@ Partial Public Class frmBackup
 
         'Überprüfen ob das Logfile für das Backupset vorhanden ist um den Button zu aktivieren oder deaktivieren.
         Dim LogName As String
-        ' The log name comes from Label4, not from the selected set. If Label4 holds "Daten.txt",
-        ' the file checked is StartupPath\log_Daten.txt.
-        LogName = System.IO.Path.GetFileNameWithoutExtension(Label4.Text)
+        ' The log name comes from the selected set in Label6. If Label6 holds "Daten.set", the
+        ' file checked is StartupPath\log_Daten.txt.
+        LogName = System.IO.Path.GetFileNameWithoutExtension(Label6.Text)
         If File.Exists(Application.StartupPath & "\" & "log_" & LogName & ".txt") Then
             Button3.Enabled = True
             LogDToolStripMenuItem.Enabled = True
@@ -146,7 +146,7 @@ Partial Public Class frmBackup
 
         'Überprüfen ob das Logfile für das Backupset vorhanden ist um den Button zu aktivieren oder deaktivieren.
         Dim LogName As String
-        LogName = System.IO.Path.GetFileNameWithoutExtension(Label4.Text)
+        LogName = System.IO.Path.GetFileNameWithoutExtension(Label6.Text)
         If File.Exists(Application.StartupPath & "\" & "log_" & LogName & ".txt") Then
             Button3.Enabled = True
             LogDToolStripMenuItem.Enabled = True

@@ -1,4 +1,4 @@
-' Das Setfenster frmBackup: Häkchen der Aufträge.
+' Das Setfenster frmBackup: Häkchen der Aufträge und Log-Knopf beim Öffnen aus dem Tray.
 Imports System.IO
 
 Public Class SetfensterTests
@@ -30,6 +30,28 @@ Public Class SetfensterTests
         Finally
             FensterSchliessen()
             Loeschen("*Backupset_Issue13*")
+        End Try
+    End Sub
+
+    ' Der Tray ist in der Demo verborgen: die Wahl in seiner Set-Liste (vom Startfenster gefüllt) öffnet das Set.
+    <Fact>
+    Public Sub SetAusDemTrayMitLogSchaltetLogKnopfEin()
+        File.WriteAllText(Path.Combine(Ordner, "Backupset_Issue19a.set"), "")
+        File.WriteAllText(Path.Combine(Ordner, "Backupset_Issue19b.set"), "")
+        File.WriteAllText(Path.Combine(Ordner, "log_Backupset_Issue19a.txt"), "Log")
+        Try
+            Using m As New MeldungsFaenger
+                Dim fenster As frmBackup = SetOeffnen("Backupset_Issue19b.set")
+                fenster.ToolStripComboBox1.SelectedItem = "Backupset_Issue19a.set"
+                Application.DoEvents()
+                Assert.True(fenster.Button3.Enabled And fenster.LogDToolStripMenuItem.Enabled And fenster.LogDateiÖffnenSpeichernToolStripMenuItem.Enabled)
+                fenster.ToolStripComboBox1.SelectedItem = "Backupset_Issue19b.set"
+                Application.DoEvents()
+                Assert.False(fenster.Button3.Enabled Or fenster.LogDToolStripMenuItem.Enabled Or fenster.LogDateiÖffnenSpeichernToolStripMenuItem.Enabled)
+            End Using
+        Finally
+            FensterSchliessen()
+            Loeschen("*Backupset_Issue19*")
         End Try
     End Sub
 
