@@ -6,7 +6,7 @@ Partial Public Class frmAufgabenplanung
         AppSetRead()
         PlanerSetRead()
 
-        If line_40 = "True" Then
+        If line_40 = "True" AndAlso line_2_planer <> "" Then
 
             Dim tag As String
             Dim uhr As String
