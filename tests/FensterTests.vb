@@ -1,0 +1,102 @@
+' Fenster ohne eigenen Test: Backupset löschen, Verlaufsprotokoll, Versions- und Hilfebilder.
+Imports System.IO
+
+Public Class FensterTests
+
+    ' Ein Ereignis, das der Test sonst nicht auslösen kann: "OnClick" (Mausklick auf eine PictureBox), "OnActivated"
+    ' (das Fenster bekommt den Fokus; ohne Fenstermanager kommt keins).
+    Private Sub Ausloesen(ByVal c As Control, ByVal methode As String)
+        c.GetType().GetMethod(methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ' "Backupset löschen" im Startfenster: .set, Config_ und Filter_ des markierten Sets gehen, die Liste zeigt es nicht mehr.
+    <Fact>
+    Public Sub BackupsetLoeschenEntferntSeineDateien()
+        For Each n As String In {"Backupset_Loeschen1.set", "Config_Backupset_Loeschen1.set", "Filter_Backupset_Loeschen1.set"}
+            File.WriteAllText(Path.Combine(Ordner, n), "")
+        Next
+        Try
+            Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
+            start.Show()
+            Application.DoEvents()
+            start.FileListBox1.SelectedItem = "Backupset_Loeschen1.set"
+            start.Button3.PerformClick()
+            Application.DoEvents()
+            Assert.Empty(Directory.GetFiles(Ordner, "*Backupset_Loeschen1*"))
+            Assert.DoesNotContain("Backupset_Loeschen1.set", start.FileListBox1.Items.Cast(Of String)())
+        Finally
+            FensterSchliessen()
+            Loeschen("*Backupset_Loeschen1*")
+        End Try
+    End Sub
+
+    ' Nach einer Synchronisation zeigt Datei > Verlaufsprotokoll die Zeilen von sync_verlauf.txt; "Verlaufsdatei leeren" leert Datei und Liste.
+    <Fact>
+    Public Sub VerlaufZeigtSynchronisationUndWirdGeleert()
+        Dim verlauf As String = Path.Combine(Ordner, "sync_verlauf.txt")
+        Dim q As String = Path.Combine(Path.GetTempPath(), "VerlaufQ"), z As String = Path.Combine(Path.GetTempPath(), "VerlaufZ")
+        Directory.CreateDirectory(q)
+        Directory.CreateDirectory(z)
+        File.WriteAllText(Path.Combine(q, "neu.txt"), "1")
+        File.WriteAllLines(Path.Combine(Ordner, "Backupset_Verlauf1.set"), {"---->;" & q & ";" & z & ";True"})
+        ReaderTests.ConfigSchreiben("Backupset_Verlauf1.set")
+        Try
+            With Global.GarvaVio.My.MyProject.Forms
+                Using m As New MeldungsFaenger
+                    .frmStartmenu.Show()
+                    Application.DoEvents()
+                    .frmStartmenu.FileListBox1.SelectedItem = "Backupset_Verlauf1.set"
+                    .frmStartmenu.Button2.PerformClick()
+                    Application.DoEvents()
+                    .frmBackup.SyncButton.PerformClick()
+                    Ausloesen(.frmBackup, "OnActivated")
+                    .frmBackup.VerlaufsprotokollToolStripMenuItem.PerformClick()
+                    Application.DoEvents()
+                End Using
+                Dim liste As ListView = .frmVerlauf.ListView1
+                Assert.Equal(File.ReadAllLines(verlauf).Length, liste.Items.Count)
+                Assert.Equal("Backupsetname (Backupset_Verlauf1.set)", liste.Items(liste.Items.Count - 1).SubItems(1).Text)
+                .frmVerlauf.VerlaufsdateiLeerenToolStripMenuItem.PerformClick()
+                Assert.Equal("", File.ReadAllText(verlauf))
+                Assert.Equal(0, liste.Items.Count)
+            End With
+        Finally
+            FensterSchliessen()
+            Loeschen("*Backupset_Verlauf1*")
+            Directory.Delete(q, True)
+            Directory.Delete(z, True)
+        End Try
+    End Sub
+
+    ' Das Bild im Infofenster öffnet "Ihre Version"; ein Hilfebild dort öffnet frmImage mit dessen Titel und Text, "Zurück" wieder die Version.
+    <Fact>
+    Public Sub VersionsbildUndHilfebild()
+        Try
+            With Global.GarvaVio.My.MyProject.Forms
+                .frmStartmenu.Show()
+                Application.DoEvents()
+                .frmStartmenu.InfoToolStripMenuItem.PerformClick()
+                Application.DoEvents()
+                Ausloesen(.frmAbout.PictureBox1, "OnClick")
+                Dim version As frmMyVersion = .frmMyVersion
+                Assert.True(version.Visible)
+                Assert.False(.frmAbout.Visible)
+                Assert.Equal("Ihre Version", version.Text)
+                Assert.Equal("Aktivierte Funktionen in ihrer installierte Version.", version.Label1.Text)
+                Ausloesen(version.PictureBox3, "OnClick")
+                Assert.True(.frmImage.Visible)
+                Assert.False(version.Visible)
+                Assert.Equal("Filtereinstellung", .frmImage.Text)
+                Assert.Equal("Filtereinstellung", .frmImage.Label1.Text)
+                Assert.StartsWith("In den Filtereinstellung haben Sie", .frmImage.Label2.Text)
+                .frmImage.OKButton.PerformClick()
+                Application.DoEvents()
+                Assert.True(version.Visible)
+            End With
+        Finally
+            FensterSchliessen()
+        End Try
+    End Sub
+
+End Class
