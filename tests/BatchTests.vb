@@ -66,13 +66,7 @@ Public Class BatchTests
         File.WriteAllLines(Path.Combine(Ordner, "Config_Backupset_Issue18.set"), New String(32) {})
         Try
             Using m As New MeldungsFaenger
-                Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
-                start.Show()
-                Application.DoEvents()
-                start.FileListBox1.SelectedItem = "Backupset_Issue18.set"
-                start.Button2.PerformClick()
-                Application.DoEvents()
-                Global.GarvaVio.My.MyProject.Forms.frmBackup.ConfigBackupRead()
+                SetOeffnen("Backupset_Issue18.set").ConfigBackupRead()
                 For Each mitC As Boolean In {False, True}
                     Dim skript As frmScriptsetting = Global.GarvaVio.My.MyProject.Forms.frmScriptsetting
                     skript.Show()

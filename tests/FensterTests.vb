@@ -3,13 +3,6 @@ Imports System.IO
 
 Public Class FensterTests
 
-    ' Ein Ereignis, das der Test sonst nicht auslösen kann: "OnClick" (Mausklick auf eine PictureBox), "OnActivated"
-    ' (das Fenster bekommt den Fokus; ohne Fenstermanager kommt keins).
-    Private Sub Ausloesen(ByVal c As Control, ByVal methode As String)
-        c.GetType().GetMethod(methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
-        Application.DoEvents()
-    End Sub
-
     ' "Backupset löschen" im Startfenster: .set, Config_ und Filter_ des markierten Sets gehen, die Liste zeigt es nicht mehr.
     <Fact>
     Public Sub BackupsetLoeschenEntferntSeineDateien()
@@ -44,12 +37,7 @@ Public Class FensterTests
         Try
             With Global.GarvaVio.My.MyProject.Forms
                 Using m As New MeldungsFaenger
-                    .frmStartmenu.Show()
-                    Application.DoEvents()
-                    .frmStartmenu.FileListBox1.SelectedItem = "Backupset_Verlauf1.set"
-                    .frmStartmenu.Button2.PerformClick()
-                    Application.DoEvents()
-                    .frmBackup.SyncButton.PerformClick()
+                    SetOeffnen("Backupset_Verlauf1.set").SyncButton.PerformClick()
                     Ausloesen(.frmBackup, "OnActivated")
                     .frmBackup.VerlaufsprotokollToolStripMenuItem.PerformClick()
                     Application.DoEvents()

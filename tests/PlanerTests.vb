@@ -11,7 +11,7 @@ Public Class PlanerTests
             Dim planer As frmAufgabenplanung = Global.GarvaVio.My.MyProject.Forms.frmAufgabenplanung
             planer.Show()
             Application.DoEvents()
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(planer.CheckBox1, New Object() {EventArgs.Empty})
+            Ausloesen(planer.CheckBox1, "OnClick")
             Dim ende As Date = Date.Now.AddSeconds(6)
             While Date.Now < ende
                 Application.DoEvents()

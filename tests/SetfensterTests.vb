@@ -3,17 +3,6 @@ Imports System.IO
 
 Public Class SetfensterTests
 
-    ' Öffnet das Set im Startfenster, wie "Backupset starten...".
-    Private Shared Function SetOeffnen(ByVal setname As String) As frmBackup
-        Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
-        start.Show()
-        Application.DoEvents()
-        start.FileListBox1.SelectedItem = setname
-        start.Button2.PerformClick()
-        Application.DoEvents()
-        Return Global.GarvaVio.My.MyProject.Forms.frmBackup
-    End Function
-
     <Fact>
     Public Sub HaekchenEinerNichtGewaehltenZeileSchreibtNurDiese()
         Dim q As String = Path.GetTempPath()

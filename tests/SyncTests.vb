@@ -56,13 +56,7 @@ Public Class SyncTests
     ' Öffnet das Set im Startfenster ("Backupset starten...") und klickt in frmBackup auf Synchronisieren.
     Private Shared Sub Synchronisieren(ByVal setname As String)
         Using m As New MeldungsFaenger
-            Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
-            start.Show()
-            Application.DoEvents()
-            start.FileListBox1.SelectedItem = setname
-            start.Button2.PerformClick()
-            Application.DoEvents()
-            Global.GarvaVio.My.MyProject.Forms.frmBackup.SyncButton.PerformClick()
+            SetOeffnen(setname).SyncButton.PerformClick()
             Application.DoEvents()
         End Using
     End Sub

@@ -34,6 +34,24 @@ Public Module TestHilfe
         Application.DoEvents()
     End Sub
 
+    ' Öffnet das Set im Startfenster, wie "Backupset starten...".
+    Public Function SetOeffnen(ByVal setname As String) As frmBackup
+        Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
+        start.Show()
+        Application.DoEvents()
+        start.FileListBox1.SelectedItem = setname
+        start.Button2.PerformClick()
+        Application.DoEvents()
+        Return Global.GarvaVio.My.MyProject.Forms.frmBackup
+    End Function
+
+    ' Ein Ereignis, das der Test sonst nicht auslösen kann: "OnClick" (Mausklick auf eine PictureBox oder CheckBox),
+    ' "OnActivated" (das Fenster bekommt den Fokus; ohne Fenstermanager kommt keins).
+    Public Sub Ausloesen(ByVal c As Control, ByVal methode As String)
+        c.GetType().GetMethod(methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
 End Module
 
 ' Schließt jedes Meldungsfenster (MsgBox), das während eines Tests aufgeht, mit seiner ersten Taste
