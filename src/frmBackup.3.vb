@@ -537,8 +537,7 @@ Partial Public Class frmBackup
         Dim linecount As Integer
         Dim item As String
         Dim results() As String
-        ' Unlike the other ListView handlers, the entry is read and rewritten before the
-        ' item-count check.
+        If ListView1.SelectedItems.Count = 0 Then Exit Sub
         index = ListView1.SelectedItems(0).Index
         linecount = index + 1
         Dim auslesen_3 As StreamReader = New StreamReader(Label8.Text)

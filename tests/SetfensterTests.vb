@@ -44,4 +44,25 @@ Public Class SetfensterTests
         End Try
     End Sub
 
+    ' Wird die Auswahl leer (Zeile gelöscht, Klick ins Leere), bleibt jede Zeile, wie sie war.
+    <Fact>
+    Public Sub LeereAuswahlLaesstDieZeilenStehen()
+        Dim q As String = Path.GetTempPath()
+        Dim datei As String = Path.Combine(Ordner, "Backupset_Issue24.set")
+        Dim zeilen() As String = {"---->;" & q & ";" & q & ";True", "----> x;" & q & ";" & q & ";True"}
+        File.WriteAllLines(datei, zeilen)
+        Try
+            Using m As New MeldungsFaenger
+                Dim fenster As frmBackup = SetOeffnen("Backupset_Issue24.set")
+                fenster.ListView1.Items(1).Selected = True
+                fenster.ListView1.Items(1).Selected = False
+                Application.DoEvents()
+            End Using
+            Assert.Equal(zeilen, File.ReadAllLines(datei))
+        Finally
+            FensterSchliessen()
+            Loeschen("*Backupset_Issue24*")
+        End Try
+    End Sub
+
 End Class
