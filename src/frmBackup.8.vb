@@ -31,6 +31,7 @@ Partial Public Class frmBackup
         If ToolStripComboBox1.Text = "" Or ToolStripComboBox1.Text = "Backupset auswählen..." Then
             Exit Sub
         End If
+        frmStartmenu.Label3.Text = DateiPath1
         Me.Show()
         Label2.Text = DateiPath2
         Label6.Text = ToolStripComboBox1.Text
@@ -134,6 +135,7 @@ Partial Public Class frmBackup
                 Exit Sub
         End Select
 
+        frmStartmenu.Label3.Text = DateiPath1
         Me.Show()
         Label2.Text = DateiPath2
         Label6.Text = ToolStripComboBox2.Text

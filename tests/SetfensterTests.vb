@@ -65,4 +65,27 @@ Public Class SetfensterTests
         End Try
     End Sub
 
+    ' Das im Tray des Setfensters gewählte Set bleibt das Set des Fensters, auch nach Verbergen und Zeigen.
+    <Fact>
+    Public Sub SetAusDemTrayBleibtNachDemVerbergen()
+        Dim q As String = Path.GetTempPath()
+        File.WriteAllText(Path.Combine(Ordner, "Backupset_Issue25a.set"), "---->;" & q & ";" & q & ";True")
+        File.WriteAllText(Path.Combine(Ordner, "Backupset_Issue25b.set"), "----> x;" & q & ";" & q & ";True")
+        Try
+            Using m As New MeldungsFaenger
+                Dim fenster As frmBackup = SetOeffnen("Backupset_Issue25a.set")
+                fenster.Hide()
+                fenster.ToolStripComboBox1.SelectedItem = "Backupset_Issue25b.set"
+                fenster.Hide()
+                fenster.Show()
+                Application.DoEvents()
+                Assert.EndsWith("Backupset_Issue25b.set", fenster.Label8.Text)
+                Assert.Equal(q & " ----> x " & q, fenster.ListView1.Items(0).Text)
+            End Using
+        Finally
+            FensterSchliessen()
+            Loeschen("*Backupset_Issue25*")
+        End Try
+    End Sub
+
 End Class
