@@ -40,4 +40,37 @@ Public Class StartmenuTests
         End Try
     End Sub
 
+    ' "Neues Backupset...": der Name aus der InputBox gibt Set- und Config-Datei, die Liste zeigt das Set, frmBackup öffnet es;
+    ' ohne Namen entsteht nichts.
+    <Fact>
+    Public Sub NeuesBackupsetWirdAngelegtUndGeoeffnet()
+        Try
+            Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
+            start.Show()
+            Application.DoEvents()
+            Using m As New MeldungsFaenger With {.Eingabe = "Issue26"}
+                start.Button1.PerformClick()
+                Application.DoEvents()
+                Dim name As String = Path.GetFileName(Directory.GetFiles(Ordner, "Backupset_Issue26_*_Uhr_*.set").Single())
+                Assert.Equal("", File.ReadAllText(Path.Combine(Ordner, name)))
+                Assert.Equal(33, File.ReadAllLines(Path.Combine(Ordner, "Config_" & name)).Length)
+                Assert.StartsWith("Dateien wurden an diesem Ort erfolgreich gespeichert.", m.Texte.Single())
+                Assert.Contains(name, start.FileListBox1.Items.Cast(Of String)())
+                Dim fenster As frmBackup = Global.GarvaVio.My.MyProject.Forms.frmBackup
+                Assert.True(fenster.Visible)
+                Assert.Equal(name, fenster.Label6.Text)
+                Dim dateien As Integer = Directory.GetFiles(Ordner).Length
+                m.Eingabe = ""
+                start.Show()
+                start.Button1.PerformClick()
+                Application.DoEvents()
+                Assert.StartsWith("Sie haben keinen Backupsetnamen eingegeben", m.Texte.Last())
+                Assert.Equal(dateien, Directory.GetFiles(Ordner).Length)
+            End Using
+        Finally
+            FensterSchliessen()
+            Loeschen("*Backupset_Issue26*")
+        End Try
+    End Sub
+
 End Class

@@ -55,11 +55,13 @@ Public Module TestHilfe
 End Module
 
 ' Schließt jedes Meldungsfenster (MsgBox), das während eines Tests aufgeht, mit seiner ersten Taste
-' und merkt sich dessen Text; sonst hält ein modales Fenster den Lauf an.
+' und merkt sich dessen Text; sonst hält ein modales Fenster den Lauf an. Eine InputBox (unter Mono
+' ein schlichtes Form mit Textfeld) bekommt Eingabe und wird mit OK geschlossen.
 Public Class MeldungsFaenger
     Implements IDisposable
 
     Public ReadOnly Texte As New List(Of String)
+    Public Eingabe As String = ""
     Private WithEvents Uhr As New Timer With {.Interval = 200}
 
     Public Sub New()
@@ -73,6 +75,10 @@ Public Class MeldungsFaenger
                 Texte.Add(CStr(text))
                 f.DialogResult = DialogResult.OK
                 f.Close()
+                Exit For
+            ElseIf f.GetType() Is GetType(Form) AndAlso f.Modal Then
+                f.Controls.OfType(Of TextBox)().First().Text = Eingabe
+                f.DialogResult = DialogResult.OK
                 Exit For
             End If
         Next
