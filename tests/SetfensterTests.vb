@@ -4,7 +4,7 @@ Imports System.IO
 Public Class SetfensterTests
 
     <Fact>
-    Public Sub HaekchenEinerNichtGewaehltenZeileSchreibtNurDiese()
+    Public Sub HaekchenUndAuswahlSchreibenNurDieGeaenderteZeile()
         Dim q As String = Path.GetTempPath()
         Dim datei As String = Path.Combine(Ordner, "Backupset_Issue13.set")
         File.WriteAllLines(datei, {"---->;" & q & ";" & q & ";True", "----> x;" & q & ";" & q & ";True"})
@@ -13,6 +13,8 @@ Public Class SetfensterTests
                 Dim fenster As frmBackup = SetOeffnen("Backupset_Issue13.set")
                 fenster.ListView1.Items(0).Selected = True
                 fenster.ListView1.Items(1).Checked = False
+                ' Wird die Auswahl leer (Zeile gelöscht, Klick ins Leere), bleibt jede Zeile, wie sie war.
+                fenster.ListView1.Items(0).Selected = False
                 Application.DoEvents()
             End Using
             Assert.Equal({"---->;" & q & ";" & q & ";True", "----> x;" & q & ";" & q & ";False"}, File.ReadAllLines(datei))
@@ -41,27 +43,6 @@ Public Class SetfensterTests
         Finally
             FensterSchliessen()
             Loeschen("*Backupset_Issue19*")
-        End Try
-    End Sub
-
-    ' Wird die Auswahl leer (Zeile gelöscht, Klick ins Leere), bleibt jede Zeile, wie sie war.
-    <Fact>
-    Public Sub LeereAuswahlLaesstDieZeilenStehen()
-        Dim q As String = Path.GetTempPath()
-        Dim datei As String = Path.Combine(Ordner, "Backupset_Issue24.set")
-        Dim zeilen() As String = {"---->;" & q & ";" & q & ";True", "----> x;" & q & ";" & q & ";True"}
-        File.WriteAllLines(datei, zeilen)
-        Try
-            Using m As New MeldungsFaenger
-                Dim fenster As frmBackup = SetOeffnen("Backupset_Issue24.set")
-                fenster.ListView1.Items(1).Selected = True
-                fenster.ListView1.Items(1).Selected = False
-                Application.DoEvents()
-            End Using
-            Assert.Equal(zeilen, File.ReadAllLines(datei))
-        Finally
-            FensterSchliessen()
-            Loeschen("*Backupset_Issue24*")
         End Try
     End Sub
 
