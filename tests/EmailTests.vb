@@ -21,13 +21,7 @@ Public Class EmailTests
     ' Backupset im Startfenster auswählen und öffnen, dann frmEmail so öffnen wie der Menüeintrag
     ' "Emaileinstellung für aktuelles Backupset" (der Menüeintrag liegt hinter der Lizenzprüfung).
     Private Function EmailFenster(ByVal backupset As String) As frmEmail
-        Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
-        start.Show()
-        Application.DoEvents()
-        start.FileListBox1.SelectedItem = backupset
-        start.Button2.PerformClick()
-        Application.DoEvents()
-        Dim backup As frmBackup = Global.GarvaVio.My.MyProject.Forms.frmBackup
+        Dim backup As frmBackup = SetOeffnen(backupset)
         backup.ConfigBackupRead()
         backup.Visible = False
         Dim email As frmEmail = Global.GarvaVio.My.MyProject.Forms.frmEmail

@@ -57,15 +57,10 @@ Public Class ReaderTests
     ' Öffnet das Set im Startfenster (wie "Backupset starten...") und dann das Archivfenster, wie es
     ' frmBackups Menü "Archiveinstellung (ZIP)" tut (das Menü ist in der Demo verborgen).
     Private Shared Function ArchivfensterOeffnen(ByVal setname As String) As frmArchiv
-        Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
-        start.Show()
-        Application.DoEvents()
-        start.FileListBox1.SelectedItem = setname
-        start.Button2.PerformClick()
-        Application.DoEvents()
+        Dim backup As frmBackup = SetOeffnen(setname)
         Dim archiv As frmArchiv = Global.GarvaVio.My.MyProject.Forms.frmArchiv
         archiv.Show()
-        Global.GarvaVio.My.MyProject.Forms.frmBackup.Visible = False
+        backup.Visible = False
         Application.DoEvents()
         Return archiv
     End Function
