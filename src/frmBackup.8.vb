@@ -32,6 +32,7 @@ Partial Public Class frmBackup
             Exit Sub
         End If
         frmStartmenu.Label3.Text = DateiPath1
+        frmStartmenu.Label4.Text = ToolStripComboBox1.Text
         Me.Show()
         Label2.Text = DateiPath2
         Label6.Text = ToolStripComboBox1.Text
@@ -136,6 +137,7 @@ Partial Public Class frmBackup
         End Select
 
         frmStartmenu.Label3.Text = DateiPath1
+        frmStartmenu.Label4.Text = ToolStripComboBox2.Text
         Me.Show()
         Label2.Text = DateiPath2
         Label6.Text = ToolStripComboBox2.Text

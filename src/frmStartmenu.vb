@@ -95,8 +95,8 @@ Partial Public Class frmStartmenu
     End Sub
 
     ''' <summary>
-    ''' Deletes every file that belongs to the selected set. An empty Label3 means nothing is
-    ''' selected, so nothing is deleted.
+    ''' Deletes every file that belongs to the set in Label3 (its path) and Label4 (its name). An
+    ''' empty Label3 means nothing is selected, so nothing is deleted.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
         'Backupset löschen, alle Dateien vom Backupset löschen
@@ -106,16 +106,16 @@ Partial Public Class frmStartmenu
         Else
 
             Dim Filename7 As String
-            Filename7 = IO.Path.GetFileNameWithoutExtension(FileListBox1.FileName)
+            Filename7 = IO.Path.GetFileNameWithoutExtension(Label4.Text)
             If System.IO.File.Exists(Label3.Text) Then
                 'Backupset löschen
                 System.IO.File.Delete(Label3.Text)
             End If
             ' Config_ takes the full file name with ".set". log_, Archiv_ and Filter_ take the
             ' name without its extension.
-            If System.IO.File.Exists(FileListBox1.Path + "\" + "Config_" + FileListBox1.FileName) Then
+            If System.IO.File.Exists(FileListBox1.Path + "\" + "Config_" + Label4.Text) Then
                 'Config löschen
-                System.IO.File.Delete(FileListBox1.Path + "\" + "Config_" + FileListBox1.FileName)
+                System.IO.File.Delete(FileListBox1.Path + "\" + "Config_" + Label4.Text)
             End If
             If System.IO.File.Exists(FileListBox1.Path + "\" + "log_" + Filename7 + ".txt") Then
                 'Logdatei löschen
@@ -461,14 +461,14 @@ Partial Public Class frmStartmenu
         Else
 
             Dim Filename7 As String
-            Filename7 = IO.Path.GetFileNameWithoutExtension(FileListBox1.FileName)
+            Filename7 = IO.Path.GetFileNameWithoutExtension(Label4.Text)
             If System.IO.File.Exists(Label3.Text) Then
                 'Backupset löschen
                 System.IO.File.Delete(Label3.Text)
             End If
-            If System.IO.File.Exists(FileListBox1.Path + "\" + "Config_" + FileListBox1.FileName) Then
+            If System.IO.File.Exists(FileListBox1.Path + "\" + "Config_" + Label4.Text) Then
                 'Config löschen
-                System.IO.File.Delete(FileListBox1.Path + "\" + "Config_" + FileListBox1.FileName)
+                System.IO.File.Delete(FileListBox1.Path + "\" + "Config_" + Label4.Text)
             End If
             If System.IO.File.Exists(FileListBox1.Path + "\" + "log_" + Filename7 + ".txt") Then
                 'Logdatei löschen

@@ -3,24 +3,34 @@ Imports System.IO
 
 Public Class FensterTests
 
-    ' "Backupset löschen" im Startfenster: .set, Config_ und Filter_ des markierten Sets gehen, die Liste zeigt es nicht mehr.
+    ' "Backupset löschen" im Startfenster: zuerst das im Tray des Setfensters gewählte Set (#29), dann das markierte;
+    ' .set, Config_, log_, Archiv_ und Filter_ gehen, die Liste zeigt es nicht mehr.
     <Fact>
     Public Sub BackupsetLoeschenEntferntSeineDateien()
-        For Each n As String In {"Backupset_Loeschen1.set", "Config_Backupset_Loeschen1.set", "Filter_Backupset_Loeschen1.set"}
+        Dim set1 As String() = {"Backupset_Loeschen1.set", "Filter_Backupset_Loeschen1.set", "log_Backupset_Loeschen1.txt", "Archiv_Backupset_Loeschen1.set", "Config_Backupset_Loeschen1.set"}
+        Dim set2 As String() = {"Backupset_Loeschen2.set", "log_Backupset_Loeschen2.txt", "Config_Backupset_Loeschen2.set"}
+        For Each n As String In {set1(0), set1(1), set1(2), set2(0), set2(1)}
             File.WriteAllText(Path.Combine(Ordner, n), "")
         Next
+        File.WriteAllLines(Path.Combine(Ordner, set1(3)), {"False", "", "False"})
+        ReaderTests.ConfigSchreiben(set1(0))
+        ReaderTests.ConfigSchreiben(set2(0))
         Try
             Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
+            SetOeffnen(set1(0)).ToolStripComboBox1.SelectedItem = set2(0)
             start.Show()
-            Application.DoEvents()
-            start.FileListBox1.SelectedItem = "Backupset_Loeschen1.set"
+            Assert.Equal(set2(0), start.Label4.Text)
+            start.Button3.PerformClick()
+            Assert.Equal({False, False, False}, set2.Select(Function(n) File.Exists(Path.Combine(Ordner, n))))
+            Assert.Equal({True, True, True, True, True}, set1.Select(Function(n) File.Exists(Path.Combine(Ordner, n))))
+            start.FileListBox1.SelectedItem = set1(0)
             start.Button3.PerformClick()
             Application.DoEvents()
-            Assert.Empty(Directory.GetFiles(Ordner, "*Backupset_Loeschen1*"))
+            Assert.Equal({False, False, False, False, False}, set1.Select(Function(n) File.Exists(Path.Combine(Ordner, n))))
             Assert.DoesNotContain("Backupset_Loeschen1.set", start.FileListBox1.Items.Cast(Of String)())
         Finally
             FensterSchliessen()
-            Loeschen("*Backupset_Loeschen1*")
+            Loeschen("*Backupset_Loeschen*")
         End Try
     End Sub
 
