@@ -323,9 +323,10 @@ Partial Module Module1
                                         ' the File.Delete before it is what makes room.
                                         ' RemoveWriteProtection on the same path has to come
                                         ' before the delete, because File.Delete throws
-                                        ' UnauthorizedAccessException on a read-only file. If the
-                                        ' copy then fails, the old target is already deleted and
-                                        ' the error handler ends this call.
+                                        ' UnauthorizedAccessException on a read-only file.
+                                        ' File.OpenRead makes a source that cannot be read fail
+                                        ' before the old target is deleted.
+                                        File.OpenRead(FileItem.FullName.ToString).Close()
                                         RemoveWriteProtection(Ziel & "\" & FileItem.Name.ToString)
                                         File.Delete(Ziel & "\" & FileItem.Name.ToString)
                                         File.Copy(FileItem.FullName.ToString, Ziel & "\" & FileItem.Name.ToString, Ueberschreiben)
@@ -423,6 +424,7 @@ Partial Module Module1
                                             ' protection, delete, then copy with Ueberschreiben
                                             ' False. Swapping these steps makes the delete or the
                                             ' copy fail.
+                                            File.OpenRead(FileItem.FullName.ToString).Close()
                                             RemoveWriteProtection(Ziel & "\" & FileItem.Name.ToString)
                                             File.Delete(Ziel & "\" & FileItem.Name.ToString)
                                             File.Copy(FileItem.FullName.ToString, Ziel & "\" & FileItem.Name.ToString, Ueberschreiben)
@@ -479,6 +481,7 @@ Partial Module Module1
                                     Else
                                         ' Delete before copy for the same reason as under option
                                         ' 25: the copy is done with Ueberschreiben False.
+                                        File.OpenRead(FileItem.FullName.ToString).Close()
                                         RemoveWriteProtection(Ziel & "\" & FileItem.Name.ToString)
                                         File.Delete(Ziel & "\" & FileItem.Name.ToString)
                                         File.Copy(FileItem.FullName.ToString, Ziel & "\" & FileItem.Name.ToString, Ueberschreiben)
@@ -576,6 +579,7 @@ Partial Module Module1
                                             ' The same protection, delete and copy order applies
                                             ' here; a failure after the delete leaves no target
                                             ' file.
+                                            File.OpenRead(FileItem.FullName.ToString).Close()
                                             RemoveWriteProtection(Ziel & "\" & FileItem.Name.ToString)
                                             File.Delete(Ziel & "\" & FileItem.Name.ToString)
                                             File.Copy(FileItem.FullName.ToString, Ziel & "\" & FileItem.Name.ToString, Ueberschreiben)
@@ -625,6 +629,7 @@ Partial Module Module1
                                     ' Under option 27 this runs on every run for every existing
                                     ' file outside the filters, so each run rewrites the whole
                                     ' matching tree.
+                                    File.OpenRead(FileItem.FullName.ToString).Close()
                                     RemoveWriteProtection(Ziel & "\" & FileItem.Name.ToString)
                                     File.Delete(Ziel & "\" & FileItem.Name.ToString)
                                     File.Copy(FileItem.FullName.ToString, Ziel & "\" & FileItem.Name.ToString, Ueberschreiben)
@@ -711,6 +716,7 @@ Partial Module Module1
                                     Else
                                         ' The order rule again: protection first, then delete,
                                         ' then the copy with Ueberschreiben False.
+                                        File.OpenRead(FileItem.FullName.ToString).Close()
                                         RemoveWriteProtection(Ziel & "\" & FileItem.Name.ToString)
                                         File.Delete(Ziel & "\" & FileItem.Name.ToString)
                                         File.Copy(FileItem.FullName.ToString, Ziel & "\" & FileItem.Name.ToString, Ueberschreiben)
@@ -812,6 +818,7 @@ Partial Module Module1
                             Else
                                 ' Delete before copy is required here too, because Ueberschreiben
                                 ' is False on this path.
+                                File.OpenRead(FileItem.FullName.ToString).Close()
                                 RemoveWriteProtection(Ziel & "\" & FileItem.Name.ToString)
                                 File.Delete(Ziel & "\" & FileItem.Name.ToString)
                                 File.Copy(FileItem.FullName.ToString, Ziel & "\" & FileItem.Name.ToString, Ueberschreiben)
@@ -837,6 +844,7 @@ Partial Module Module1
                             Else
                                 ' This is the same protection, delete and copy sequence, counted
                                 ' in zählerDateienÜberschrieben.
+                                File.OpenRead(FileItem.FullName.ToString).Close()
                                 RemoveWriteProtection(Ziel & "\" & FileItem.Name.ToString)
                                 File.Delete(Ziel & "\" & FileItem.Name.ToString)
                                 File.Copy(FileItem.FullName.ToString, Ziel & "\" & FileItem.Name.ToString, Ueberschreiben)
@@ -861,6 +869,7 @@ Partial Module Module1
                         Else
                             ' Here too the delete is needed because File.Copy is called with
                             ' Ueberschreiben False.
+                            File.OpenRead(FileItem.FullName.ToString).Close()
                             RemoveWriteProtection(Ziel & "\" & FileItem.Name.ToString)
                             File.Delete(Ziel & "\" & FileItem.Name.ToString)
                             File.Copy(FileItem.FullName.ToString, Ziel & "\" & FileItem.Name.ToString, Ueberschreiben)
@@ -882,11 +891,13 @@ Partial Module Module1
                 OrdnerkopiePlaner(DirectoryToCopy.FullName.ToString, Ziel & "\" & DirectoryToCopy.Name.ToString, Ueberschreiben)
             Next
         End If
-        ' Exit Sub keeps the normal path away from the handler label. ende holds no statements, so
-        ' an error ends the call with no message shown and no log entry written. The counters and
-        ' the progress bar keep whatever they had reached before the error.
+        ' Exit Sub keeps the normal path away from the handler label. ende adds the error to
+        ' ListBox4 and the log file and ends the call. The counters and the progress bar keep
+        ' whatever they had reached before the error.
         Exit Sub
 ende:
+        frmStatus.ListBox4.Items.Add("Fehler: " & Err.Description & ": " & Quelle & " " & SyncPfeil & " " & Ziel)
+        datei_schreiben(Application.StartupPath & "\log_" & IO.Path.GetFileNameWithoutExtension(line_1_planer) & ".txt", "Verzeichnis kopieren; Fehler; " & Err.Description & "; " & Quelle & " " & SyncPfeil & " " & Ziel)
     End Sub
 
 
