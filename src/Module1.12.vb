@@ -127,9 +127,8 @@ Partial Module Module1
                             extension = "."
                         End If
 
-                        ' This runs before the filter decision, so files that are exempted and
-                        ' kept also pass through RemoveWriteProtection.
-                        RemoveWriteProtection(File.FullName)
+                        ' Write protection is cleared only in the removal branches below, so
+                        ' files that are exempted and kept stay untouched.
 
                         ' A value of exactly "False" deletes files permanently, and any other
                         ' value sends them to the recycle bin. Both sub-branches use the same
@@ -460,6 +459,7 @@ Partial Module Module1
                                 frmStatus.Text = "Statusfenster -> " & zählerVerzeichnis & " Verz. kopiert. " & zählerDateien & " Dat. kopiert. " & zählerVerzeichnisBereinigung & " Verz. bereinigt. " & zählerDateienBereinigung & " Dat. bereinigt. " & zählerDateienÜberschrieben & " Dat. übers."
                             Else
                                 'Dateiname löschen und die Datei in den Papierkorb verschieben
+                                RemoveWriteProtection(File.FullName)
                                 My.Computer.FileSystem.DeleteFile(File.FullName.ToString, UIOption.OnlyErrorDialogs, RecycleOption.SendToRecycleBin)
 
                                 ' DeleteFile with OnlyErrorDialogs can show a dialog when the move
