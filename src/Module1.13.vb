@@ -294,6 +294,7 @@ Partial Module Module1
             End Using
         Catch exc1 As Exception
             Console.Error.WriteLine("exception: {0}", exc1.ToString())
+            Exit Sub
         End Try
 
         Dim DeleteFile As String
@@ -339,6 +340,7 @@ foundError2:
             End Using
         Catch exc1 As Exception
             Console.Error.WriteLine("exception: {0}", exc1.ToString())
+            Exit Sub
         End Try
 
         Dim DeleteFile As String
@@ -422,7 +424,7 @@ foundError2:
                 sepZeile = IO.File.ReadAllLines(sDateiRead)
 
                 For X As Integer = 0 To UBound(sepZeile)
-                    strZeile = Split(sepZeile(X), ";")
+                    strZeile = Split(sepZeile(X) & ";;;;;;;", ";")
 
                     Lv.Items.Add(CStr(X))
                     Lv.Items(Lv.Items.Count - 1).SubItems.Add(strZeile(0))
@@ -447,7 +449,7 @@ foundError2:
         If (System.IO.Directory.Exists(directoryPath) = True) Then
 
             If (recursiv = False And deleteFiles = False) Then
-                System.IO.Directory.Delete(directoryPath, False)
+                If System.IO.Directory.GetFileSystemEntries(directoryPath).Length = 0 Then System.IO.Directory.Delete(directoryPath, False)
 
                 If (System.IO.Directory.Exists(directoryPath) = True) Then
                     errCode = _operationDirNotEmpty
@@ -495,7 +497,7 @@ foundError2:
                     Next
 
                     ' Delete only files and not dirs
-                    System.IO.Directory.Delete(directoryPath, False)
+                    If System.IO.Directory.GetFileSystemEntries(directoryPath).Length = 0 Then System.IO.Directory.Delete(directoryPath, False)
 
                     If (System.IO.Directory.Exists(directoryPath) = True) Then
                         errCode = _operationDirNotEmpty
@@ -525,6 +527,7 @@ foundError2:
         Ausgabe.IconLocation = Datei & ",0"
         Ausgabe.WorkingDirectory = Arbeitsordner
         Ausgabe.Save()
+        Return Ausgabe
 
     End Function
 
