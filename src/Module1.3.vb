@@ -105,9 +105,10 @@ Partial Module Module1
             ' last line without a line break.
             While oStreamReader.Peek() > -1
                 zeile = oStreamReader.ReadLine()
-                ' Every line needs at least four fields. A blank or shorter line makes
-                ' zeile_array(3) throw IndexOutOfRangeException, which ends the whole run.
+                ' Every line needs at least four fields. A blank or shorter line is skipped
+                ' and gets no list entry.
                 zeile_array = Split(zeile, ";", , CompareMethod.Text)
+                If zeile_array.Length < 4 Then Continue While
                 ' The list entry reads "source arrow target", matching the order shown in the log
                 ' lines.
                 Dim ListViewItem As New ListViewItem(zeile_array(1) & " " & zeile_array(0) & " " & zeile_array(2))
@@ -321,7 +322,7 @@ Partial Module Module1
             oStreamReader.Close()
         Finally
             ' Runs also when a line throws, so the job file is not left open.
-            oStreamReader.Close()
+            If oStreamReader IsNot Nothing Then oStreamReader.Close()
         End Try
         ' Forces the overall bar to full, whatever value the copy routines left in it.
         frmStatus.ProgressBar2.Value = frmStatus.ProgressBar2.Maximum
@@ -332,15 +333,16 @@ Partial Module Module1
 
         jetztzeit2 = (Format(Date.Now, "HH:mm:ss"))
         jetzdatum2 = (Format(Date.Now, "dd.MM.yyyy"))
-        ' Both strings are parsed back with the current culture, and the resolution is whole
-        ' seconds. For example, a start of 10:00:00 and an end of 10:12:30 gives 750 seconds.
-        datDiff4 = DateDiff("s", jetztdatum & " " & Jetztzeit, jetzdatum2 & " " & jetztzeit2)
+        ' Both strings are parsed back with the same pattern they were formatted with, and the
+        ' resolution is whole seconds. For example, a start of 10:00:00 and an end of 10:12:30
+        ' gives 750 seconds.
+        datDiff4 = DateDiff("s", Date.ParseExact(jetztdatum & " " & Jetztzeit, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), Date.ParseExact(jetzdatum2 & " " & jetztzeit2, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
         total_seconds = datDiff4 & " " & "Sekunden"
         ' Above 600 seconds the run time is shown in minutes. DateDiff "n" counts minute
         ' boundaries crossed and does not round. From 10:00:59 to 10:11:00 is 601 seconds, which
         ' reports 11 "Minuten".
         If datDiff4 > 600 Then
-            datDiff4 = DateDiff("n", jetztdatum & " " & Jetztzeit, jetzdatum2 & " " & jetztzeit2)
+            datDiff4 = DateDiff("n", Date.ParseExact(jetztdatum & " " & Jetztzeit, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), Date.ParseExact(jetzdatum2 & " " & jetztzeit2, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
             total_seconds = datDiff4 & " " & "Minuten"
         End If
 
