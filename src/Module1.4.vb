@@ -89,10 +89,9 @@ Partial Module Module1
             Do While LesenDatei.Peek() > -1
                 zeile = LesenDatei.ReadLine ' Text bis zum Zeilenende-Zeichen aus Datei einlesen
                 ' Every line needs at least four fields: arrow;source;target;enabled. A blank or
-                ' shorter line throws an index error here or at the flag check. The Try has no
-                ' Catch, so the error leaves the method before the report, the history entry and
-                ' the mails are written.
+                ' shorter line is skipped and adds no item to the list.
                 Datenfelder = Split(zeile, ";")
+                If Datenfelder.Length < 4 Then Continue Do
                 Dim liste As New ListViewItem(Datenfelder(1) + " " + Datenfelder(0) + " " + Datenfelder(2))
                 ' The variable is overwritten for every line, so after the loop it holds the
                 ' target of the last line in the file.
@@ -302,7 +301,7 @@ Partial Module Module1
             Loop
             LesenDatei.Close()
         Finally
-            LesenDatei.Close()
+            If LesenDatei IsNot Nothing Then LesenDatei.Close()
         End Try
 
         ' The overall bar is set to full after the loop whatever the helpers left in it.
