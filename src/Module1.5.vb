@@ -393,7 +393,7 @@ Partial Module Module1
         Finally
             ' Finally closes the reader even when a line throws. After a normal pass the reader
             ' was already closed above, and closing a StreamReader a second time has no effect.
-            file1.Close()
+            If file1 IsNot Nothing Then file1.Close()
         End Try
 
         ' The overall bar is set to full at the end, whatever the copy calls left it at.
@@ -475,7 +475,7 @@ Partial Module Module1
         'Schreiben in Verlaufsdatei
         Call sync_verlauf_Write()
         ' One line per run is appended to sync_verlauf.txt in the program folder.
-        datei_schreiben(Windows.Forms.Application.StartupPath & "\sync_verlauf.txt", "Backupsetname (" & line_1_planer & "); Synchronisationstyp (Aufgabenplanung); Synchronisation gestartet datum / Uhrzeit (" & zeit & " / " & datum & "); Synchronisationsdauer (" & dateDiffSyncEnd & "); Verzeichnis kopiert / Gelöscht-Bereinigt (" & zählerVerzeichnis & " / " & zählerVerzeichnisBereinigung & "); Datei Kopiert / Gelöscht-Bereinigt (" & zählerDateien & " / " & zählerDateienBereinigung & "); Verzeichnis-Filter Verzeichnisse nicht Kopiert / nicht Gelöscht-Bereinigt (" & zählerVerzeichnisFilter & " / " & zählerVerzeichnisBereinigungFilter & "); Verzeichnis-Filter od.und Datei-Dateierweiterung-Filter Datei nicht Kopiert / nicht Gelöscht-Bereinigt (" & zählerDateienFilter & " / " & zählerVerzeichnisBereinigungFilter & ")")
+        datei_schreiben(Windows.Forms.Application.StartupPath & "\sync_verlauf.txt", "Backupsetname (" & line_1_planer & "); Synchronisationstyp (Aufgabenplanung); Synchronisation gestartet datum / Uhrzeit (" & zeit & " / " & datum & "); Synchronisationsdauer (" & dateDiffSyncEnd & "); Verzeichnis kopiert / Gelöscht-Bereinigt (" & zählerVerzeichnis & " / " & zählerVerzeichnisBereinigung & "); Datei Kopiert / Gelöscht-Bereinigt (" & zählerDateien & " / " & zählerDateienBereinigung & "); Verzeichnis-Filter Verzeichnisse nicht Kopiert / nicht Gelöscht-Bereinigt (" & zählerVerzeichnisFilter & " / " & zählerVerzeichnisBereinigungFilter & "); Verzeichnis-Filter od.und Datei-Dateierweiterung-Filter Datei nicht Kopiert / nicht Gelöscht-Bereinigt (" & zählerDateienFilter & " / " & zählerDateienBereinigungFilter & ")")
 
 
         'Sicherstellen dass logdatei vorhanden
