@@ -358,7 +358,7 @@ Partial Module Module1
         Finally
             'Selbst wenn eine subroutine ein Error retouniert wird der Reader sicher geschlossen
             'durch den finally block
-            StreamReader.Close()
+            If StreamReader IsNot Nothing Then StreamReader.Close()
         End Try
 
         'Synchronisation_____________________________________________________________________________________________________________________________/ Ende
