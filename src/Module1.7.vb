@@ -142,7 +142,7 @@ Partial Module Module1
                                 ' outcome is logged.
                                 frmProgress.Show()
                                 frmProgress.Label1.Text = frmProgress.Label1.Text & " Die Archivdatei (" & ZipPackDestinationFile & ") wird jetzt in das Ziellaufwerk extrahiert: (" & strSplit(2) & ")"
-                                frmProgress.Text = frmProgress.Label1.Text & " Die Archivdatei (" & ZipPackDestinationFile & ") wird jetzt in das Ziellaufwerk extrahiert: (" & strSplit(2) & ")"
+                                frmProgress.Text = frmProgress.Label1.Text
                                 frmProgress.Height = 25
                                 frmProgress.Width = 1000
                                 frmProgress.Left = 0
@@ -281,7 +281,7 @@ Partial Module Module1
                                         ' closed at 230 after ZipPack_module returns.
                                         frmProgress.Show()
                                         frmProgress.Label1.Text = frmProgress.Label1.Text & " Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" & ZipPackDirectoryPath & ")  wird jetzt in die Archivdatei  (" & ZipPackDestinationFile & ")  verpackt."
-                                        frmProgress.Text = frmProgress.Label1.Text & " Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" & ZipPackDirectoryPath & ")  wird jetzt in die Archivdatei  (" & ZipPackDestinationFile & ")  verpackt."
+                                        frmProgress.Text = frmProgress.Label1.Text
                                         frmProgress.Height = 25
                                         frmProgress.Width = 1000
                                         frmProgress.Left = 0
@@ -348,7 +348,7 @@ Partial Module Module1
             MyStreamReader.Close()
 
         Finally
-            MyStreamReader.Close()
+            If MyStreamReader IsNot Nothing Then MyStreamReader.Close()
         End Try
         frmStatus.ProgressBar2.Value = frmStatus.ProgressBar2.Maximum
         frmStatus.LabelAnzVerzKopiert.Text = zählerVerzeichnis
@@ -360,16 +360,16 @@ Partial Module Module1
         Dim EndedatumFE As String = Format(Date.Now(), "dd.MM.yyyy")
         Dim Zeitdifferenz As Long
         Dim Synchronisationsdauer As String
-        ' Both ends are rebuilt as "dd.MM.yyyy HH:mm:ss" strings and converted back to dates under
-        ' the current culture, so the resolution is whole seconds. Including the date keeps a run
+        ' Both ends are rebuilt as "dd.MM.yyyy HH:mm:ss" strings and parsed back to dates with that
+        ' same pattern, so the resolution is whole seconds. Including the date keeps a run
         ' across midnight positive: 23:59:50 to 00:00:10 gives 20 seconds.
-        Zeitdifferenz = DateDiff("s", aktuellesStartdatum & " " & aktuelleZeit, EndedatumFE & " " & EndezeitFE)
+        Zeitdifferenz = DateDiff("s", DateTime.ParseExact(aktuellesStartdatum & " " & aktuelleZeit, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), DateTime.ParseExact(EndedatumFE & " " & EndezeitFE, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
         Synchronisationsdauer = CStr(Zeitdifferenz) & " Sekunden"
         If Zeitdifferenz > 600 Then
             ' DateDiff with "n" counts minute boundaries crossed rather than rounding elapsed
             ' time. From 10:00:50 to 10:11:10 is 620 seconds, which is over the 600 limit, and it
             ' reports "11 Minuten".
-            Zeitdifferenz = DateDiff("n", aktuellesStartdatum & " " & aktuelleZeit, EndedatumFE & " " & EndezeitFE)
+            Zeitdifferenz = DateDiff("n", DateTime.ParseExact(aktuellesStartdatum & " " & aktuelleZeit, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), DateTime.ParseExact(EndedatumFE & " " & EndezeitFE, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
             Synchronisationsdauer = CStr(Zeitdifferenz) & " Minuten"
         End If
 
