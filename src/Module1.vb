@@ -279,7 +279,7 @@ Partial Module Module1
         frmUpdate.ProgressBar1.Value = 20 'Füllt die Progressbar auf den Wert 20
 
         On Error GoTo FEHLER
-        Dim objProxy As New Uri(proxy_url_port)
+        Dim objProxy As Uri = If(String.IsNullOrEmpty(proxy_url_port), Nothing, New Uri(proxy_url_port))
 
         If frmUpdate.CheckBox1.Checked = True Then
             System.Net.GlobalProxySelection.Select = New System.Net.WebProxy(objProxy)
@@ -300,7 +300,7 @@ Partial Module Module1
         frmUpdate.ProgressBar1.Value = 60 'Füllt die Progressbar auf den Wert 60
 
         ''Set proxy on the request object
-        objWebRequest.Proxy.GetProxy(objProxy)
+        If objProxy IsNot Nothing Then objWebRequest.Proxy.GetProxy(objProxy)
         objWebRequest.Proxy.Credentials = New System.Net.NetworkCredential(username, password)
 
         'Get response from server
@@ -602,14 +602,18 @@ FEHLER:
         Gateway.EnableSsl = ssl_aktiv
 
         Gateway.Credentials = New System.Net.NetworkCredential(Username, Password)
-        Gateway.Timeout = Convert.ToInt16(Timeout)
+        Gateway.Timeout = Timeout
 
         Gateway.Send(Nachricht)
+        Gateway.Dispose()
+        Nachricht.Dispose()
         frmEinstellung.Button5.ImageIndex = 1
         Exit Sub
 FEHLER:
         MsgBox("Bitte überprüfen Sie die Emaileinstellung. Testemail konnte nicht an ----> " & Empfänger & " gesendet werden.", MsgBoxStyle.Information, "Testemail")
         frmEinstellung.Button5.ImageIndex = 2
+        If Gateway IsNot Nothing Then Gateway.Dispose()
+        If Nachricht IsNot Nothing Then Nachricht.Dispose()
 
     End Sub
 
