@@ -155,10 +155,20 @@ Public NotInheritable Class frmAbout
         Call CallUrl("https://www.vendor.example/pages/startseite/produkte/garvavio.php")
     End Sub
 
+    Private erzeugteIcons(1) As System.Drawing.Icon
+
+    ''' <summary>
+    ''' Each picture of ImageList1 gets its native icon handle once; later clicks reuse it.
+    ''' </summary>
+    Friend Sub SetzeIcon(ByVal Nummer As Integer)
+        If erzeugteIcons(Nummer) Is Nothing Then erzeugteIcons(Nummer) = System.Drawing.Icon.FromHandle(CType(ImageList1.Images(Nummer), System.Drawing.Bitmap).GetHicon)
+        Icon = erzeugteIcons(Nummer)
+    End Sub
+
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Panel1.Visible = True
         Button1.Visible = False
-        Icon = System.Drawing.Icon.FromHandle(CType(ImageList1.Images(1), System.Drawing.Bitmap).GetHicon)
+        SetzeIcon(1)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -186,7 +196,7 @@ Public NotInheritable Class frmAbout
     Private Sub PictureBox3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
         Panel1.Visible = False
         Button1.Visible = True
-        Icon = System.Drawing.Icon.FromHandle(CType(ImageList1.Images(0), System.Drawing.Bitmap).GetHicon)
+        SetzeIcon(0)
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
