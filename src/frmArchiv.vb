@@ -7,6 +7,8 @@ Imports Ionic.Zip
 ''' </summary>
 Public Class frmArchiv
 
+    Private einstellungenGeladen As Boolean = False
+
     ''' <summary>
     ''' Close raises FormClosed, which saves the settings and brings back frmBackup.
     ''' </summary>
@@ -30,9 +32,11 @@ Public Class frmArchiv
 
         Call ArchivDateiWrite()
 
-        Call ChangeLine(Application.StartupPath & "\Archiv_" & LabelBackupsetname.Text, 1, CheckBoxArchiv.Checked)
-        Call ChangeLine(Application.StartupPath & "\Archiv_" & LabelBackupsetname.Text, 2, TextBoxPasswort.Text)
-        Call ChangeLine(Application.StartupPath & "\Archiv_" & LabelBackupsetname.Text, 3, CheckBoxArchivAbout.Checked)
+        If einstellungenGeladen Then
+            Call ChangeLine(Application.StartupPath & "\Archiv_" & LabelBackupsetname.Text, 1, CheckBoxArchiv.Checked)
+            Call ChangeLine(Application.StartupPath & "\Archiv_" & LabelBackupsetname.Text, 2, TextBoxPasswort.Text)
+            Call ChangeLine(Application.StartupPath & "\Archiv_" & LabelBackupsetname.Text, 3, CheckBoxArchivAbout.Checked)
+        End If
 
         frmBackup.Show()
 
@@ -65,6 +69,7 @@ Public Class frmArchiv
             CheckBoxArchiv.Checked = archiv_backupset1
             TextBoxPasswort.Text = archiv_backupset2
             CheckBoxArchivAbout.Checked = archiv_backupset3
+            einstellungenGeladen = True
 
             If CheckBoxArchiv.Checked = True Then
 
