@@ -343,7 +343,7 @@ Partial Public Class frmAufgabenplanung
         ' Every check below uses this single snapshot of the clock.
         str_weekday = Date.Now.ToString("dddd")
 
-        str_planzeit = Date.Now.ToString("hh:mm")
+        str_planzeit = Date.Now.ToString("HH:mm")
         str_systemdate = Date.Now.ToString("dd.mm.yyyy")
         If line_40 = "True" Then
             ' ToString("dddd") follows the current culture, so both the German and the English day
