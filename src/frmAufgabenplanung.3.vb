@@ -135,12 +135,12 @@ Partial Public Class frmAufgabenplanung
 
         If CheckBox1.Checked = True Then
 
-            NotifyIcon1.Icon = System.Drawing.Icon.FromHandle(CType(ImageList1.Images(0), System.Drawing.Bitmap).GetHicon())
+            SetzeTrayIcon(0)
             NotifyIcon1.Text = "Synchronisationsplanung wird ausgeführt..."
 
         Else
 
-            NotifyIcon1.Icon = System.Drawing.Icon.FromHandle(CType(ImageList1.Images(1), System.Drawing.Bitmap).GetHicon())
+            SetzeTrayIcon(1)
             NotifyIcon1.Text = "Synchronisationsplanung wird nicht ausgeführt..."
 
         End If
@@ -206,7 +206,7 @@ Partial Public Class frmAufgabenplanung
 
         CheckBox1.Checked = True
 
-        NotifyIcon1.Icon = System.Drawing.Icon.FromHandle(CType(ImageList1.Images(0), System.Drawing.Bitmap).GetHicon())
+        SetzeTrayIcon(0)
         NotifyIcon1.Text = "Synchronisationsplanung wird ausgeführt..."
 
     End Sub
@@ -224,9 +224,19 @@ Partial Public Class frmAufgabenplanung
 
         CheckBox1.Checked = False
 
-        NotifyIcon1.Icon = System.Drawing.Icon.FromHandle(CType(ImageList1.Images(1), System.Drawing.Bitmap).GetHicon())
+        SetzeTrayIcon(1)
         NotifyIcon1.Text = "Synchronisationsplanung wird nicht ausgeführt..."
 
+    End Sub
+
+    Private erzeugteIcons(1) As System.Drawing.Icon
+
+    ''' <summary>
+    ''' Each picture of ImageList1 gets its native icon handle once; later calls reuse it.
+    ''' </summary>
+    Private Sub SetzeTrayIcon(ByVal Nummer As Integer)
+        If erzeugteIcons(Nummer) Is Nothing Then erzeugteIcons(Nummer) = System.Drawing.Icon.FromHandle(CType(ImageList1.Images(Nummer), System.Drawing.Bitmap).GetHicon())
+        NotifyIcon1.Icon = erzeugteIcons(Nummer)
     End Sub
 
     Private Sub AufgabenplanungAnzeigenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AufgabenplanungAnzeigenToolStripMenuItem.Click
