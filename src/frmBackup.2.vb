@@ -393,6 +393,7 @@ Partial Public Class frmBackup
                                         ' RemoveWriteProtection has to run before the delete. If
                                         ' the copy fails after the delete, the target file no
                                         ' longer exists, and the error ends this call at L0.
+                                        File.OpenRead(datei.FullName.ToString()).Close()
                                         RemoveWriteProtection(Ziel & "\" & datei.Name.ToString())
                                         File.Delete(Ziel & "\" & datei.Name.ToString())
                                         File.Copy(datei.FullName.ToString(), Ziel & "\" & datei.Name.ToString(), Ueberschreiben)
@@ -528,6 +529,7 @@ Partial Public Class frmBackup
                                     LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
                                     datei_schreiben(LogDateipfad_full, "Datei - pagefile.sys; Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist; " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                 Else
+                                    File.OpenRead(datei.FullName.ToString()).Close()
                                     RemoveWriteProtection(Ziel & "\" & datei.Name.ToString())
                                     File.Delete(Ziel & "\" & datei.Name.ToString())
                                     File.Copy(datei.FullName.ToString(), Ziel & "\" & datei.Name.ToString(), Ueberschreiben)
@@ -586,6 +588,7 @@ Partial Public Class frmBackup
                                         LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
                                         datei_schreiben(LogDateipfad_full, "Datei - pagefile.sys; Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist; " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                     Else
+                                        File.OpenRead(datei.FullName.ToString()).Close()
                                         RemoveWriteProtection(Ziel & "\" & datei.Name.ToString())
                                         File.Delete(Ziel & "\" & datei.Name.ToString())
                                         File.Copy(datei.FullName.ToString(), Ziel & "\" & datei.Name.ToString(), Ueberschreiben)
@@ -719,6 +722,7 @@ Partial Public Class frmBackup
                                     LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
                                     datei_schreiben(LogDateipfad_full, "Datei - pagefile.sys; Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist; " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                 Else
+                                    File.OpenRead(datei.FullName.ToString()).Close()
                                     RemoveWriteProtection(Ziel & "\" & datei.Name.ToString())
                                     File.Delete(Ziel & "\" & datei.Name.ToString())
                                     File.Copy(datei.FullName.ToString(), Ziel & "\" & datei.Name.ToString(), Ueberschreiben)
@@ -770,6 +774,7 @@ Partial Public Class frmBackup
                                     LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
                                     datei_schreiben(LogDateipfad_full, "Datei - pagefile.sys; Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist; " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                                 Else
+                                    File.OpenRead(datei.FullName.ToString()).Close()
                                     RemoveWriteProtection(Ziel & "\" & datei.Name.ToString())
                                     File.Delete(Ziel & "\" & datei.Name.ToString())
                                     File.Copy(datei.FullName.ToString(), Ziel & "\" & datei.Name.ToString(), Ueberschreiben)
@@ -884,6 +889,7 @@ Partial Public Class frmBackup
                                 LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
                                 datei_schreiben(LogDateipfad_full, "Datei - pagefile.sys; Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist; " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                             Else
+                                File.OpenRead(datei.FullName.ToString()).Close()
                                 RemoveWriteProtection(Ziel & "\" & datei.Name.ToString())
                                 File.Delete(Ziel & "\" & datei.Name.ToString())
                                 File.Copy(datei.FullName.ToString(), Ziel & "\" & datei.Name.ToString(), Ueberschreiben)
@@ -988,6 +994,7 @@ Partial Public Class frmBackup
                                 ' The delete comes before the copy for the same reason as in the
                                 ' filtered path. RemoveWriteProtection must come first, because
                                 ' File.Delete throws for a read-only file.
+                                File.OpenRead(datei.FullName.ToString()).Close()
                                 RemoveWriteProtection(Ziel & "\" & datei.Name.ToString())
                                 File.Delete(Ziel & "\" & datei.Name.ToString())
                                 File.Copy(datei.FullName.ToString(), Ziel & "\" & datei.Name.ToString(), Ueberschreiben)
@@ -1013,6 +1020,7 @@ Partial Public Class frmBackup
                                 LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
                                 datei_schreiben(LogDateipfad_full, "Datei - pagefile.sys; Datei - pagefile.sys wird nicht kopiert weil es eine Auslagerungsdatei vom System ist; " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                             Else
+                                File.OpenRead(datei.FullName.ToString()).Close()
                                 RemoveWriteProtection(Ziel & "\" & datei.Name.ToString())
                                 File.Delete(Ziel & "\" & datei.Name.ToString())
                                 File.Copy(datei.FullName.ToString(), Ziel & "\" & datei.Name.ToString(), Ueberschreiben)
@@ -1035,6 +1043,7 @@ Partial Public Class frmBackup
                             LogDateipfad_full = Application.StartupPath & "\log_" & logdateiname_tmp & ".txt"
                             datei_schreiben(LogDateipfad_full, "Datei - pagefile.sys; Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist; " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
                         Else
+                            File.OpenRead(datei.FullName.ToString()).Close()
                             RemoveWriteProtection(Ziel & "\" & datei.Name.ToString())
                             File.Delete(Ziel & "\" & datei.Name.ToString())
                             File.Copy(datei.FullName.ToString(), Ziel & "\" & datei.Name.ToString(), Ueberschreiben)
@@ -1060,10 +1069,14 @@ Partial Public Class frmBackup
 
 ' Both On Error GoTo L0 statements jump here, and a normal run falls through to here too. Once an
 ' error jumps here the Sub ends: the remaining files and subfolders of this folder are skipped,
-' nothing is logged for the error, and no Resume is used. Each recursive call has its own handler,
-' so an error inside a subfolder ends only that subfolder's call, and the parent's loop goes on
-' with its next subfolder.
+' the error is added to ListBox4 and the log file, and no Resume is used. Each recursive call has
+' its own handler, so an error inside a subfolder ends only that subfolder's call, and the parent's
+' loop goes on with its next subfolder.
 L0:
+        If Err.Number <> 0 Then
+            frmStatus.ListBox4.Items.Add("Fehler: " & Err.Description & ": " & Quelle & " " & SyncPfeil & " " & Ziel)
+            datei_schreiben(Application.StartupPath & "\log_" & Path.GetFileNameWithoutExtension(Label6.Text) & ".txt", "Verzeichnis kopieren; Fehler; " & Err.Description & "; " & Quelle & " " & SyncPfeil & " " & Ziel)
+        End If
 
 
     End Sub
