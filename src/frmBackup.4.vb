@@ -22,8 +22,10 @@ Partial Public Class frmBackup
 
             Dim index2 As Integer
             Dim lvitem As Integer
+            Dim lviDel As ListViewItem
 
             index2 = ListView1.SelectedItems.Item(0).Index
+            lviDel = ListView1.Items(index2)
             ListView1.Items(index2).Remove()
 
             lvitem = ListView1.Items.Count
@@ -37,6 +39,10 @@ Partial Public Class frmBackup
             Else
                 RemoveLine(Me.Label8.Text, index2 + 1)
             End If
+            If Err.Number <> 0 Then
+                ListView1.Items.Insert(index2, lviDel)
+                MsgBox("Der Synchronisationsauftrag konnte nicht aus der Backupset Datei gelöscht werden.", MsgBoxStyle.Exclamation, "Synchronisationsauftrag löschen")
+            End If
         End If
     End Sub
 
@@ -49,8 +55,10 @@ Partial Public Class frmBackup
 
             Dim index2 As Integer
             Dim lvitem As Integer
+            Dim lviDel As ListViewItem
 
             index2 = ListView1.SelectedItems.Item(0).Index
+            lviDel = ListView1.Items(index2)
             ListView1.Items(index2).Remove()
 
             lvitem = ListView1.Items.Count
@@ -63,6 +71,10 @@ Partial Public Class frmBackup
                 f.Close()
             Else
                 RemoveLine(Me.Label8.Text, index2 + 1)
+            End If
+            If Err.Number <> 0 Then
+                ListView1.Items.Insert(index2, lviDel)
+                MsgBox("Der Synchronisationsauftrag konnte nicht aus der Backupset Datei gelöscht werden.", MsgBoxStyle.Exclamation, "Synchronisationsauftrag löschen")
             End If
         End If
     End Sub
@@ -230,6 +242,7 @@ Partial Public Class frmBackup
             While c.Peek() > -1
                 str = c.ReadLine()
                 Dim daten() As String = Split(str, ";")
+                If daten.Length < 4 Then Continue While
 
                 lvi = New ListViewItem(daten(1) + " " + daten(0) + " " + daten(2))
 
@@ -251,6 +264,9 @@ Partial Public Class frmBackup
 
             c.Close() ' Datei schließen
 
+        Catch ex As IOException When File.Exists(Label8.Text)
+            If c IsNot Nothing Then c.Close() ' Datei schließen
+            MsgBox("Die Backupset Datei konnte nicht gelesen werden.", MsgBoxStyle.Exclamation, "Backuset - Datei")
         Catch ex As Exception
             If c IsNot Nothing Then c.Close() ' Datei schließen
             ListView1.Items.Clear()
