@@ -96,17 +96,17 @@ Partial Public Class frmBackup
                 'Inhalt aus LogDatei in das ListView1 einfügen
                 Try
                     ' Label8.Text is the path of the backup set file, and each line is split on
-                    ' ';' into direction, source, target and enabled flag. Index 2 is read for
-                    ' every line and index 3 for every line whose source exists, so a blank or
-                    ' short line throws. With no Catch, that exception leaves the handler after
-                    ' the Finally closes the reader. The report, history entry, mails and window
-                    ' restore are then skipped.
+                    ' ';' into direction, source, target and enabled flag. A blank line or one
+                    ' with fewer than four fields is skipped. With no Catch, any exception leaves
+                    ' the handler after the Finally closes the reader. The report, history entry,
+                    ' mails and window restore are then skipped.
                     srSync = New StreamReader(Label8.Text, System.Text.Encoding.Default)
                     srSync.BaseStream.Seek(0, SeekOrigin.Begin)
                     ListView1.Items.Clear()
                     Do While srSync.Peek() > -1
                         strLineSync = srSync.ReadLine()
                         strLineSyncAufteilen = Split(strLineSync, ";")
+                        If UBound(strLineSyncAufteilen) < 3 Then Continue Do
 
                         Dim itmX As New ListViewItem(strLineSyncAufteilen(1) & " " & strLineSyncAufteilen(0) & " " & strLineSyncAufteilen(2))
                         ' Backupverzeichnis_Ziel is a form-level field. It is overwritten for
