@@ -301,10 +301,11 @@ Partial Public Class frmBackup
             End Using
         Catch ex1 As Exception
             System.Console.Error.WriteLine("exception: {0}", ex1.ToString())
+            Return
         End Try
 
-        ' This loop runs even when the save above failed, because the exception is only written to
-        ' the error stream. Every file in the folder except the archive is then deleted.
+        ' This loop runs only when the save above succeeded. Every file in the folder except the
+        ' archive is then deleted.
         Dim s As String
         For Each s In System.IO.Directory.GetFiles(ZipPackDirectoryPath)
             ' Only a path spelled like ZipPackDestinationFile survives. Option Compare Text makes
