@@ -37,11 +37,10 @@ Partial Public Class frmBackup
             Next
 
             ' Hauptverzeichnis löschen
-            If root.FullName = Backupverzeichnis_Ziel Then
+            If root.FullName.TrimEnd("\"c, "/"c) = Backupverzeichnis_Ziel.TrimEnd("\"c, "/"c) Then
             Else
-                ' Option Compare Text makes the check above ignore case, but any other spelling of
-                ' the same path, such as a trailing backslash, differs and the root is deleted
-                ' too.
+                ' Option Compare Text makes the check above ignore case, and a trailing separator
+                ' on either path does not count.
                 root.Delete()
             End If
 
