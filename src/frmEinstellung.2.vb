@@ -199,7 +199,7 @@ Partial Public Class frmEinstellung
 
         Try
             ' Each item names a backup set file that is looked up in Application.StartupPath.
-            For x = 0 To (frmStartmenu.FileListBox1.Items.Count) 'max. Anzahl der FileListBox1
+            For x = 0 To (frmStartmenu.FileListBox1.Items.Count - 1) 'max. Anzahl der FileListBox1
 
 
                 ' This base name ties four files together. For an item Set1 with any extension it
@@ -372,10 +372,13 @@ Partial Public Class frmEinstellung
                     filename3 = Application.StartupPath & "\Config_" & strsw & ".set"
 
                     Dim File3 As System.IO.StreamReader
-                    ' If Config_<strsw>.set is missing, the constructor throws and control jumps
-                    ' to the outer Catch. That ends the loop over all remaining backup sets, and
-                    ' index.html is then finished from the progress step at 90.
-                    File3 = New System.IO.StreamReader(filename3)
+                    ' If Config_<strsw>.set is missing, an empty reader is used, so every value
+                    ' below reads as Nothing and the page is still completed and closed.
+                    If System.IO.File.Exists(filename3) = True Then
+                        File3 = New System.IO.StreamReader(filename3)
+                    Else
+                        File3 = New System.IO.StreamReader(New System.IO.MemoryStream())
+                    End If
                     strExport = File3.ReadLine() 'Email aktivieren
                     strControle = File3.ReadLine() 'Betreff
                     subCre6 = File3.ReadLine() 'Nachrichtentext
@@ -548,6 +551,7 @@ Partial Public Class frmEinstellung
                     Else
                         file1.WriteLine("      <li>Daten werden nicht in den Papierkorb verschoben und k&ouml;nnen nicht wiederhergestellt werden.</li>")
                     End If
+                    file1.WriteLine("    </ul></td>")
                     file1.WriteLine("    <td>&nbsp;</td>")
                     file1.WriteLine("  </tr>")
                     file1.WriteLine("  <tr>")
