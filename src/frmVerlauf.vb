@@ -117,6 +117,7 @@ Public Class frmVerlauf
         ' With On Error Resume Next, a failing step is skipped instead of raising an error. A row
         ' without "(" or "." therefore ends in the "not found" message or does nothing.
         On Error Resume Next
+        If Me.ListView1.SelectedItems.Count = 0 Then Exit Sub
         'Anzeigen des Log - File wenn dieses noch existiert.
         Dim backupsetname As String
         Dim tmp1() As String
