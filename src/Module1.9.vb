@@ -238,8 +238,9 @@ Partial Module Module1
                   Else
                     ' Delete must come first: in this branch Ueberschreiben is False, so File.Copy
                     ' throws if the target still exists. File.Delete fails on a read-only file, so
-                    ' the target has to be made writable before it. If the copy then fails, the
-                    ' old target is already gone and the error handler ends this folder's pass.
+                    ' the target has to be made writable before it. File.OpenRead makes a source
+                    ' that cannot be read fail before the old target is deleted.
+                    System.IO.File.OpenRead(Dateien.FullName.ToString()).Close()
                     RemoveWriteProtection(Ziel & "\" & Dateien.Name.ToString())
                     System.IO.File.Delete(Ziel & "\" & Dateien.Name.ToString())
                     System.IO.File.Copy(Dateien.FullName.ToString(), Ziel & "\" & Dateien.Name.ToString(), Ueberschreiben)
@@ -303,6 +304,7 @@ Partial Module Module1
                       zählerDateienFilter += 1
                       datei_schreiben(Application.StartupPath & "\log_" & Parameter1filename & ".txt", "Datei - pagefile.sys; Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist; " & Dateien.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & Dateien.Name.ToString())
                     Else
+                      System.IO.File.OpenRead(Dateien.FullName.ToString()).Close()
                       RemoveWriteProtection(Ziel & "\" & Dateien.Name.ToString())
                       System.IO.File.Delete(Ziel & "\" & Dateien.Name.ToString())
                       System.IO.File.Copy(Dateien.FullName.ToString(), Ziel & "\" & Dateien.Name.ToString(), Ueberschreiben)
@@ -343,6 +345,7 @@ Partial Module Module1
                     zählerDateienFilter += 1
                     datei_schreiben(Application.StartupPath & "\log_" & Parameter1filename & ".txt", "Datei - pagefile.sys; Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist; " & Dateien.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & Dateien.Name.ToString())
                   Else
+                    System.IO.File.OpenRead(Dateien.FullName.ToString()).Close()
                     RemoveWriteProtection(Ziel & "\" & Dateien.Name.ToString())
                     System.IO.File.Delete(Ziel & "\" & Dateien.Name.ToString())
                     System.IO.File.Copy(Dateien.FullName.ToString(), Ziel & "\" & Dateien.Name.ToString(), Ueberschreiben)
@@ -391,6 +394,7 @@ Partial Module Module1
                       zählerDateienFilter += 1
                       datei_schreiben(Application.StartupPath & "\log_" & Parameter1filename & ".txt", "Datei - pagefile.sys; Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist; " & Dateien.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & Dateien.Name.ToString())
                     Else
+                      System.IO.File.OpenRead(Dateien.FullName.ToString()).Close()
                       RemoveWriteProtection(Ziel & "\" & Dateien.Name.ToString())
                       System.IO.File.Delete(Ziel & "\" & Dateien.Name.ToString())
                       System.IO.File.Copy(Dateien.FullName.ToString(), Ziel & "\" & Dateien.Name.ToString(), Ueberschreiben)
@@ -425,6 +429,7 @@ Partial Module Module1
                   zählerDateienFilter += 1
                   datei_schreiben(Application.StartupPath & "\log_" & Parameter1filename & ".txt", "Datei - pagefile.sys; Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist; " & Dateien.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & Dateien.Name.ToString())
                 Else
+                  System.IO.File.OpenRead(Dateien.FullName.ToString()).Close()
                   RemoveWriteProtection(Ziel & "\" & Dateien.Name.ToString())
                   System.IO.File.Delete(Ziel & "\" & Dateien.Name.ToString())
                   System.IO.File.Copy(Dateien.FullName.ToString(), Ziel & "\" & Dateien.Name.ToString(), Ueberschreiben)
@@ -466,6 +471,7 @@ Partial Module Module1
                   zählerDateienFilter += 1
                   datei_schreiben(Application.StartupPath & "\log_" & Parameter1filename & ".txt", "Datei - pagefile.sys; Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist; " & Dateien.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & Dateien.Name.ToString())
                 Else
+                  System.IO.File.OpenRead(Dateien.FullName.ToString()).Close()
                   RemoveWriteProtection(Ziel & "\" & Dateien.Name.ToString())
                   System.IO.File.Delete(Ziel & "\" & Dateien.Name.ToString())
                   System.IO.File.Copy(Dateien.FullName.ToString(), Ziel & "\" & Dateien.Name.ToString(), Ueberschreiben)
@@ -537,6 +543,7 @@ Partial Module Module1
               Else
                 ' Same delete-then-copy order as above, because File.Copy runs with overwrite
                 ' False in this branch.
+                System.IO.File.OpenRead(Dateien.FullName.ToString()).Close()
                 RemoveWriteProtection(Ziel & "\" & Dateien.Name.ToString())
                 System.IO.File.Delete(Ziel & "\" & Dateien.Name.ToString())
                 System.IO.File.Copy(Dateien.FullName.ToString(), Ziel & "\" & Dateien.Name.ToString(), Ueberschreiben)
@@ -556,6 +563,7 @@ Partial Module Module1
                 zählerDateienFilter += 1
                 datei_schreiben(Application.StartupPath & "\log_" & Parameter1filename & ".txt", "Datei - pagefile.sys; Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist; " & Dateien.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & Dateien.Name.ToString())
               Else
+                System.IO.File.OpenRead(Dateien.FullName.ToString()).Close()
                 RemoveWriteProtection(Ziel & "\" & Dateien.Name.ToString())
                 System.IO.File.Delete(Ziel & "\" & Dateien.Name.ToString())
                 System.IO.File.Copy(Dateien.FullName.ToString(), Ziel & "\" & Dateien.Name.ToString(), Ueberschreiben)
@@ -575,6 +583,7 @@ Partial Module Module1
               zählerDateienFilter += 1
               datei_schreiben(Application.StartupPath & "\log_" & Parameter1filename & ".txt", "Datei - pagefile.sys; Datei - pagefile.sys wird nicht überschrieben weil es eine Auslagerungsdatei vom System ist; " & Dateien.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & Dateien.Name.ToString())
             Else
+              System.IO.File.OpenRead(Dateien.FullName.ToString()).Close()
               RemoveWriteProtection(Ziel & "\" & Dateien.Name.ToString())
               System.IO.File.Delete(Ziel & "\" & Dateien.Name.ToString())
               System.IO.File.Copy(Dateien.FullName.ToString(), Ziel & "\" & Dateien.Name.ToString(), Ueberschreiben)
@@ -593,8 +602,12 @@ Partial Module Module1
 
 
 ' Reached by falling through after the last subfolder, or by a jump from any error after On Error.
-' In both cases the Sub simply ends.
+' After an error, it is added to ListBox4 and the log file before the Sub ends.
 ErrorHandlerOrdnerkopie:
+    If Err.Number <> 0 Then
+      frmStatus.ListBox4.Items.Add("Fehler: " & Err.Description & ": " & Quelle & " " & SyncPfeil & " " & Ziel)
+      datei_schreiben(Application.StartupPath & "\log_" & System.IO.Path.GetFileNameWithoutExtension(Parameter1) & ".txt", "Verzeichnis kopieren; Fehler; " & Err.Description & "; " & Quelle & " " & SyncPfeil & " " & Ziel)
+    End If
 
   End Sub
 
