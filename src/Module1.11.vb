@@ -90,9 +90,8 @@ Partial Module Module1
                             ext2 = "."
                         End If
 
-                        ' Runs for every candidate before the filters decide, so it also reaches
-                        ' files the filters then keep.
-                        Call RemoveWriteProtection(objDateiquelle.FullName)
+                        ' Write protection is cleared only in the removal branches below, so
+                        ' files that the filters keep stay untouched.
 
                         If config_backupset28 = "False" Then
                             ' File name patterns (entries 2 to 16 even, 73 to 92) are tested
@@ -135,6 +134,7 @@ Partial Module Module1
                                     ' The delete runs before the log line, so a failing delete
                                     ' writes no "gelöscht" entry and ends this call through the
                                     ' handler.
+                                    Call RemoveWriteProtection(objDateiquelle.FullName)
                                     System.IO.File.Delete(objDateiquelle.FullName.ToString)
                                     Dim log_text_quelle5 As String
                                     log_text_quelle5 = Path.GetFileNameWithoutExtension(Parameter1)
@@ -178,6 +178,7 @@ Partial Module Module1
                                 Else
                                     ' OnlyErrorDialogs shows no progress dialog, but a failure can
                                     ' raise an error dialog that waits for the user.
+                                    Call RemoveWriteProtection(objDateiquelle.FullName)
                                     My.Computer.FileSystem.DeleteFile(objDateiquelle.FullName.ToString, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
                                     Dim log_text_quelle9 As String
                                     log_text_quelle9 = Path.GetFileNameWithoutExtension(Parameter1)
