@@ -209,7 +209,7 @@ Partial Public Class frmBackup
         frmAbout.Button1.Visible = False
         ' Uses image 1 of frmAbout.ImageList1 as window icon; the list must hold at least two
         ' images or this throws.
-        frmAbout.Icon = System.Drawing.Icon.FromHandle(CType(frmAbout.ImageList1.Images(1), System.Drawing.Bitmap).GetHicon())
+        frmAbout.SetzeIcon(1)
     End Sub
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         ' Source and target are emptied and locked before the start menu is shown, so no

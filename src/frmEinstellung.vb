@@ -156,7 +156,7 @@ Partial Public Class frmEinstellung
         My.Forms.frmAbout.Panel1.Visible = True
         My.Forms.frmAbout.Button1.Visible = False
         ' The icon comes from image 1, so ImageList1 on frmAbout needs at least two images.
-        My.Forms.frmAbout.Icon = System.Drawing.Icon.FromHandle(CType(My.Forms.frmAbout.ImageList1.Images.Item(1), System.Drawing.Bitmap).GetHicon)
+        My.Forms.frmAbout.SetzeIcon(1)
     End Sub
 
     Private Sub CheckBox1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox1.Click

@@ -982,7 +982,7 @@ demoM:
         frmAbout.Panel1.Visible = True
         frmAbout.Button1.Visible = False
         ' Image 1 of frmAbout.ImageList1 becomes that window's icon for the licence view.
-        frmAbout.Icon = System.Drawing.Icon.FromHandle(DirectCast(frmAbout.ImageList1.Images(1), System.Drawing.Bitmap).GetHicon)
+        frmAbout.SetzeIcon(1)
 
     End Sub
 
