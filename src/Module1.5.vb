@@ -120,6 +120,8 @@ Partial Module Module1
                 ' Split keeps empty fields. "a;;b;True" gives four fields, with an empty source
                 ' folder that Directory.Exists then reports as missing.
                 array = Split(line, ";")
+                ' A blank line or one with fewer than four fields is skipped.
+                If UBound(array) < 3 Then Continue Do
 
                 item = New ListViewItem(array(1) & " " & array(0) & " " & array(2))
 

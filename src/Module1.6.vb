@@ -104,10 +104,9 @@ Partial Module Module1
                 Dim lvi As ListViewItem
 
                 ' Each backupset line is split on ";". values(0) is the direction arrow, values(1)
-                ' the source, values(2) the target and values(3) the enabled flag. values(2) is
-                ' read for every line, so a line with fewer than three fields, including an empty
-                ' one, throws out of the loop. The Finally closes the reader, and the report,
-                ' history and mail are then not written.
+                ' the source, values(2) the target and values(3) the enabled flag. A line with
+                ' fewer than four fields, including an empty one, is skipped.
+                If UBound(values) < 3 Then Continue Do
                 lvi = New ListViewItem(values(1) & " " & values(0) & " " & values(2))
                 ' Backupverzeichnis_Ziel_modul is set for every line before any check, so after
                 ' the loop it holds the last line's target.

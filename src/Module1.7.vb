@@ -90,10 +90,10 @@ Partial Module Module1
             Do While MyStreamReader.Peek() > -1
                 Inhalt = MyStreamReader.ReadLine()
                 ' Each line of the set file must hold at least four semicolon-separated fields: 0
-                ' = sync arrow, 1 = source, 2 = target, 3 = enabled flag. With fewer fields the
-                ' indexing below raises IndexOutOfRangeException. There is no Catch, so that
-                ' exception leaves this method after the Finally runs.
+                ' = sync arrow, 1 = source, 2 = target, 3 = enabled flag. A line with fewer fields
+                ' is skipped.
                 strSplit = Split(Inhalt, ";", , CompareMethod.Text)
+                If UBound(strSplit) < 3 Then Continue Do
 
                 Dim li = New ListViewItem(strSplit(1) & " " & strSplit(0) & " " & strSplit(2))
                 Backupverzeichnis_Ziel_modul = strSplit(2)

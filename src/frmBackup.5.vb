@@ -112,12 +112,10 @@ Partial Public Class frmBackup
             ListView1.Items.Clear()
             Do While strReader.Peek() > -1
                 backupset = strReader.ReadLine()
-                ' Each line has the form arrow;source;target;enabled. A line with fewer than three
-                ' fields throws on data(2) before anything is logged. There is no Catch, so the
-                ' exception leaves the handler and the rest of the set, the summary and the mails
-                ' are skipped. A line with exactly three fields throws only if its source exists,
-                ' because data(3) is read after that check.
+                ' Each line has the form arrow;source;target;enabled. A blank line or one with
+                ' fewer than four fields is skipped.
                 data = Split(backupset, ";")
+                If UBound(data) < 3 Then Continue Do
                 Dim i As New ListViewItem(data(1) & " " & data(0) & " " & data(2))
                 ' Set for every line, before the source check, so it always holds the target of
                 ' the line being processed.
@@ -408,7 +406,7 @@ Partial Public Class frmBackup
             Loop
             strReader.Close()
         Finally
-            strReader.Close()
+            If strReader IsNot Nothing Then strReader.Close()
         End Try
 
         ' Backupsets auf HD suchen und an Listview übergeben end ---------------------------------------

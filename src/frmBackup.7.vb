@@ -319,7 +319,7 @@ Partial Public Class frmBackup
                     Loop
                     srSync.Close()
                 Finally
-                    srSync.Close()
+                    If srSync IsNot Nothing Then srSync.Close()
                 End Try
 
                 ' Progress bar 2 is forced to its maximum once all lines are done, whatever value

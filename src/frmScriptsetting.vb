@@ -655,7 +655,7 @@ Public Class frmScriptsetting
                 Loop
                 dr.Close()
             Finally
-                dr.Close()
+                If dr IsNot Nothing Then dr.Close()
             End Try
             txttime = Format(Date.Now, "HH:mm:ss")
             txtdate = Format(Date.Now, "dd.MM.yyyy")
@@ -909,7 +909,7 @@ Public Class frmScriptsetting
                 Loop
                 vr.Close()
             Finally
-                vr.Close()
+                If vr IsNot Nothing Then vr.Close()
             End Try
             texttime = Format(Date.Now, "HH:mm:ss")
             textdate = Format(Date.Now, "dd.MM.yyyy")
