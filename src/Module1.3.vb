@@ -155,7 +155,7 @@ Partial Module Module1
                                 ' the archive work runs.
                                 frmProgress.Show()
                                 frmProgress.Label1.Text = (frmProgress.Label1.Text & " Die Archivdatei (" + ZipPackDestinationFile + ") wird jetzt in das Ziellaufwerk extrahiert: (" + zeile_array(2) + ")")
-                                frmProgress.Text = (frmProgress.Label1.Text & " Die Archivdatei (" + ZipPackDestinationFile + ") wird jetzt in das Ziellaufwerk extrahiert: (" + zeile_array(2) + ")")
+                                frmProgress.Text = frmProgress.Label1.Text
                                 frmProgress.Height = 25
                                 frmProgress.Width = 1000
                                 frmProgress.Left = 0
@@ -270,7 +270,7 @@ Partial Module Module1
                                     ZipPackDestinationFile = zeile_array(2) + "\" + zählung + ".zip"
                                     frmProgress.Show()
                                     frmProgress.Label1.Text = (frmProgress.Label1.Text & " Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" + ZipPackDirectoryPath + ")  wird jetzt in die Archivdatei  (" + ZipPackDestinationFile + ")  verpackt.")
-                                    frmProgress.Text = (frmProgress.Label1.Text & " Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" + ZipPackDirectoryPath + ")  wird jetzt in die Archivdatei  (" + ZipPackDestinationFile + ")  verpackt.")
+                                    frmProgress.Text = frmProgress.Label1.Text
                                     frmProgress.Height = 25
                                     frmProgress.Width = 1000
                                     frmProgress.Left = 0

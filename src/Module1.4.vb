@@ -129,7 +129,7 @@ Partial Module Module1
                                 datei_schreiben(Application.StartupPath + "\log_" + Autoset_log_BackupsetNameNoFileext + ".txt", "")
                                 frmProgress.Show()
                                 frmProgress.Label1.Text = frmProgress.Label1.Text + " Die Archivdatei (" + ZipPackDestinationFile + ") wird jetzt in das Ziellaufwerk extrahiert: (" + Datenfelder(2) + ")"
-                                frmProgress.Text = frmProgress.Label1.Text + " Die Archivdatei (" + ZipPackDestinationFile + ") wird jetzt in das Ziellaufwerk extrahiert: (" + Datenfelder(2) + ")"
+                                frmProgress.Text = frmProgress.Label1.Text
                                 ' The progress window is a strip 1000 wide and 25 high, pinned top
                                 ' left and kept above other windows while the archive call runs.
                                 frmProgress.Height = 25
@@ -247,7 +247,7 @@ Partial Module Module1
                                         'verpacke in ZIP-Datei
                                         frmProgress.Show()
                                         frmProgress.Label1.Text = frmProgress.Label1.Text + " Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" + ZipPackDirectoryPath + ")  wird jetzt in die Archivdatei  (" + ZipPackDestinationFile + ")  verpackt."
-                                        frmProgress.Text = frmProgress.Label1.Text + " Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" + ZipPackDirectoryPath + ")  wird jetzt in die Archivdatei  (" + ZipPackDestinationFile + ")  verpackt."
+                                        frmProgress.Text = frmProgress.Label1.Text
                                         frmProgress.Height = 25
                                         frmProgress.Width = 1000
                                         frmProgress.Left = 0

@@ -172,7 +172,7 @@ Partial Module Module1
                                 'Immer extractieren (auf Ziellaufwerk entpacken)
                                 frmProgress.Show()
                                 frmProgress.Label1.Text = frmProgress.Label1.Text & " Die Archivdatei (" & ZipPackDestinationFile & ") wird jetzt in das Ziellaufwerk extrahiert: (" & array(2) & ")"
-                                frmProgress.Text = frmProgress.Label1.Text & " Die Archivdatei (" & ZipPackDestinationFile & ") wird jetzt in das Ziellaufwerk extrahiert: (" & array(2) & ")"
+                                frmProgress.Text = frmProgress.Label1.Text
 
                                 ' The progress form is shown as a thin strip at the top left and
                                 ' kept TopMost, so it stays visible over the status window while
@@ -315,7 +315,7 @@ Partial Module Module1
                                         ZipPackDestinationFile = array(2) & "\" & NoFilextendZipFolder & ".zip"
                                         frmProgress.Show()
                                         frmProgress.Label1.Text = frmProgress.Label1.Text & " Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" & ZipPackDirectoryPath & ")  wird jetzt in die Archivdatei  (" & ZipPackDestinationFile & ")  verpackt."
-                                        frmProgress.Text = frmProgress.Label1.Text & " Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" & ZipPackDirectoryPath & ")  wird jetzt in die Archivdatei  (" & ZipPackDestinationFile & ")  verpackt."
+                                        frmProgress.Text = frmProgress.Label1.Text
 
                                         frmProgress.Height = 25
                                         frmProgress.Width = 1000

@@ -161,7 +161,7 @@ Partial Module Module1
                                 'ZIP Datei Extrahieren
                                 frmProgress.Label1.Text = frmProgress.Label1.Text & " Die Archivdatei (" & ZipPackDestinationFile & ") wird jetzt in das Ziellaufwerk extrahiert: (" & values(2) & ")"
 
-                                frmProgress.Text = frmProgress.Label1.Text & " Die Archivdatei (" & ZipPackDestinationFile & ") wird jetzt in das Ziellaufwerk extrahiert: (" & values(2) & ")"
+                                frmProgress.Text = frmProgress.Label1.Text
                                 ' The progress window becomes a 1000 by 25 strip at the top left,
                                 ' kept above other windows while the archive is processed.
                                 frmProgress.Height = 25
@@ -295,7 +295,7 @@ Partial Module Module1
 
                                         frmProgress.Label1.Text = frmProgress.Label1.Text & " Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" & ZipPackDirectoryPath & ")  wird jetzt in die Archivdatei  (" & ZipPackDestinationFile & ")  verpackt."
 
-                                        frmProgress.Text = frmProgress.Label1.Text & " Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" & ZipPackDirectoryPath & ")  wird jetzt in die Archivdatei  (" & ZipPackDestinationFile & ")  verpackt."
+                                        frmProgress.Text = frmProgress.Label1.Text
                                         frmProgress.Height = 25
                                         frmProgress.Width = 1000
                                         frmProgress.Left = 0

@@ -174,7 +174,7 @@ Partial Public Class frmBackup
                                 ' extracted.
                                 frmProgress.Show()
                                 frmProgress.Label1.Text = frmProgress.Label1.Text & " " & "Die Archivdatei (" & ZipPackDestinationFile & ") wird jetzt in das Ziellaufwerk extrahiert: (" & data(2) & ")"
-                                frmProgress.Text = frmProgress.Label1.Text & " " & "Die Archivdatei (" & ZipPackDestinationFile & ") wird jetzt in das Ziellaufwerk extrahiert: (" & data(2) & ")"
+                                frmProgress.Text = frmProgress.Label1.Text
                                 frmProgress.Height = 25
                                 frmProgress.Width = 1000
                                 frmProgress.Left = 0
@@ -346,7 +346,7 @@ Partial Public Class frmBackup
                                         ' The same strip window is used again while packing.
                                         frmProgress.Show()
                                         frmProgress.Label1.Text = frmProgress.Label1.Text & " " & "Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" & ZipPackDirectoryPath & ")  wird jetzt in die Archivdatei  (" & ZipPackDestinationFile & ")  verpackt."
-                                        frmProgress.Text = frmProgress.Label1.Text & " " & "Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" & ZipPackDirectoryPath & ")  wird jetzt in die Archivdatei  (" & ZipPackDestinationFile & ")  verpackt."
+                                        frmProgress.Text = frmProgress.Label1.Text
                                         frmProgress.Height = 25
                                         frmProgress.Width = 1000
                                         frmProgress.Left = 0

@@ -157,7 +157,7 @@ Partial Public Class frmBackup
                                         ' closed afterwards whatever the result.
                                         frmProgress.Show()
                                         frmProgress.Label1.Text = frmProgress.Label1.Text & " Die Archivdatei (" & ZipPackDestinationFile & ") wird jetzt in das Ziellaufwerk extrahiert: (" & strLineSyncAufteilen(2) & ")"
-                                        frmProgress.Text = frmProgress.Label1.Text & " Die Archivdatei (" & ZipPackDestinationFile & ") wird jetzt in das Ziellaufwerk extrahiert: (" & strLineSyncAufteilen(2) & ")"
+                                        frmProgress.Text = frmProgress.Label1.Text
                                         frmProgress.Height = 25
                                         frmProgress.Width = 1000
                                         frmProgress.Left = 0
@@ -268,7 +268,7 @@ Partial Public Class frmBackup
                                             ' packing and closed once ZipPack returns.
                                             frmProgress.Show()
                                             frmProgress.Label1.Text = frmProgress.Label1.Text & " Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" & ZipPackDirectoryPath & ")  wird jetzt in die Archivdatei  (" & ZipPackDestinationFile & ")  verpackt."
-                                            frmProgress.Text = frmProgress.Label1.Text & " Der Inhalt (Dateien und Ordner) von Zielverzeichnis  (" & ZipPackDirectoryPath & ")  wird jetzt in die Archivdatei  (" & ZipPackDestinationFile & ")  verpackt."
+                                            frmProgress.Text = frmProgress.Label1.Text
                                             frmProgress.Height = 25
                                             frmProgress.Width = 1000
                                             frmProgress.Left = 0
