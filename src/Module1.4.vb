@@ -314,15 +314,15 @@ Partial Module Module1
         ' Evaluate endTime and elapsedTime.
         Dim EndTime As String = Format(DateTime.Now, "HH:mm:ss")
         Dim EndDate As String = Format(DateTime.Now, "dd.MM.yyyy")
-        ' DateDiff turns both strings back into dates using the current culture, so the dd.MM.yyyy
-        ' HH:mm:ss form must parse there. The date part lets a run cross midnight: 23:59:50 to
+        ' Both strings are parsed back with the dd.MM.yyyy HH:mm:ss pattern they were formatted
+        ' with. The date part lets a run cross midnight: 23:59:50 to
         ' 00:00:20 the next day gives 30 seconds. Resolution is one second.
-        Dim elapsedTime As Long = DateDiff("s", StartDate + " " + StartTime, EndDate + " " + EndTime)
+        Dim elapsedTime As Long = DateDiff("s", Date.ParseExact(StartDate + " " + StartTime, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), Date.ParseExact(EndDate + " " + EndTime, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
         Dim elapsedTime_sync_dauer As String = elapsedTime & " Sekunden"
 
         ' Den Timer auf Minuten umstellen anstatt Sekunden.
         If elapsedTime > 600 Then
-            elapsedTime = DateDiff("n", StartDate + " " + StartTime, EndDate + " " + EndTime)
+            elapsedTime = DateDiff("n", Date.ParseExact(StartDate + " " + StartTime, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), Date.ParseExact(EndDate + " " + EndTime, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
             elapsedTime_sync_dauer = elapsedTime & " Minuten"
         End If
 

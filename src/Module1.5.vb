@@ -414,17 +414,16 @@ Partial Module Module1
         aktuellezeit1 = Format(DateTime.Now, "HH:mm:ss")
         aktuelledatum1 = Format(DateTime.Now, "dd.MM.yyyy")
 
-        ' The start and end strings are parsed back into dates, so the current culture must read
-        ' "dd.MM.yyyy HH:mm:ss". Otherwise day and month can swap or the parse can fail. Precision
-        ' is one second.
-        dateDiffSyncLow = DateDiff("s", datum & " " & zeit, aktuelledatum1 & " " & aktuellezeit1)
+        ' The start and end strings are parsed back into dates with the "dd.MM.yyyy HH:mm:ss"
+        ' pattern they were formatted with. Precision is one second.
+        dateDiffSyncLow = DateDiff("s", Date.ParseExact(datum & " " & zeit, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), Date.ParseExact(aktuelledatum1 & " " & aktuellezeit1, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
         dateDiffSyncEnd = dateDiffSyncLow & " Sekunden"
 
         ' Up to 600 seconds the duration is shown in seconds, and above that in minutes. DateDiff
         ' "n" counts minute boundaries crossed, so a run from 10:00:00 to 10:12:30 gives 750 s and
         ' is reported as 12 Minuten.
         If dateDiffSyncLow > 600 Then
-            dateDiffSyncLow = DateDiff("n", datum & " " & zeit, aktuelledatum1 & " " & aktuellezeit1)
+            dateDiffSyncLow = DateDiff("n", Date.ParseExact(datum & " " & zeit, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), Date.ParseExact(aktuelledatum1 & " " & aktuellezeit1, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
             dateDiffSyncEnd = dateDiffSyncLow & " Minuten"
         End If
 

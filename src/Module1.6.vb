@@ -382,13 +382,13 @@ Partial Module Module1
         ' The duration comes from the start and end stamps, which have whole-second resolution, so
         ' a run under one second reports "0 Sekunden". The stamps include the date, so a run from
         ' 23:59:50 to 00:00:20 the next day gives 30 seconds, not a negative value.
-        Dauervar2 = DateDiff("s", Ausgabedatum & " " & Ausgabezeit, Ausgabedatum1 & " " & Ausgabezeit1)
+        Dauervar2 = DateDiff("s", Date.ParseExact(Ausgabedatum & " " & Ausgabezeit, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), Date.ParseExact(Ausgabedatum1 & " " & Ausgabezeit1, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
         Dauervar3 = Dauervar2 & " Sekunden"
         ' Up to 600 seconds the duration stays in seconds, so 600 reads "600 Sekunden". Beyond
         ' that it switches to DateDiff in minutes, which counts minute boundaries crossed rather
         ' than rounding. For example, 10:00:59 to 10:11:00 is 601 seconds and reads "11 Minuten".
         If Dauervar2 > 600 Then
-            Dauervar2 = DateDiff("n", Ausgabedatum & " " & Ausgabezeit, Ausgabedatum1 & " " & Ausgabezeit1)
+            Dauervar2 = DateDiff("n", Date.ParseExact(Ausgabedatum & " " & Ausgabezeit, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), Date.ParseExact(Ausgabedatum1 & " " & Ausgabezeit1, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
             Dauervar3 = Dauervar2 & " Minuten"
         End If
 

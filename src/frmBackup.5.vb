@@ -426,10 +426,10 @@ Partial Public Class frmBackup
         Dim aktuelledatum2 As String = Format(Date.Now, "dd.MM.yyyy")
 
         Dim sync_dauer As Long
-        ' DateDiff converts these strings back to dates under the current culture. Passing both
+        ' These strings are parsed back to dates with their own pattern. Passing both
         ' dates keeps a run over midnight right: 23:59:50 to 00:00:20 the next day gives 30
         ' seconds. Times are kept to whole seconds, so a run under one second reports 0.
-        sync_dauer = DateDiff("s", aktuelledatum & " " & aktuellezeit, aktuelledatum2 & " " & aktuellezeitende)
+        sync_dauer = DateDiff("s", Date.ParseExact(aktuelledatum & " " & aktuellezeit, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), Date.ParseExact(aktuelledatum2 & " " & aktuellezeitende, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
 
         Dim sync_dauerString As String
         sync_dauerString = sync_dauer & " " & "Sekunden"
@@ -437,7 +437,7 @@ Partial Public Class frmBackup
         ' A run over 600 seconds is reported in minutes instead. Exactly 600 still shows "600
         ' Sekunden".
         If sync_dauer > 600 Then
-            sync_dauer = DateDiff("n", aktuelledatum & " " & aktuellezeit, aktuelledatum2 & " " & aktuellezeitende)
+            sync_dauer = DateDiff("n", Date.ParseExact(aktuelledatum & " " & aktuellezeit, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), Date.ParseExact(aktuelledatum2 & " " & aktuellezeitende, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
             sync_dauerString = sync_dauer & " " & "Minuten"
         End If
         ' Synchronisationsdauer Berechnen ende ________________________________________

@@ -336,13 +336,13 @@ Partial Public Class frmBackup
                 ' The start and end stamps are rebuilt from their formatted strings. Precision is
                 ' therefore whole seconds, and DateDiff has to convert the dd.MM.yyyy HH:mm:ss
                 ' text back into dates.
-                Dim Sekunden As Long = DateDiff("s", Datum & " " & Zeit, Datum2 & " " & Zeit2)
+                Dim Sekunden As Long = DateDiff("s", Date.ParseExact(Datum & " " & Zeit, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), Date.ParseExact(Datum2 & " " & Zeit2, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
                 Dim DatumSync As String = Sekunden & " " & "Sekunden"
                 ' Above 600 seconds the duration is shown in minutes. DateDiff("n") counts minute
                 ' boundaries crossed, not rounded minutes. Example: 10:00:50 to 10:11:10 is 620 s
                 ' and is reported as 11 Minuten.
                 If Sekunden > 600 Then
-                    Sekunden = DateDiff("n", Datum & " " & Zeit, Datum2 & " " & Zeit2)
+                    Sekunden = DateDiff("n", Date.ParseExact(Datum & " " & Zeit, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), Date.ParseExact(Datum2 & " " & Zeit2, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture))
                     DatumSync = Sekunden & " " & "Minuten"
                 End If
                 ' This rebuilds the same path as at the start, so the report is appended to this
