@@ -40,7 +40,7 @@ Partial Module Module1
 
 
             'Make sure that it doesn't delete the backup target folder
-            If dInfo.FullName = Backupverzeichnis_Ziel_modul Then
+            If dInfo.FullName.TrimEnd("\"c, "/"c) = (Backupverzeichnis_Ziel_modul & "").TrimEnd("\"c, "/"c) Then
 
             Else
 
@@ -77,7 +77,7 @@ Partial Module Module1
 
 
             'Make sure that it doesn't delete the backup target folder
-            If dInfo.FullName = Backupverzeichnis_Ziel_modul Then
+            If dInfo.FullName.TrimEnd("\"c, "/"c) = (Backupverzeichnis_Ziel_modul & "").TrimEnd("\"c, "/"c) Then
 
             Else
 
