@@ -637,14 +637,18 @@ FEHLER:
         Gateway.EnableSsl = ssl_aktiv
 
         Gateway.Credentials = New System.Net.NetworkCredential(Username, Password)
-        Gateway.Timeout = Convert.ToInt16(Timeout)
+        Gateway.Timeout = Timeout
 
         Gateway.Send(Nachricht)
+        Gateway.Dispose()
+        Nachricht.Dispose()
         frmEmail.Button5.ImageIndex = 1
         Exit Sub
 FEHLER:
         MsgBox("Bitte überprüfen Sie die Emaileinstellung. Testemail konnte nicht an ----> " & Empfänger & " gesendet werden.", MsgBoxStyle.Information, "Testemail")
         frmEmail.Button5.ImageIndex = 2
+        If Gateway IsNot Nothing Then Gateway.Dispose()
+        If Nachricht IsNot Nothing Then Nachricht.Dispose()
 
     End Sub
 
@@ -670,9 +674,11 @@ FEHLER:
         Gateway.EnableSsl = ssl_aktiv
 
         Gateway.Credentials = New System.Net.NetworkCredential(Username, Password)
-        Gateway.Timeout = Convert.ToInt16(Timeout)
+        Gateway.Timeout = Timeout
 
         Gateway.Send(Nachricht)
+        Gateway.Dispose()
+        Nachricht.Dispose()
         
         Dim sFile As String = IO.Path.GetFileNameWithoutExtension(frmBackup.Label6.Text)
         datei_schreiben(Application.StartupPath & "\log_" & sFile & ".txt", "Email gesendet: Email wurde erfolgreich gesendet; " & Empfänger)
@@ -680,6 +686,8 @@ FEHLER:
 ErrorLabel:
         Dim sFile12 As String = IO.Path.GetFileNameWithoutExtension(frmBackup.Label6.Text)
         datei_schreiben(Application.StartupPath & "\log_" & sFile12 & ".txt", "Fehler: Mindestens ein Email konnte nicht versendet werden, Empfänger falsch; " & Empfänger & " Oder Konfiguration mit dem  eingetragenen Emailserver ist falsch: " & Emailserver)
+        If Gateway IsNot Nothing Then Gateway.Dispose()
+        If Nachricht IsNot Nothing Then Nachricht.Dispose()
 
     End Sub
 
@@ -704,15 +712,19 @@ ErrorLabel:
         Gateway.EnableSsl = ssl_aktiv
 
         Gateway.Credentials = New System.Net.NetworkCredential(Username, Password)
-        Gateway.Timeout = Convert.ToInt16(Timeout)
+        Gateway.Timeout = Timeout
 
         Gateway.Send(Nachricht)
+        Gateway.Dispose()
+        Nachricht.Dispose()
         Dim sFile12 As String = IO.Path.GetFileNameWithoutExtension(Parameter1)
         datei_schreiben(Application.StartupPath & "\log_" & sFile12 & ".txt", "Email gesendet: Email wurde erfolgreich gesendet; " & Empfänger)
         Exit Sub
 ErrorLabel:
         Dim sFile123 As String = IO.Path.GetFileNameWithoutExtension(Parameter1)
         datei_schreiben(Application.StartupPath & "\log_" & sFile123 & ".txt", "Fehler: Mindestens ein Email konnte nicht versendet werden, Empfänger falsch; " & Empfänger & " Oder Konfiguration mit dem  eingetragenen Emailserver ist falsch: " & Emailserver)
+        If Gateway IsNot Nothing Then Gateway.Dispose()
+        If Nachricht IsNot Nothing Then Nachricht.Dispose()
 
     End Sub
 
@@ -736,15 +748,19 @@ ErrorLabel:
         Gateway.EnableSsl = ssl_aktiv
 
         Gateway.Credentials = New System.Net.NetworkCredential(Username, Password)
-        Gateway.Timeout = Convert.ToInt16(Timeout)
+        Gateway.Timeout = Timeout
 
         Gateway.Send(Nachricht)
+        Gateway.Dispose()
+        Nachricht.Dispose()
         Dim sFile As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
         datei_schreiben(Application.StartupPath & "\log_" & sFile & ".txt", "Email gesendet: Email wurde erfolgreich gesendet; " & Empfänger)
         Exit Sub
 ErrorLabel:
         Dim sFile12 As String = IO.Path.GetFileNameWithoutExtension(line_1_planer)
         datei_schreiben(Application.StartupPath & "\log_" & sFile12 & ".txt", "Fehler: Mindestens ein Email konnte nicht versendet werden, Empfänger falsch; " & Empfänger & " Oder Konfiguration mit dem  eingetragenen Emailserver ist falsch: " & Emailserver)
+        If Gateway IsNot Nothing Then Gateway.Dispose()
+        If Nachricht IsNot Nothing Then Nachricht.Dispose()
 
     End Sub
 
