@@ -329,7 +329,7 @@ FEHLER:
         frmUpdate.ProgressBar1.Value = 20 'Füllt die Progressbar auf den Wert 20
 
         On Error GoTo FEHLER
-        Dim objProxy As New Uri(proxy_url_port)
+        Dim objProxy As Uri = If(String.IsNullOrEmpty(proxy_url_port), Nothing, New Uri(proxy_url_port))
 
         If frmUpdate.CheckBox1.Checked = True Then
             System.Net.GlobalProxySelection.Select = New System.Net.WebProxy(objProxy)
@@ -350,7 +350,7 @@ FEHLER:
         frmUpdate.ProgressBar1.Value = 60 'Füllt die Progressbar auf den Wert 60
 
         ''Set proxy on the request object
-        objWebRequest.Proxy.GetProxy(objProxy)
+        If objProxy IsNot Nothing Then objWebRequest.Proxy.GetProxy(objProxy)
         objWebRequest.Proxy.Credentials = New System.Net.NetworkCredential(username, password)
 
         'Get response from server
