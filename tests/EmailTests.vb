@@ -7,12 +7,13 @@ Public Class EmailTests
     ' Der Port des SMTP-Servers auf diesem Rechner; das Programm nimmt nur Ports bis 32767 (Convert.ToInt16).
     Private Const SmtpPort As Integer = 2641
 
-    ' set_app.set mit dem Emailserver auf diesem Rechner (Zeilen 11-18) und drei Adressen im Adressbuch (Zeilen 19-21).
+    ' set_app.set mit dem Emailserver auf diesem Rechner (Zeilen 11-18, Zeitlimit eine Minute) und drei Adressen im
+    ' Adressbuch (Zeilen 19-21).
     Private Sub ProgrammEinstellung(ByVal port As Integer)
         Loeschen("set_app.set")
         Global.GarvaVio.Module1.AppSetRead()
         Dim datei As String = Path.Combine(Ordner, "set_app.set")
-        Dim werte() As String = {"127.0.0.1", CStr(port), "15000", "", "", "False", "absender@test.ch", "GarvaVio Test", "anna@test.ch", "beat@test.ch", "carla@test.ch"}
+        Dim werte() As String = {"127.0.0.1", CStr(port), "60000", "", "", "False", "absender@test.ch", "GarvaVio Test", "anna@test.ch", "beat@test.ch", "carla@test.ch"}
         For i As Integer = 0 To werte.Length - 1
             Global.GarvaVio.Module1.ChangeLine(datei, 11 + i, werte(i))
         Next

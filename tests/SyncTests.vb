@@ -17,7 +17,9 @@ Public Class SyncTests
         File.WriteAllText(Path.Combine(z2, "weg.txt"), "x")
         File.WriteAllText(Path.Combine(z2, "alt", "alt.txt"), "x")
         File.WriteAllText(Path.Combine(z2, "bleibt.log"), "x")
-        File.WriteAllLines(Path.Combine(Ordner, "Backupset_Sync1.set"), {"---->;" & q1 & ";" & z1 & ";True", "----> x;" & q2 & ";" & z2 & ";True"})
+        File.SetAttributes(Path.Combine(z2, "bleibt.log"), FileAttributes.ReadOnly)
+        ' Die Leerzeile am Ende der Set-Datei wird übersprungen.
+        File.WriteAllLines(Path.Combine(Ordner, "Backupset_Sync1.set"), {"---->;" & q1 & ";" & z1 & ";True", "----> x;" & q2 & ";" & z2 & ";True", ""})
         ' Filter ein (29, Verzeichnis-Filter 33): Dateien mit ".log" bleiben bei der Bereinigung stehen.
         ReaderTests.ConfigSchreiben("Backupset_Sync1.set", 29, "True", 33, "True")
         ReaderTests.FilterSchreiben("Backupset_Sync1.set", 17, "True", 18, ".log")
@@ -38,6 +40,7 @@ Public Class SyncTests
             Assert.False(File.Exists(Path.Combine(z2, "weg.txt")))
             Assert.False(Directory.Exists(Path.Combine(z2, "alt")))
             Assert.True(File.Exists(Path.Combine(z2, "bleibt.log")))
+            Assert.True(File.GetAttributes(Path.Combine(z2, "bleibt.log")).HasFlag(FileAttributes.ReadOnly))
             Dim log As String = File.ReadAllText(Path.Combine(Ordner, "log_Backupset_Sync1.txt"))
             Assert.Contains("Datei kopiert; " & Path.Combine(q2, "neu2.txt"), log)
             Assert.Contains("Bereinigung; Datei gelöscht (Bereinigung); " & Path.Combine(z2, "weg.txt"), log)
