@@ -54,33 +54,33 @@ Public Class BatchTests
         End Try
     End Sub
 
-    ' Issue 18: ohne Filter je aktivem Auftrag eine xcopy-Zeile (bei <----> je Richtung eine), mit /C nur wenn CheckBox5 an ist.
+    ' Ohne Filter je aktivem Auftrag eine xcopy-Zeile (bei <----> je Richtung eine), mit /C nur wenn CheckBox5 an ist.
     <Fact>
     Public Sub BatchOhneFilterEineZeileJeAuftrag()
         Dim basis As String = Path.Combine(Path.GetTempPath(), "GarvaVio_Batch18")
         Directory.CreateDirectory(Path.Combine(basis, "Q1"))
         Directory.CreateDirectory(Path.Combine(basis, "Q2"))
-        File.WriteAllLines(Path.Combine(Ordner, "Backupset_Issue18.set"), {
+        File.WriteAllLines(Path.Combine(Ordner, "Backupset_OhneFilter.set"), {
             "---->;" & Path.Combine(basis, "Q1") & ";" & Path.Combine(basis, "Z1") & ";True",
             "<---->;" & Path.Combine(basis, "Q2") & ";" & Path.Combine(basis, "Z2") & ";True"})
-        File.WriteAllLines(Path.Combine(Ordner, "Config_Backupset_Issue18.set"), New String(32) {})
+        File.WriteAllLines(Path.Combine(Ordner, "Config_Backupset_OhneFilter.set"), New String(32) {})
         Try
             Using m As New MeldungsFaenger
-                SetOeffnen("Backupset_Issue18.set").ConfigBackupRead()
+                SetOeffnen("Backupset_OhneFilter.set").ConfigBackupRead()
                 For Each mitC As Boolean In {False, True}
                     Dim skript As frmScriptsetting = Global.GarvaVio.My.MyProject.Forms.frmScriptsetting
                     skript.Show()
                     skript.CheckBox2.Checked = False
                     skript.CheckBox5.Checked = mitC
                     skript.OK_Button.PerformClick()
-                    Dim zeilen() As String = File.ReadAllLines(Path.Combine(Ordner, "sc_Backupset_Issue18.bat")).Where(Function(z) z.StartsWith("xcopy")).ToArray()
+                    Dim zeilen() As String = File.ReadAllLines(Path.Combine(Ordner, "sc_Backupset_OhneFilter.bat")).Where(Function(z) z.StartsWith("xcopy")).ToArray()
                     Assert.Equal(3, zeilen.Length)
                     Assert.All(zeilen, Sub(z) Assert.Equal(mitC, z.Contains(" /C /D /E /F /Y /I ")))
                 Next
             End Using
         Finally
             FensterSchliessen()
-            Loeschen("*Backupset_Issue18*")
+            Loeschen("*Backupset_OhneFilter*")
             Directory.Delete(basis, True)
         End Try
     End Sub

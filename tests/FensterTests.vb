@@ -3,7 +3,7 @@ Imports System.IO
 
 Public Class FensterTests
 
-    ' "Backupset löschen" im Startfenster: zuerst das im Tray des Setfensters gewählte Set (#29), dann das markierte;
+    ' "Backupset löschen" im Startfenster: zuerst das im Tray des Setfensters gewählte Set, dann das markierte;
     ' .set, Config_, log_, Archiv_ und Filter_ gehen, die Liste zeigt es nicht mehr.
     <Fact>
     Public Sub BackupsetLoeschenEntferntSeineDateien()

@@ -6,7 +6,7 @@ Public Class StartmenuTests
     <Fact>
     Public Sub BefehlszeileMeldetUnbekanntesBackupset()
         ' Der Runner gibt die Argumente: Parameter1 ist "GarvaVio.Tests.dll", kein Backupset.
-        File.WriteAllText(Path.Combine(Ordner, "Backupset_Issue17.set"), "")
+        File.WriteAllText(Path.Combine(Ordner, "Backupset_Befehlszeile.set"), "")
         Try
             Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
             start.Show()
@@ -20,7 +20,7 @@ Public Class StartmenuTests
             Global.GarvaVio.Module1.Parameter1 = Nothing
             Global.GarvaVio.Module1.Parameter2 = Nothing
             FensterSchliessen()
-            Loeschen("*Backupset_Issue17*")
+            Loeschen("*Backupset_Befehlszeile*")
         End Try
     End Sub
 
@@ -48,10 +48,10 @@ Public Class StartmenuTests
             Dim start As frmStartmenu = Global.GarvaVio.My.MyProject.Forms.frmStartmenu
             start.Show()
             Application.DoEvents()
-            Using m As New MeldungsFaenger With {.Eingabe = "Issue26"}
+            Using m As New MeldungsFaenger With {.Eingabe = "NeuesSet"}
                 start.Button1.PerformClick()
                 Application.DoEvents()
-                Dim name As String = Path.GetFileName(Directory.GetFiles(Ordner, "Backupset_Issue26_*_Uhr_*.set").Single())
+                Dim name As String = Path.GetFileName(Directory.GetFiles(Ordner, "Backupset_NeuesSet_*_Uhr_*.set").Single())
                 Assert.Equal("", File.ReadAllText(Path.Combine(Ordner, name)))
                 Assert.Equal(33, File.ReadAllLines(Path.Combine(Ordner, "Config_" & name)).Length)
                 Assert.StartsWith("Dateien wurden an diesem Ort erfolgreich gespeichert.", m.Texte.Single())
@@ -69,7 +69,7 @@ Public Class StartmenuTests
             End Using
         Finally
             FensterSchliessen()
-            Loeschen("*Backupset_Issue26*")
+            Loeschen("*Backupset_NeuesSet*")
         End Try
     End Sub
 

@@ -64,49 +64,49 @@ Public Class SyncTests
         End Using
     End Sub
 
-    ' Issue 14: ein gelöschter Ordner (mit einem Unterordner) zählt zwei bereinigte Verzeichnisse.
+    ' Ein gelöschter Ordner (mit einem Unterordner) zählt zwei bereinigte Verzeichnisse.
     <Fact>
     Public Sub BereinigterOrdnerWirdGezaehlt()
-        Dim q As String = Path.Combine(Path.GetTempPath(), "Issue14_q"), z As String = Path.Combine(Path.GetTempPath(), "Issue14_z")
+        Dim q As String = Path.Combine(Path.GetTempPath(), "Gezaehlt_q"), z As String = Path.Combine(Path.GetTempPath(), "Gezaehlt_z")
         Directory.CreateDirectory(q)
         Directory.CreateDirectory(Path.Combine(z, "alt", "unter"))
         File.WriteAllText(Path.Combine(z, "alt", "unter", "a.txt"), "x")
-        File.WriteAllLines(Path.Combine(Ordner, "Backupset_Issue14.set"), {"----> x;" & q & ";" & z & ";True"})
-        ReaderTests.ConfigSchreiben("Backupset_Issue14.set")
+        File.WriteAllLines(Path.Combine(Ordner, "Backupset_Gezaehlt.set"), {"----> x;" & q & ";" & z & ";True"})
+        ReaderTests.ConfigSchreiben("Backupset_Gezaehlt.set")
         Dim kultur As CultureInfo = ReaderTests.DeutscheKultur()
         Try
-            Synchronisieren("Backupset_Issue14.set")
+            Synchronisieren("Backupset_Gezaehlt.set")
             Assert.False(Directory.Exists(Path.Combine(z, "alt")))
             Assert.Contains(" 2 Verz. bereinigt.", Global.GarvaVio.My.MyProject.Forms.frmStatus.Text)
-            Assert.Contains("Anzahl Verzeichnisse bereinigt; 2", File.ReadAllText(Path.Combine(Ordner, "log_Backupset_Issue14.txt")))
-            Assert.Contains(File.ReadAllLines(Path.Combine(Ordner, "sync_verlauf.txt")), Function(l) l.Contains("(Backupset_Issue14.set)") AndAlso l.Contains("Gelöscht-Bereinigt (0 / 2)"))
+            Assert.Contains("Anzahl Verzeichnisse bereinigt; 2", File.ReadAllText(Path.Combine(Ordner, "log_Backupset_Gezaehlt.txt")))
+            Assert.Contains(File.ReadAllLines(Path.Combine(Ordner, "sync_verlauf.txt")), Function(l) l.Contains("(Backupset_Gezaehlt.set)") AndAlso l.Contains("Gelöscht-Bereinigt (0 / 2)"))
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = kultur
             FensterSchliessen()
-            Loeschen("*Backupset_Issue14*", "sync_verlauf.txt")
+            Loeschen("*Backupset_Gezaehlt*", "sync_verlauf.txt")
             Directory.Delete(q, True)
             Directory.Delete(z, True)
         End Try
     End Sub
 
-    ' Issue 15: Bereinigung mit Papierkorb (Config_ Zeile 28): die verwaisten Dateien landen im Papierkorb
+    ' Bereinigung mit Papierkorb (Config_ Zeile 28): die verwaisten Dateien landen im Papierkorb
     ' nach freedesktop.org, der zweite gleiche Name als weg.2.txt.
     <Fact>
     Public Sub BereinigungVerschiebtInDenPapierkorb()
-        Dim basis As String = Path.Combine(Path.GetTempPath(), "Issue15")
+        Dim basis As String = Path.Combine(Path.GetTempPath(), "Papierkorb")
         Dim q As String = Path.Combine(basis, "q"), z As String = Path.Combine(basis, "z"), korb As String = Path.Combine(basis, "Trash")
         Directory.CreateDirectory(Path.Combine(q, "unter"))
         Directory.CreateDirectory(Path.Combine(z, "unter"))
         File.WriteAllText(Path.Combine(z, "weg.txt"), "1")
         File.WriteAllText(Path.Combine(z, "unter", "weg.txt"), "2")
-        File.WriteAllLines(Path.Combine(Ordner, "Backupset_Issue15.set"), {"----> x;" & q & ";" & z & ";True"})
-        ReaderTests.ConfigSchreiben("Backupset_Issue15.set", 28, "True")
+        File.WriteAllLines(Path.Combine(Ordner, "Backupset_Papierkorb.set"), {"----> x;" & q & ";" & z & ";True"})
+        ReaderTests.ConfigSchreiben("Backupset_Papierkorb.set", 28, "True")
         Dim kultur As CultureInfo = ReaderTests.DeutscheKultur()
         Dim xdg As String = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", basis)
         Try
-            Synchronisieren("Backupset_Issue15.set")
-            Dim log As String = File.ReadAllText(Path.Combine(Ordner, "log_Backupset_Issue15.txt"))
+            Synchronisieren("Backupset_Papierkorb.set")
+            Dim log As String = File.ReadAllText(Path.Combine(Ordner, "log_Backupset_Papierkorb.txt"))
             For Each paar As String() In {New String() {Path.Combine(z, "weg.txt"), "weg.txt", "1"}, New String() {Path.Combine(z, "unter", "weg.txt"), "weg.2.txt", "2"}}
                 Assert.False(File.Exists(paar(0)))
                 Assert.Equal(paar(2), File.ReadAllText(Path.Combine(korb, "files", paar(1))))
@@ -117,7 +117,7 @@ Public Class SyncTests
             Environment.SetEnvironmentVariable("XDG_DATA_HOME", xdg)
             Threading.Thread.CurrentThread.CurrentCulture = kultur
             FensterSchliessen()
-            Loeschen("*Backupset_Issue15*", "sync_verlauf.txt")
+            Loeschen("*Backupset_Papierkorb*", "sync_verlauf.txt")
             Directory.Delete(basis, True)
         End Try
     End Sub
