@@ -1,7 +1,7 @@
 ' Stand-in für My.Computer.FileSystem (Microsoft.VisualBasic.MyServices.FileSystemProxy): in Monos
 ' Visual-Basic-Laufzeit wirft DeleteFile(Datei, UIOption, RecycleOption) für eine vorhandene Datei
-' DirectoryNotFoundException, und einen Papierkorb kennt sie nicht. Die Bereinigung (Module1.11.vb,
-' Module1.12.vb) ruft es mit RecycleOption.SendToRecycleBin auf. Nur die Teile, die das Programm
+' DirectoryNotFoundException, und einen Papierkorb kennt sie nicht. Die Bereinigung (Module1.OrdnerkopieBereinigung.vb,
+' Module1.OrdnerkopieBereinigungPlaner.vb) ruft es mit RecycleOption.SendToRecycleBin auf. Nur die Teile, die das Programm
 ' aufruft: DeleteFile mit dieser Überladung, Drives, FileExists und SpecialDirectories.Desktop
 ' (die letzten drei reichen an Microsoft.VisualBasic.FileIO weiter). SendToRecycleBin verschiebt
 ' die Datei in den Papierkorb des Desktops nach freedesktop.org ($XDG_DATA_HOME/Trash, sonst

@@ -1,6 +1,6 @@
 ' Stand-in für System.Management (WMI), das unter Mono NotImplementedException wirft.
-' Nur die Teile, die das Programm aufruft: ManagementClass(Name).GetInstances (Module1.13.vb,
-' Identifier), ManagementObjectSearcher(Abfrage).Get (frmEinstellung.2.vb, IP-Adressen),
+' Nur die Teile, die das Programm aufruft: ManagementClass(Name).GetInstances (Module1.Bereinigung.vb,
+' Identifier), ManagementObjectSearcher(Abfrage).Get (frmEinstellung.Webseiten.vb, IP-Adressen),
 ' ManagementObjectCollection (For Each), ManagementObject(Eigenschaft) und GetPropertyValue.
 ' Die Antworten kommen von diesem Rechner: Win32_Processor aus /proc/cpuinfo, Win32_DiskDrive
 ' aus der Machine-ID, Win32_NetworkAdapterConfiguration aus den Netzwerkschnittstellen.

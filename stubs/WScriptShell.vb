@@ -1,6 +1,6 @@
 ' Stand-in für das COM-Objekt WScript.Shell (Windows Script Host), das es hier nicht gibt.
 ' CreateObject("WScript.Shell") findet diese Klasse über ihr ProgId-Attribut (VerknüpfungErstellen,
-' Module1.13.vb). Nur CreateShortcut und die Verknüpfung mit TargetPath, WindowStyle, IconLocation,
+' Module1.Bereinigung.vb). Nur CreateShortcut und die Verknüpfung mit TargetPath, WindowStyle, IconLocation,
 ' WorkingDirectory und Save. Save schreibt die Verknüpfung als lesbare Textdatei (statt des
 ' binären .lnk-Formats) an den angegebenen Pfad.
 <System.Runtime.InteropServices.ProgId("WScript.Shell")> _
