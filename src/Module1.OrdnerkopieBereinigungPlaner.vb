@@ -57,30 +57,30 @@ Partial Module Module1
                 Dim dirSource As New IO.DirectoryInfo(Quelle)
                 ' A missing counterpart folder marks the whole Quelle folder for removal, unless
                 ' Ziel matches one of the twenty directory patterns. Here each filter value is
-                ' tested against Ziel as the Like pattern.
+                ' compared with Ziel as a whole path, ignoring case.
                 If Not IO.Directory.Exists(Ziel) Then
 
                     'Entspricht das Verzeichnis dem Verzeichnis-Filter?
-                    If filter_backupset94 Like Ziel Or
-                      filter_backupset95 Like Ziel Or
-                      filter_backupset96 Like Ziel Or
-                      filter_backupset97 Like Ziel Or
-                      filter_backupset98 Like Ziel Or
-                      filter_backupset99 Like Ziel Or
-                      filter_backupset100 Like Ziel Or
-                      filter_backupset101 Like Ziel Or
-                      filter_backupset102 Like Ziel Or
-                      filter_backupset103 Like Ziel Or
-                      filter_backupset104 Like Ziel Or
-                      filter_backupset105 Like Ziel Or
-                      filter_backupset106 Like Ziel Or
-                      filter_backupset107 Like Ziel Or
-                      filter_backupset108 Like Ziel Or
-                      filter_backupset109 Like Ziel Or
-                      filter_backupset110 Like Ziel Or
-                      filter_backupset111 Like Ziel Or
-                      filter_backupset112 Like Ziel Or
-                      filter_backupset113 Like Ziel Then
+                    If filter_backupset94 = Ziel Or
+                      filter_backupset95 = Ziel Or
+                      filter_backupset96 = Ziel Or
+                      filter_backupset97 = Ziel Or
+                      filter_backupset98 = Ziel Or
+                      filter_backupset99 = Ziel Or
+                      filter_backupset100 = Ziel Or
+                      filter_backupset101 = Ziel Or
+                      filter_backupset102 = Ziel Or
+                      filter_backupset103 = Ziel Or
+                      filter_backupset104 = Ziel Or
+                      filter_backupset105 = Ziel Or
+                      filter_backupset106 = Ziel Or
+                      filter_backupset107 = Ziel Or
+                      filter_backupset108 = Ziel Or
+                      filter_backupset109 = Ziel Or
+                      filter_backupset110 = Ziel Or
+                      filter_backupset111 = Ziel Or
+                      filter_backupset112 = Ziel Or
+                      filter_backupset113 = Ziel Then
                         ' The folder is kept and counted in zählerVerzeichnisBereinigungFilter.
                         ' This counter is not part of the window title built further down, so
                         ' exemptions show only in ListBox7 and the log.
@@ -207,26 +207,26 @@ Partial Module Module1
                                File.Name Like filter_backupset92 Then
 
                                 'Entspricht das Ziel dem Verzeichnis-Filter?
-                                If filter_backupset94 Like Ziel Or
-                                  filter_backupset95 Like Ziel Or
-                                  filter_backupset96 Like Ziel Or
-                                  filter_backupset97 Like Ziel Or
-                                  filter_backupset98 Like Ziel Or
-                                  filter_backupset99 Like Ziel Or
-                                  filter_backupset100 Like Ziel Or
-                                  filter_backupset101 Like Ziel Or
-                                  filter_backupset102 Like Ziel Or
-                                  filter_backupset103 Like Ziel Or
-                                  filter_backupset104 Like Ziel Or
-                                  filter_backupset105 Like Ziel Or
-                                  filter_backupset106 Like Ziel Or
-                                  filter_backupset107 Like Ziel Or
-                                  filter_backupset108 Like Ziel Or
-                                  filter_backupset109 Like Ziel Or
-                                  filter_backupset110 Like Ziel Or
-                                  filter_backupset111 Like Ziel Or
-                                  filter_backupset112 Like Ziel Or
-                                  filter_backupset113 Like Ziel Then
+                                If filter_backupset94 = Ziel Or
+                                  filter_backupset95 = Ziel Or
+                                  filter_backupset96 = Ziel Or
+                                  filter_backupset97 = Ziel Or
+                                  filter_backupset98 = Ziel Or
+                                  filter_backupset99 = Ziel Or
+                                  filter_backupset100 = Ziel Or
+                                  filter_backupset101 = Ziel Or
+                                  filter_backupset102 = Ziel Or
+                                  filter_backupset103 = Ziel Or
+                                  filter_backupset104 = Ziel Or
+                                  filter_backupset105 = Ziel Or
+                                  filter_backupset106 = Ziel Or
+                                  filter_backupset107 = Ziel Or
+                                  filter_backupset108 = Ziel Or
+                                  filter_backupset109 = Ziel Or
+                                  filter_backupset110 = Ziel Or
+                                  filter_backupset111 = Ziel Or
+                                  filter_backupset112 = Ziel Or
+                                  filter_backupset113 = Ziel Then
 
                                     ' Both a name or extension pattern and a directory pattern
                                     ' matched. The file is kept and only the log text differs.
@@ -259,26 +259,26 @@ Partial Module Module1
                                     frmStatus.Text = "Statusfenster -> " & zählerVerzeichnis & " Verz. kopiert. " & zählerDateien & " Dat. kopiert. " & zählerVerzeichnisBereinigung & " Verz. bereinigt. " & zählerDateienBereinigung & " Dat. bereinigt. " & zählerDateienÜberschrieben & " Dat. übers."
                                 End If
 
-                            ElseIf filter_backupset94 Like Ziel Or
-                                   filter_backupset95 Like Ziel Or
-                                   filter_backupset96 Like Ziel Or
-                                   filter_backupset97 Like Ziel Or
-                                   filter_backupset98 Like Ziel Or
-                                   filter_backupset99 Like Ziel Or
-                                   filter_backupset100 Like Ziel Or
-                                   filter_backupset101 Like Ziel Or
-                                   filter_backupset102 Like Ziel Or
-                                   filter_backupset103 Like Ziel Or
-                                   filter_backupset104 Like Ziel Or
-                                   filter_backupset105 Like Ziel Or
-                                   filter_backupset106 Like Ziel Or
-                                   filter_backupset107 Like Ziel Or
-                                   filter_backupset108 Like Ziel Or
-                                   filter_backupset109 Like Ziel Or
-                                   filter_backupset110 Like Ziel Or
-                                   filter_backupset111 Like Ziel Or
-                                   filter_backupset112 Like Ziel Or
-                                   filter_backupset113 Like Ziel Then
+                            ElseIf filter_backupset94 = Ziel Or
+                                   filter_backupset95 = Ziel Or
+                                   filter_backupset96 = Ziel Or
+                                   filter_backupset97 = Ziel Or
+                                   filter_backupset98 = Ziel Or
+                                   filter_backupset99 = Ziel Or
+                                   filter_backupset100 = Ziel Or
+                                   filter_backupset101 = Ziel Or
+                                   filter_backupset102 = Ziel Or
+                                   filter_backupset103 = Ziel Or
+                                   filter_backupset104 = Ziel Or
+                                   filter_backupset105 = Ziel Or
+                                   filter_backupset106 = Ziel Or
+                                   filter_backupset107 = Ziel Or
+                                   filter_backupset108 = Ziel Or
+                                   filter_backupset109 = Ziel Or
+                                   filter_backupset110 = Ziel Or
+                                   filter_backupset111 = Ziel Or
+                                   filter_backupset112 = Ziel Or
+                                   filter_backupset113 = Ziel Then
 
                                 ' No name or extension pattern matched, but Ziel matched a
                                 ' directory pattern, so the file is kept.
@@ -381,26 +381,26 @@ Partial Module Module1
                                File.Name Like filter_backupset92 Then
 
                                 'Entspricht das Ziel dem Verzeichnis-Filter?
-                                If filter_backupset94 Like Ziel Or
-                                   filter_backupset95 Like Ziel Or
-                                   filter_backupset96 Like Ziel Or
-                                   filter_backupset97 Like Ziel Or
-                                   filter_backupset98 Like Ziel Or
-                                   filter_backupset99 Like Ziel Or
-                                   filter_backupset100 Like Ziel Or
-                                   filter_backupset101 Like Ziel Or
-                                   filter_backupset102 Like Ziel Or
-                                   filter_backupset103 Like Ziel Or
-                                   filter_backupset104 Like Ziel Or
-                                   filter_backupset105 Like Ziel Or
-                                   filter_backupset106 Like Ziel Or
-                                   filter_backupset107 Like Ziel Or
-                                   filter_backupset108 Like Ziel Or
-                                   filter_backupset109 Like Ziel Or
-                                   filter_backupset110 Like Ziel Or
-                                   filter_backupset111 Like Ziel Or
-                                   filter_backupset112 Like Ziel Or
-                                   filter_backupset113 Like Ziel Then
+                                If filter_backupset94 = Ziel Or
+                                   filter_backupset95 = Ziel Or
+                                   filter_backupset96 = Ziel Or
+                                   filter_backupset97 = Ziel Or
+                                   filter_backupset98 = Ziel Or
+                                   filter_backupset99 = Ziel Or
+                                   filter_backupset100 = Ziel Or
+                                   filter_backupset101 = Ziel Or
+                                   filter_backupset102 = Ziel Or
+                                   filter_backupset103 = Ziel Or
+                                   filter_backupset104 = Ziel Or
+                                   filter_backupset105 = Ziel Or
+                                   filter_backupset106 = Ziel Or
+                                   filter_backupset107 = Ziel Or
+                                   filter_backupset108 = Ziel Or
+                                   filter_backupset109 = Ziel Or
+                                   filter_backupset110 = Ziel Or
+                                   filter_backupset111 = Ziel Or
+                                   filter_backupset112 = Ziel Or
+                                   filter_backupset113 = Ziel Then
 
                                     ' This is the recycle-bin mode, so the texts say "Papierkorb",
                                     ' while the exemption rules are the same as in the
@@ -427,26 +427,26 @@ Partial Module Module1
                                     frmStatus.Text = "Statusfenster -> " & zählerVerzeichnis & " Verz. kopiert. " & zählerDateien & " Dat. kopiert. " & zählerVerzeichnisBereinigung & " Verz. bereinigt. " & zählerDateienBereinigung & " Dat. bereinigt. " & zählerDateienÜberschrieben & " Dat. übers."
                                 End If
 
-                            ElseIf filter_backupset94 Like Ziel Or
-                                   filter_backupset95 Like Ziel Or
-                                   filter_backupset96 Like Ziel Or
-                                   filter_backupset97 Like Ziel Or
-                                   filter_backupset98 Like Ziel Or
-                                   filter_backupset99 Like Ziel Or
-                                   filter_backupset100 Like Ziel Or
-                                   filter_backupset101 Like Ziel Or
-                                   filter_backupset102 Like Ziel Or
-                                   filter_backupset103 Like Ziel Or
-                                   filter_backupset104 Like Ziel Or
-                                   filter_backupset105 Like Ziel Or
-                                   filter_backupset106 Like Ziel Or
-                                   filter_backupset107 Like Ziel Or
-                                   filter_backupset108 Like Ziel Or
-                                   filter_backupset109 Like Ziel Or
-                                   filter_backupset110 Like Ziel Or
-                                   filter_backupset111 Like Ziel Or
-                                   filter_backupset112 Like Ziel Or
-                                   filter_backupset113 Like Ziel Then
+                            ElseIf filter_backupset94 = Ziel Or
+                                   filter_backupset95 = Ziel Or
+                                   filter_backupset96 = Ziel Or
+                                   filter_backupset97 = Ziel Or
+                                   filter_backupset98 = Ziel Or
+                                   filter_backupset99 = Ziel Or
+                                   filter_backupset100 = Ziel Or
+                                   filter_backupset101 = Ziel Or
+                                   filter_backupset102 = Ziel Or
+                                   filter_backupset103 = Ziel Or
+                                   filter_backupset104 = Ziel Or
+                                   filter_backupset105 = Ziel Or
+                                   filter_backupset106 = Ziel Or
+                                   filter_backupset107 = Ziel Or
+                                   filter_backupset108 = Ziel Or
+                                   filter_backupset109 = Ziel Or
+                                   filter_backupset110 = Ziel Or
+                                   filter_backupset111 = Ziel Or
+                                   filter_backupset112 = Ziel Or
+                                   filter_backupset113 = Ziel Then
 
                                 Dim DateinameLog1 As String
                                 DateinameLog1 = Path.GetFileNameWithoutExtension(line_1_planer)

@@ -48,20 +48,20 @@ Partial Public Class frmBackup
             'Dateien und Verzeichnisfilter berücksichtigen
 
             '----------------Verzeichnis-----------------------------------------------------
-            If filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+            If filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
 
                 ' A directory filter match only decides whether a missing target folder gets
                 ' created. If the target already exists, nothing is logged here. The files of a
                 ' matching folder are still enumerated and logged one by one as skipped. Its
                 ' subfolders are still recursed at the end, each tested with its own path as
-                ' Quelle. Quelle, the full source path, is the right operand of every Like in
-                ' these directory checks.
+                ' Quelle. Each entry is compared with Quelle, the full source path, as a whole,
+                ' ignoring case.
                 If Not System.IO.Directory.Exists(Ziel) Then
                     'entspricht dem Verzeichnisfilter
                     frmStatus.ListBox3.Items.Add("Verzeichnis nicht kopiert: Entspricht dem Verzeichnis-Filter: " & Quelle & " " & SyncPfeil & " " & Ziel)
@@ -171,13 +171,13 @@ Partial Public Class frmBackup
                             datei.Name Like filter_backupset89 Or datei.Name Like filter_backupset90 Or _
                             datei.Name Like filter_backupset91 Or datei.Name Like filter_backupset92 Then
                             '----------------Verzeichnis
-                            If filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                                filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                                filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                                filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                                filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                                filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                                filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+                            If filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                                filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                                filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                                filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                                filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                                filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                                filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
                                 'entspricht dem Dateifilter / Verzeichnisfilter
 
                                 frmStatus.ListBox4.Items.Add("Datei nicht kopiert: Entspricht dem Datei-Dateierweiterung-Filter / Verzeichnis dieser Datei entspricht dem Verzeichnis-Filter: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
@@ -211,13 +211,13 @@ Partial Public Class frmBackup
                                 datei_schreiben(LogDateipfad_full, "Datei kopieren; Datei nicht kopiert; Datei entspricht dem Datei-Dateierweiterung-Filter; " & datei.FullName & " " & SyncPfeil & " " & Ziel & "\" & datei.Name)
                             End If
                             '----------------nur Verzeichnisfilter
-                        ElseIf filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                            filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                            filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                            filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                            filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                            filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                            filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+                        ElseIf filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                            filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                            filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                            filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                            filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                            filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                            filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
                             'entspricht dem Verzeichnisfilter
 
                             frmStatus.ListBox4.Items.Add("Datei nicht kopiert: Verzeichnis dieser Datei entspricht dem Verzeichnis-Filter: " & datei.FullName.ToString() & " " & SyncPfeil & " " & Ziel & "\" & datei.Name.ToString())
@@ -263,13 +263,13 @@ Partial Public Class frmBackup
                         End If
 
 
-                    ElseIf filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                        filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                        filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                        filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                        filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                        filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                        filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+                    ElseIf filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                        filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                        filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                        filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                        filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                        filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                        filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
 
                         'Log-Datei festlegen
                         logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
@@ -347,13 +347,13 @@ Partial Public Class frmBackup
                         ' layout repeats under options 26 and 27.
                         If config_backupset31 = "True" Then
 
-                            If filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                                filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                                filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                                filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                                filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                                filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                                filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+                            If filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                                filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                                filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                                filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                                filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                                filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                                filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
 
                                 ' The comparison is strictly greater. Example: a source at
                                 ' 10:00:05 and a target at 10:00:04 replaces the target. Equal
@@ -445,13 +445,13 @@ Partial Public Class frmBackup
                             ' branch with only the file filter skip the copy. They differ only in
                             ' the wording of the ListBox4 and log messages. pagefile.sys keeps its
                             ' own message in both.
-                            If filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                                filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                                filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                                filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                                filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                                filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                                filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+                            If filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                                filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                                filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                                filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                                filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                                filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                                filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
 
                                 If file2_Lastwritetime > file_Lastwritetime Then
                                     'Log-Datei festlegen
@@ -489,13 +489,13 @@ Partial Public Class frmBackup
                             End If
 
                             '----------------nur Verzeichnisfilter
-                        ElseIf filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                            filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                            filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                            filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                            filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                            filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                            filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+                        ElseIf filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                            filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                            filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                            filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                            filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                            filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                            filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
 
                             ' The existing file lies in a folder that matches the directory
                             ' filter. A newer source is logged as not overwritten, and an older or
@@ -551,13 +551,13 @@ Partial Public Class frmBackup
                     If config_backupset26 = "True" Then
                         If config_backupset31 = "True" Then
 
-                            If filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                                filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                                filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                                filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                                filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                                filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                                filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+                            If filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                                filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                                filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                                filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                                filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                                filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                                filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
 
                                 ' Any difference in write time replaces the target, in either
                                 ' direction. Example: a source at 09:00 with a target at 10:00 is
@@ -639,13 +639,13 @@ Partial Public Class frmBackup
                             ' Both inner branches only log. The difference check still decides
                             ' whether anything is written, so files with equal times leave no
                             ' trace.
-                            If filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                                filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                                filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                                filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                                filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                                filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                                filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+                            If filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                                filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                                filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                                filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                                filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                                filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                                filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
 
 
                                 If file2_Lastwritetime <> file_Lastwritetime Then
@@ -684,13 +684,13 @@ Partial Public Class frmBackup
                             End If
 
                             '----------------nur Verzeichnisfilter
-                        ElseIf filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                            filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                            filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                            filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                            filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                            filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                            filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+                        ElseIf filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                            filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                            filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                            filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                            filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                            filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                            filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
 
                             ' The directory filter matches under option 26. Differing times
                             ' produce a skip message, and equal times produce nothing.
@@ -742,13 +742,13 @@ Partial Public Class frmBackup
                             ' Option 27 makes no time comparison. Every existing file that passes
                             ' the filters and is not pagefile.sys is deleted and copied again on
                             ' every run.
-                            If filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                                filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                                filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                                filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                                filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                                filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                                filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+                            If filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                                filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                                filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                                filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                                filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                                filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                                filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
 
                                 'Log-Datei festlegen
                                 logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")
@@ -822,13 +822,13 @@ Partial Public Class frmBackup
                             ' Under option 27, a file that matches the file filter is skipped
                             ' without the pagefile.sys test. A pagefile.sys caught by a name
                             ' filter is logged with the filter message instead.
-                            If filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                                filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                                filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                                filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                                filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                                filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                                filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+                            If filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                                filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                                filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                                filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                                filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                                filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                                filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
 
                                 'entspricht dem Dateifilter / Verzeichnisfilter (Alle)
 
@@ -852,13 +852,13 @@ Partial Public Class frmBackup
 
                             End If
                             '----------------nur Verzeichnisfilter
-                        ElseIf filter_backupset94 Like Quelle Or filter_backupset95 Like Quelle Or filter_backupset96 Like Quelle Or _
-                            filter_backupset97 Like Quelle Or filter_backupset98 Like Quelle Or filter_backupset99 Like Quelle Or _
-                            filter_backupset100 Like Quelle Or filter_backupset101 Like Quelle Or filter_backupset102 Like Quelle Or _
-                            filter_backupset103 Like Quelle Or filter_backupset104 Like Quelle Or filter_backupset105 Like Quelle Or _
-                            filter_backupset106 Like Quelle Or filter_backupset107 Like Quelle Or filter_backupset108 Like Quelle Or _
-                            filter_backupset109 Like Quelle Or filter_backupset110 Like Quelle Or filter_backupset111 Like Quelle Or _
-                            filter_backupset112 Like Quelle Or filter_backupset113 Like Quelle Then
+                        ElseIf filter_backupset94 = Quelle Or filter_backupset95 = Quelle Or filter_backupset96 = Quelle Or _
+                            filter_backupset97 = Quelle Or filter_backupset98 = Quelle Or filter_backupset99 = Quelle Or _
+                            filter_backupset100 = Quelle Or filter_backupset101 = Quelle Or filter_backupset102 = Quelle Or _
+                            filter_backupset103 = Quelle Or filter_backupset104 = Quelle Or filter_backupset105 = Quelle Or _
+                            filter_backupset106 = Quelle Or filter_backupset107 = Quelle Or filter_backupset108 = Quelle Or _
+                            filter_backupset109 = Quelle Or filter_backupset110 = Quelle Or filter_backupset111 = Quelle Or _
+                            filter_backupset112 = Quelle Or filter_backupset113 = Quelle Then
 
                             'Log-Datei festlegen
                             logdateiname_tmp = System.IO.Path.GetFileNameWithoutExtension(Label6.Text & "")

@@ -81,12 +81,16 @@ Public Class FilterTests
         Directory.CreateDirectory(quelle)
         File.WriteAllText(Path.Combine(quelle, "a.txt"), "a")
         File.WriteAllText(Path.Combine(quelle, "geheim.dat"), "g")
+        ' Ein ausgeschlossener Ordner, dessen Name eckige Klammern enthält, entspricht sich selbst.
+        Directory.CreateDirectory(Path.Combine(quelle, "Fotos [2020]"))
+        File.WriteAllText(Path.Combine(quelle, "Fotos [2020]", "bild.jpg"), "b")
         ' Filter_ wie frmFilter sie schreibt: 113 Zeilen, Zeile 73 = erster Dateiname.
         Dim filter(112) As String
         For i As Integer = 0 To 112
             filter(i) = If(i < 52 AndAlso i Mod 2 = 0, "False", "")
         Next
         filter(72) = "geheim.dat"
+        filter(93) = Path.Combine(quelle, "Fotos [2020]")
         File.WriteAllLines(Path.Combine(Ordner, "Filter_Backupset_Filter2.set"), filter)
         Try
             Dim backup As frmBackup = SetOeffnen("Backupset_Filter2.set", quelle, ziel, "True")
@@ -97,6 +101,7 @@ Public Class FilterTests
 
             Assert.True(File.Exists(Path.Combine(ziel, "a.txt")))
             Assert.False(File.Exists(Path.Combine(ziel, "geheim.dat")))
+            Assert.False(Directory.Exists(Path.Combine(ziel, "Fotos [2020]")))
             Dim status As frmStatus = Global.GarvaVio.My.MyProject.Forms.frmStatus
             Assert.Contains(status.ListBox4.Items.Cast(Of String)(), Function(z) z.StartsWith("Datei nicht kopiert") AndAlso z.Contains("geheim.dat"))
             Assert.Contains("Datei nicht kopiert; Datei entspricht dem Datei-Dateierweiterung-Filter; " & Path.Combine(quelle, "geheim.dat"), File.ReadAllText(Path.Combine(Ordner, "log_Backupset_Filter2.txt")))
