@@ -23,6 +23,7 @@ Public Class frmWebserver
         Me.mainThread.Join()
     End Sub
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        MyBase.OnLoad(e)
         Me.mainThread = New Thread(New ThreadStart(AddressOf mainRequestLoop))
         Me.mainThread.Start()
     End Sub
@@ -45,12 +46,12 @@ Public Class frmWebserver
     Private Sub mainRequestLoop()
         Call AppSetRead() ' Hier sind die Definitionen aus APP Setup abgelegt
         Me.listener = New HttpListener()
-        ' The prefix uses Me.Port, which is fixed from line_42 when the form is constructed. The
-        ' button and labels read line_42 directly. Prefixes must end with "/".
-        Me.listener.Prefixes.Add("http://" & line_44 & ":" & Me.Port.ToString & "/" & line_41 & "/")
-        ' Änderung für Subdirectory der WEBIste berüchsichtigen 
-        Me.listener.Start()
         Try
+            ' The prefix uses Me.Port, which is fixed from line_42 when the form is constructed. The
+            ' button and labels read line_42 directly. Prefixes must end with "/".
+            Me.listener.Prefixes.Add("http://" & line_44 & ":" & Me.Port.ToString & "/" & line_41 & "/")
+            ' Änderung für Subdirectory der WEBIste berüchsichtigen 
+            Me.listener.Start()
             While True
                 ' This blocks until a request arrives. Each request then runs on its own thread.
                 Dim ctx As HttpListenerContext = Me.listener.GetContext()

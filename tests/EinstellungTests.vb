@@ -153,11 +153,21 @@ Public Class EinstellungTests
         Dim frei As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         frei.Start()
         Dim port As Integer = CType(frei.LocalEndpoint, Net.IPEndPoint).Port
-        frei.Stop()
         Try
             Dim einst As frmEinstellung = Oeffnen()
             einst.TextBox8.Text = "127.0.0.1"
             einst.NumericUpDown3.Value = port
+            ' Solange der Port belegt ist, startet der Server nicht; das Programm läuft weiter, und das Fenster lädt.
+            AppSetRead()
+            Dim web As frmWebserver = Global.GarvaVio.My.MyProject.Forms.frmWebserver
+            Dim geladen As Boolean = False
+            AddHandler web.Load, Sub() geladen = True
+            einst.Button6.PerformClick()
+            Application.DoEvents()
+            Assert.True(geladen)
+            CType(GetType(frmWebserver).GetField("mainThread", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(web), Threading.Thread).Join(10000)
+            web.Close()
+            frei.Stop()
             einst.Button6.PerformClick()
             Application.DoEvents()
             Dim basis As String = "http://127.0.0.1:" & port & "/garvavio/"
@@ -166,6 +176,7 @@ Public Class EinstellungTests
             Assert.Contains("Eintrag im Protokoll", Holen(basis & "log_Backupset_Einst5.html"))
             Assert.Contains(basis & "index.html", Holen(basis & "info_" & Environment.MachineName & ".html"))
         Finally
+            frei.Stop()
             Global.GarvaVio.My.MyProject.Forms.frmWebserver.Close()
             FensterSchliessen()
             Loeschen("set_app.set", "*Backupset_Einst5*", "index.html", "info_*.html")
