@@ -161,6 +161,10 @@ Partial Public Class frmStartmenu
 
             Exit Sub
         End If
+        If DateinameA.IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 Then
+            MsgBox("Der Backupsetname enthält ein Zeichen, das in Dateinamen nicht erlaubt ist ( \ / : * ? "" < > | ). Wählen Sie nochmals die Schaltfläche  -- neues Backupset --  und geben Sie einen anderen Namen ein.", MsgBoxStyle.Exclamation, "Neues Backupset")
+            Exit Sub
+        End If
 
         'Datum.Heute festlegen
         Dim uhrzeit_stunde As String
@@ -497,6 +501,10 @@ Partial Public Class frmStartmenu
 
         If DateinameA = "" Then
             MsgBox("Sie haben keinen Backupsetname eingegeben oder Sie haben die Schaltfläche Abbrechen gewählt. Wählen Sie nochmals die Schaltfläche  -- neues Backupset --  und geben Sie einen Namen für Ihr neues Backupset ein.", MsgBoxStyle.Exclamation, "Neues Backupset")
+            Exit Sub
+        End If
+        If DateinameA.IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 Then
+            MsgBox("Der Backupsetname enthält ein Zeichen, das in Dateinamen nicht erlaubt ist ( \ / : * ? "" < > | ). Wählen Sie nochmals die Schaltfläche  -- neues Backupset --  und geben Sie einen anderen Namen ein.", MsgBoxStyle.Exclamation, "Neues Backupset")
             Exit Sub
         End If
         'Datum.Heute festlegen

@@ -41,7 +41,7 @@ Public Class StartmenuTests
     End Sub
 
     ' "Neues Backupset...": der Name aus der InputBox gibt Set- und Config-Datei, die Liste zeigt das Set, frmBackup öffnet es;
-    ' ohne Namen entsteht nichts.
+    ' ohne Namen oder mit einem in Dateinamen verbotenen Zeichen entsteht nichts.
     <Fact>
     Public Sub NeuesBackupsetWirdAngelegtUndGeoeffnet()
         Try
@@ -65,6 +65,11 @@ Public Class StartmenuTests
                 start.Button1.PerformClick()
                 Application.DoEvents()
                 Assert.StartsWith("Sie haben keinen Backupsetnamen eingegeben", m.Texte.Last())
+                Assert.Equal(dateien, Directory.GetFiles(Ordner).Length)
+                m.Eingabe = "Neues/Set"
+                start.Button1.PerformClick()
+                Application.DoEvents()
+                Assert.StartsWith("Der Backupsetname enthält ein Zeichen", m.Texte.Last())
                 Assert.Equal(dateien, Directory.GetFiles(Ordner).Length)
             End Using
         Finally
