@@ -309,9 +309,14 @@ Partial Module Module1
                 Call OrdnerkopieBereinigung(objOrdnerquelle.FullName.ToString, Ziel & "\" & objOrdnerquelle.Name.ToString, Ueberschreiben)
             Next
         End If
-' Reached both by normal fall-through and by the error handler. Nothing runs after it, so an error
-' ends the call without a log entry or status line for the failing item.
+' Reached both by normal fall-through and by the error handler. An error is added to ListBox8 and
+' the log file, and the call ends. GetFiles on a folder that deleteDirectory has removed is the
+' expected end of that call and is not logged.
 Fehler:
+        If Err.Number <> 0 And System.IO.Directory.Exists(Quelle) Then
+            frmStatus.ListBox8.Items.Add("Bereinigung: Fehler: " & Err.Description & ": " & Quelle)
+            Call datei_schreiben(Application.StartupPath & "\log_" & Path.GetFileNameWithoutExtension(Parameter1) & ".txt", "Bereinigung; Fehler; " & Err.Description & "; " & Quelle)
+        End If
     End Sub
 #End Region
 

@@ -657,10 +657,15 @@ Partial Module Module1
                 OrdnerkopieBereinigungPlaner(SubDir.FullName.ToString, Ziel & "\" & SubDir.Name.ToString, Ueberschreiben)
             Next SubDir
         End If
-' Every runtime error after On Error GoTo Fehler lands here and returns without a log or status
-' entry. The remaining files and subfolders of this level are not visited, and the caller
-' continues normally.
+' Every runtime error after On Error GoTo Fehler lands here and is added to ListBox8 and the log
+' file, except the expected one from GetFiles on a folder that deleteDirectoryPlaner has removed.
+' The remaining files and subfolders of this level are not visited, and the caller continues
+' normally.
 Fehler:
+        If Err.Number <> 0 And IO.Directory.Exists(Quelle) Then
+            frmStatus.ListBox8.Items.Add("Bereinigung: Fehler: " & Err.Description & ": " & Quelle)
+            datei_schreiben(Application.StartupPath & "\log_" & Path.GetFileNameWithoutExtension(line_1_planer) & ".txt", "Bereinigung; Fehler; " & Err.Description & "; " & Quelle)
+        End If
     End Sub
 
 End Module

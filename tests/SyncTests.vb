@@ -9,9 +9,13 @@ Public Class SyncTests
         Dim basis As String = Path.Combine(Path.GetTempPath(), "SyncFenster")
         Dim q1 As String = Path.Combine(basis, "q1"), z1 As String = Path.Combine(basis, "z1")
         Dim q2 As String = Path.Combine(basis, "q2"), z2 As String = Path.Combine(basis, "z2")
-        For Each d As String In {q1, z1, q2, z2, Path.Combine(z2, "alt")}
+        For Each d As String In {q1, z1, q2, z2, Path.Combine(z2, "alt"), Path.Combine(q2, "fest"), Path.Combine(z2, "fest")}
             Directory.CreateDirectory(d)
         Next
+        ' Eine Datei, die sich nicht löschen lässt (chattr +i, wo das geht), steht als Fehler im Log.
+        Dim gesperrt As String = Path.Combine(z2, "fest", "gesperrt.txt")
+        File.WriteAllText(gesperrt, "x")
+        Dim sperre As Boolean = Chattr("+i", gesperrt)
         File.WriteAllText(Path.Combine(q1, "neu1.txt"), "1")
         File.WriteAllText(Path.Combine(q2, "neu2.txt"), "2")
         File.WriteAllText(Path.Combine(z2, "weg.txt"), "x")
@@ -48,13 +52,28 @@ Public Class SyncTests
             Assert.Contains("Datei nicht gelöscht (Keine Bereinigung); Datei entspricht dem Datei-Dateierweiterung-Filter; " & Path.Combine(z2, "bleibt.log"), log)
             Assert.Contains("Synchronisationsbericht ende", log)
             Assert.False(File.Exists(Path.Combine(Ordner, "log_.txt")))
+            ' Der entfernte Ordner "alt" ist kein Fehler.
+            Dim fehler = log.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).Where(Function(z) z.StartsWith("Bereinigung; Fehler; ")).ToList()
+            Assert.Equal(If(sperre, 1, 0), fehler.Count)
+            If sperre Then Assert.EndsWith("; " & Path.Combine(z2, "fest"), fehler(0))
         Finally
+            Chattr("-i", gesperrt)
             Threading.Thread.CurrentThread.CurrentCulture = kultur
             FensterSchliessen()
             Loeschen("*Backupset_Sync1*", "log_.txt")
             Directory.Delete(basis, True)
         End Try
     End Sub
+
+    Private Shared Function Chattr(ByVal schalter As String, ByVal datei As String) As Boolean
+        Try
+            Dim p As Process = Process.Start(New ProcessStartInfo("chattr", schalter & " " & datei) With {.UseShellExecute = False, .RedirectStandardError = True})
+            p.WaitForExit()
+            Return p.ExitCode = 0
+        Catch
+            Return False
+        End Try
+    End Function
 
     ' Öffnet das Set im Startfenster ("Backupset starten...") und klickt in frmBackup auf Synchronisieren.
     Private Shared Sub Synchronisieren(ByVal setname As String)
